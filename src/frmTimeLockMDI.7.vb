@@ -1,0 +1,384 @@
+Imports System.IO
+Imports System.IO.Ports
+Imports System.Math
+
+Partial Public Class frmTimeLockMDI
+    Inherits System.Windows.Forms.Form
+
+#Region "File Modification - Timelock Experimental Data File"
+
+    ''' <summary>
+    ''' Copies the log in strTABFilename to a .tmp file beside it and tags the nearest log line for
+    ''' each spreadsheet event with the event's row number and time. The search only moves forward,
+    ''' so log lines and events are both expected in ascending time.
+    ''' </summary>
+    Private Sub NEW_ExpGen_Timelockfile()
+        Dim strLogLineSplit() As String
+        Dim strLogLine As String
+        Dim strTimeStamp As String
+        Dim strSplitM() As String
+        Dim strSplit() As String
+        Dim MicsecLog As Long
+        Dim lngHour As Long
+        Dim lngMinute As Long
+        Dim intSecond As Integer
+        Dim intMillisecond As Integer
+        Dim TimeCalc As Double
+        Dim minus1 As Boolean
+        Dim minus2 As Boolean
+        Dim minus3 As Boolean
+        Dim UpDate1Line As Boolean
+        Dim SkipSearch As Boolean
+        Dim MatchFound As Boolean
+        Dim intLocalCounter3 As Integer
+        Dim intLocalCounter4 As Integer
+        ''''''''''''''''''''''''''''''''''''''''''''''''''''
+        Dim localcounter4 As Long
+
+        Dim MicsecCSV() As Long
+
+        'write info to temp file
+        Dim file As System.IO.StreamWriter
+        Dim fs5 As System.IO.FileStream
+        Dim strTempFileName As String
+
+
+        Try
+
+            ReDim strSplitM(2)
+
+            minus1 = False
+            UpDate1Line = False
+            minus2 = False
+            minus3 = False
+            MatchFound = False
+
+            ReDim strLogLineSplit(2)
+            ReDim MicsecCSV(2)
+
+            SkipSearch = False
+
+            ' The last four characters are taken as the extension and its dot, so "data.log"
+            ' becomes "data.tmp" in the same folder.
+            strTempFileName = Mid$(strTABFilename, 1, Len(strTABFilename) - 4) & ".tmp"
+
+            lblStatusUpdate.Text = "Timelock Experiment Data to QUARORIX Log File (pass 1)..."
+
+            lblStatusUpdate.Invalidate()
+            ' DoEvents lets the status text repaint before the long loop holds the UI thread.
+            System.Windows.Forms.Application.DoEvents()
+
+            filPSLFile = My.Computer.FileSystem.OpenTextFileReader(strTABFilename)
+
+            'write info to temp file
+            fs5 = New FileStream(strTempFileName, FileMode.Create, FileAccess.Write)
+            ' This sets the local file declared in this method, which hides the class field of the
+            ' same name, so the field is left unset here.
+            file = New StreamWriter(fs5)
+
+
+            ' The first 38 lines are header and are copied unchanged before any matching starts.
+            strPSLTemp = filPSLFile.ReadLine
+            file.WriteLine(strPSLTemp)
+            strPSLTemp = filPSLFile.ReadLine
+            file.WriteLine(strPSLTemp)
+            strPSLTemp = filPSLFile.ReadLine
+            file.WriteLine(strPSLTemp)
+            strPSLTemp = filPSLFile.ReadLine
+            file.WriteLine(strPSLTemp)
+            strPSLTemp = filPSLFile.ReadLine
+            file.WriteLine(strPSLTemp)
+            strPSLTemp = filPSLFile.ReadLine
+            file.WriteLine(strPSLTemp)
+            strPSLTemp = filPSLFile.ReadLine
+            file.WriteLine(strPSLTemp)
+            strPSLTemp = filPSLFile.ReadLine
+            file.WriteLine(strPSLTemp)
+            strPSLTemp = filPSLFile.ReadLine
+            file.WriteLine(strPSLTemp)
+            strPSLTemp = filPSLFile.ReadLine
+            file.WriteLine(strPSLTemp)
+            strPSLTemp = filPSLFile.ReadLine
+            file.WriteLine(strPSLTemp)
+            strPSLTemp = filPSLFile.ReadLine
+            file.WriteLine(strPSLTemp)
+            strPSLTemp = filPSLFile.ReadLine
+            file.WriteLine(strPSLTemp)
+            strPSLTemp = filPSLFile.ReadLine
+            file.WriteLine(strPSLTemp)
+            strPSLTemp = filPSLFile.ReadLine
+            file.WriteLine(strPSLTemp)
+            strPSLTemp = filPSLFile.ReadLine
+            file.WriteLine(strPSLTemp)
+            strPSLTemp = filPSLFile.ReadLine
+            file.WriteLine(strPSLTemp)
+            strPSLTemp = filPSLFile.ReadLine
+            file.WriteLine(strPSLTemp)
+            strPSLTemp = filPSLFile.ReadLine
+            file.WriteLine(strPSLTemp)
+            strPSLTemp = filPSLFile.ReadLine
+            file.WriteLine(strPSLTemp)
+            strPSLTemp = filPSLFile.ReadLine
+            file.WriteLine(strPSLTemp)
+            strPSLTemp = filPSLFile.ReadLine
+            file.WriteLine(strPSLTemp)
+            strPSLTemp = filPSLFile.ReadLine
+            file.WriteLine(strPSLTemp)
+            strPSLTemp = filPSLFile.ReadLine
+            file.WriteLine(strPSLTemp)
+            strPSLTemp = filPSLFile.ReadLine
+            file.WriteLine(strPSLTemp)
+            strPSLTemp = filPSLFile.ReadLine
+            file.WriteLine(strPSLTemp)
+            strPSLTemp = filPSLFile.ReadLine
+            file.WriteLine(strPSLTemp)
+            strPSLTemp = filPSLFile.ReadLine
+            file.WriteLine(strPSLTemp)
+            strPSLTemp = filPSLFile.ReadLine
+            file.WriteLine(strPSLTemp)
+            strPSLTemp = filPSLFile.ReadLine
+            file.WriteLine(strPSLTemp)
+            strPSLTemp = filPSLFile.ReadLine
+            file.WriteLine(strPSLTemp)
+            strPSLTemp = filPSLFile.ReadLine
+            file.WriteLine(strPSLTemp)
+            strPSLTemp = filPSLFile.ReadLine
+            file.WriteLine(strPSLTemp)
+            strPSLTemp = filPSLFile.ReadLine
+            file.WriteLine(strPSLTemp)
+            strPSLTemp = filPSLFile.ReadLine
+            file.WriteLine(strPSLTemp)
+            strPSLTemp = filPSLFile.ReadLine
+            file.WriteLine(strPSLTemp)
+            strPSLTemp = filPSLFile.ReadLine
+            file.WriteLine(strPSLTemp)
+            strPSLTemp = filPSLFile.ReadLine
+            file.WriteLine(strPSLTemp)
+
+            ' Index 2 holds the current line and index 1 the line after it, and index 0 is not
+            ' used.
+            strLogLineSplit(2) = filPSLFile.ReadLine
+            strLogLineSplit(1) = filPSLFile.ReadLine
+
+            localcounter4 = 2
+
+            intLocalCounter3 = 1
+
+            intLocalCounter4 = 2
+
+            ' Sheet rows are zero-based, so tag number intLocalCounter4 reads sheet row
+            ' intLocalCounter4 - 1 in column 26. The first event is tag 2, sheet row 1.
+            strLogLine = frmTimeLockExpGenMDI.fpExpGen.Sheets(0).Cells(intLocalCounter4 - 1, 26).Value
+
+            ' Only fixed character positions are read: hours at 12-13, minutes at 15-16, seconds
+            ' at 18-19 and milliseconds at 21-23. The result is milliseconds of the day, and the
+            ' date part is not used. Example: 13:45:07.250 gives 46800000 + 2700000 + 7000 + 250 =
+            ' 49507250.
+            lngHour = Mid$(strLogLine, 12, 2) * 60 * 60 * 1000
+            lngMinute = Mid$(strLogLine, 15, 2) * 60 * 1000
+            intSecond = Mid$(strLogLine, 18, 2) * 1000
+            intMillisecond = Mid$(strLogLine, 21, 3)
+            MicsecLog = lngHour + lngMinute + intSecond + intMillisecond
+
+
+            MainProgressBar(intLocalCounter4, intCSVFileLineCounter)
+
+            MicsecCSV(1) = 0
+            MicsecCSV(2) = 0
+            Do While strLogLineSplit(1) <> "[END]" And strLogLineSplit(2) <> "[END]"
+
+                If strLogLineSplit(1) <> "[END]" And strLogLineSplit(2) <> "[END]" Then
+
+                    ' intLocalCounter3 counts events from 1, so intCSVFileLineCounter - 1 events
+                    ' are placed. After that, the remaining lines are copied with empty columns.
+                    If intLocalCounter3 < intCSVFileLineCounter Then
+
+
+                        'Avoid Compass timing lapses
+                        strSplit = Split(strLogLineSplit(2), ",", , CompareMethod.Binary)
+                        ' The time stamp is the second comma-separated field, and a line with no
+                        ' comma fails here and ends in the error handler.
+                        strTimeStamp = Trim(strSplit(1))
+
+                        lngHour = Mid$(strTimeStamp, 12, 2) * 60 * 60 * 1000
+                        lngMinute = Mid$(strTimeStamp, 15, 2) * 60 * 1000
+                        intSecond = Mid$(strTimeStamp, 18, 2) * 1000
+                        intMillisecond = Mid$(strTimeStamp, 21, 3)
+                        MicsecCSV(2) = lngHour + lngMinute + intSecond + intMillisecond
+
+                        'Extract 1
+                        strSplitM = Split(strLogLineSplit(1), ",", , CompareMethod.Binary)
+                        strTimeStamp = Trim(strSplitM(1))
+
+                        lngHour = Mid$(strTimeStamp, 12, 2) * 60 * 60 * 1000
+                        lngMinute = Mid$(strTimeStamp, 15, 2) * 60 * 1000
+                        intSecond = Mid$(strTimeStamp, 18, 2) * 1000
+                        intMillisecond = Mid$(strTimeStamp, 21, 3)
+                        MicsecCSV(1) = lngHour + lngMinute + intSecond + intMillisecond
+
+                        ' An exact match tags the current line and is checked first, so the
+                        ' midpoint test is skipped for it.
+                        If MicsecLog = MicsecCSV(2) Then
+                            UpDate1Line = True
+                        End If
+
+                        ' This runs once the next line is later than the event, so the event falls
+                        ' at or before the next line, and the midpoint of the two line times
+                        ' decides which line is nearer. Example: lines at 1000 and 1100 give a
+                        ' midpoint of 1050. An event at 1040 tags the current line, while one at
+                        ' 1050 or later tags the next line. An event earlier than the current line
+                        ' also tags the current line, since the midpoint is then above it.
+                        If MicsecCSV(1) > MicsecLog And Not UpDate1Line Then
+                            TimeCalc = (MicsecCSV(1) - MicsecCSV(2)) / 2
+                            TimeCalc = MicsecCSV(2) + TimeCalc
+
+                            ' A tie at the midpoint goes to the next line.
+                            If TimeCalc <= MicsecLog Then
+                                minus3 = True
+                            Else
+                                minus2 = True
+                            End If
+
+                        End If
+
+                    End If
+
+                    If Not SkipSearch Then
+                        If Not UpDate1Line And Not minus2 And Not minus3 Then
+                            ' Untagged lines get two tabs so they carry the same two added columns
+                            ' as tagged lines, left empty.
+                            file.WriteLine(strLogLineSplit(2) & Chr(9) & Chr(9))
+
+                        End If
+                    End If
+                    If SkipSearch Then
+                        SkipSearch = False
+                    End If
+
+
+                    If intLocalCounter3 < intCSVFileLineCounter Then
+
+                        If UpDate1Line Then
+
+                            file.WriteLine(strLogLineSplit(2) & Chr(9) & intLocalCounter4 & Chr(9) & strLogLine)
+
+                            UpDate1Line = False
+                            intLocalCounter3 = intLocalCounter3 + 1
+                            ' At the last row no further event is loaded, and intLocalCounter3 has
+                            ' then reached its limit, so no more matching runs.
+                            If intLocalCounter4 < intCSVFileLineCounter Then
+                                intLocalCounter4 = intLocalCounter4 + 1
+
+                                strLogLine = frmTimeLockExpGenMDI.fpExpGen.Sheets(0).Cells(intLocalCounter4 - 1, 26).Value
+
+                                lngHour = Mid$(strLogLine, 12, 2) * 60 * 60 * 1000
+                                lngMinute = Mid$(strLogLine, 15, 2) * 60 * 1000
+                                intSecond = Mid$(strLogLine, 18, 2) * 1000
+                                intMillisecond = Mid$(strLogLine, 21, 3)
+                                MicsecLog = lngHour + lngMinute + intSecond + intMillisecond
+
+                            End If
+                        End If
+                        If minus2 Then
+
+                            file.WriteLine(strLogLineSplit(2) & Chr(9) & intLocalCounter4 & Chr(9) & strLogLine)
+
+                            minus2 = False
+                            intLocalCounter3 = intLocalCounter3 + 1
+                            If intLocalCounter4 < intCSVFileLineCounter Then
+                                intLocalCounter4 = intLocalCounter4 + 1
+
+                                strLogLine = frmTimeLockExpGenMDI.fpExpGen.Sheets(0).Cells(intLocalCounter4 - 1, 26).Value
+
+                                lngHour = Mid$(strLogLine, 12, 2) * 60 * 60 * 1000
+                                lngMinute = Mid$(strLogLine, 15, 2) * 60 * 1000
+                                intSecond = Mid$(strLogLine, 18, 2) * 1000
+                                intMillisecond = Mid$(strLogLine, 21, 3)
+                                MicsecLog = lngHour + lngMinute + intSecond + intMillisecond
+                            End If
+                        End If
+                        If minus3 Then
+
+                            file.WriteLine(strLogLineSplit(2) & Chr(9) & Chr(9))
+
+                            ' The next line is written tagged now and becomes the current line
+                            ' after the window shifts, so SkipSearch stops it from also being
+                            ' written untagged.
+                            file.WriteLine(strLogLineSplit(1) & Chr(9) & intLocalCounter4 & Chr(9) & strLogLine)
+
+                            minus3 = False
+                            SkipSearch = True
+                            intLocalCounter3 = intLocalCounter3 + 1
+                            If intLocalCounter4 < intCSVFileLineCounter Then
+                                intLocalCounter4 = intLocalCounter4 + 1
+
+                                strLogLine = frmTimeLockExpGenMDI.fpExpGen.Sheets(0).Cells(intLocalCounter4 - 1, 26).Value
+
+                                lngHour = Mid$(strLogLine, 12, 2) * 60 * 60 * 1000
+                                lngMinute = Mid$(strLogLine, 15, 2) * 60 * 1000
+                                intSecond = Mid$(strLogLine, 18, 2) * 1000
+                                intMillisecond = Mid$(strLogLine, 21, 3)
+                                MicsecLog = lngHour + lngMinute + intSecond + intMillisecond
+                            End If
+                        End If
+                    End If
+                    ' The two-line window slides by one: the old next line becomes the current
+                    ' line and a new line is read. Each log line takes at most one event per pass,
+                    ' so a later event is matched against later lines.
+                    strLogLineSplit(2) = strLogLineSplit(1)
+                    strLogLineSplit(1) = filPSLFile.ReadLine
+                    localcounter4 = localcounter4 + 1
+                End If
+            Loop
+
+            ' The loop stops as soon as either window line is "[END]", so both held lines are
+            ' written here. The "[END]" marker is kept without the added tabs.
+            If strLogLineSplit(2) = "[END]" Then
+                file.WriteLine(strLogLineSplit(2))
+            Else
+                file.WriteLine(strLogLineSplit(2) & Chr(9) & Chr(9))
+            End If
+            If strLogLineSplit(1) = "[END]" Then
+                file.WriteLine(strLogLineSplit(1))
+
+            Else
+                file.WriteLine(strLogLineSplit(1) & Chr(9) & Chr(9))
+            End If
+
+            filPSLFile.Close()
+            filPSLFile.Dispose()
+            file.Close()
+            fs5.Close()
+            file.Dispose()
+            fs5.Dispose()
+
+            prgProgressBar.Value = 100
+            prgProgressBar.Invalidate()
+            System.Windows.Forms.Application.DoEvents()
+
+            Me.tmrHideProgressBar.Enabled = True
+            ShowCursor()
+            Wait(2000)
+
+
+        Catch excError As Exception
+            MessageBox.Show("Cannot timelock PSL file. File may be be corrupt, not the correct version for this software or locked. Please try another file." & vbNewLine & vbNewLine & "Error message:" & vbNewLine & vbNewLine & excError.Message & vbNewLine & vbNewLine & excError.StackTrace & "", "Timelock Experiment Data to QUARORIX Log File", MessageBoxButtons.OKCancel, MessageBoxIcon.Error)
+
+            ShowCursor()
+
+            ' The status and progress bar are put back to their idle state after the error is
+            ' shown.
+            lblStatusUpdate.Text = "Ready"
+            lblStatusUpdate.Invalidate()
+
+            prgProgressBar.Value = 0
+            prgProgressBar.Invalidate()
+
+            Me.tmrHideProgressBar.Enabled = True
+        End Try
+
+    End Sub
+
+#End Region
+
+End Class
