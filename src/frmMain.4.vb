@@ -716,17 +716,18 @@ Partial Public Class frmMain
             comPort.StopBits = IO.Ports.StopBits.One
             comPort.DataBits = 8
             ' With DiscardNull set, zero bytes from the unit are dropped before they reach the
-            ' read buffer, so the parser never sees them.
-            comPort.DiscardNull = True
+            ' read buffer, so the parser never sees them. Mono's SerialPort has no DiscardNull.
+            If Type.GetType("Mono.Runtime") Is Nothing Then comPort.DiscardNull = True
             comPort.RtsEnable = True
             comPort.DtrEnable = True
             ' A threshold of 1 raises DataReceived for every arriving byte, trading event overhead
-            ' for the lowest delay at 230400 baud.
-            comPort.ReceivedBytesThreshold = 1
+            ' for the lowest delay at 230400 baud. Mono's SerialPort has no threshold and no event.
+            If Type.GetType("Mono.Runtime") Is Nothing Then comPort.ReceivedBytesThreshold = 1
 
             ' Every port property is set before Open, because settings are applied to the port as
             ' it opens.
             comPort.Open()
+            StartReceiveWatch()
             booCOMPortOrJALROTECConnected = True
 
             'enable all controls on the main window
@@ -744,7 +745,7 @@ Partial Public Class frmMain
         If booCOMPortOrJALROTECConnected = True Then
 
             'clear the serial buffer
-            comPort.ReadExisting()
+            ReadWaiting()
             comPort.DiscardInBuffer()
 
             ''start timer for executing the polling commands

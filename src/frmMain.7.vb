@@ -245,7 +245,7 @@ Partial Public Class frmMain
         Else
             'Set Initial Path to the directory of the last saved file
             'Initial Path (MRU)
-            objSaveFileDlg.InitialDirectory = Left(strRecordPSLFilename, Len(strRecordPSLFilename) - Len(strShortPSLFilename))
+            objSaveFileDlg.InitialDirectory = Strings.Left(strRecordPSLFilename, Len(strRecordPSLFilename) - Len(strShortPSLFilename))
         End If
 
         'Set Filename for saving and allowed file extensions
@@ -260,7 +260,7 @@ Partial Public Class frmMain
             ' The short name changes only if the path has a backslash. For "C:\Logs\run1.psl" the
             ' last backslash is at 8 of 16 characters, so Right takes 8 characters: "run1.psl".
             If intLastBackslash <> 0 Then
-                strShortPSLFilename = Right(strRecordPSLFilename, Len(strRecordPSLFilename) - intLastBackslash)
+                strShortPSLFilename = Strings.Right(strRecordPSLFilename, Len(strRecordPSLFilename) - intLastBackslash)
             End If
             'Display Current File Being Used In Text Properties of Form Window
             Text = "JALROTEC Pressure Sensitive URP Configuration Utility - " & strShortPSLFilename
@@ -409,7 +409,7 @@ Partial Public Class frmMain
         Else
             'Set Initial Path to the directory of the last saved file
             'Initial Path (MRU)
-            objSaveFileDlg.InitialDirectory = Left(strRecordRAWFilename, Len(strRecordRAWFilename) - Len(strShortRAWFilename))
+            objSaveFileDlg.InitialDirectory = Strings.Left(strRecordRAWFilename, Len(strRecordRAWFilename) - Len(strShortRAWFilename))
         End If
         'Set Filename for saving and allowed file extensions
         objSaveFileDlg.Filter = "Raw Serial Data File (*.csv)|*.csv|All files (*.*)|*.*"
@@ -421,7 +421,7 @@ Partial Public Class frmMain
             'Split File Filename From Path
             intLastBackslash = InStrRev(strRecordRAWFilename, "\", , CompareMethod.Binary)
             If intLastBackslash <> 0 Then
-                strShortRAWFilename = Right(strRecordRAWFilename, Len(strRecordRAWFilename) - intLastBackslash)
+                strShortRAWFilename = Strings.Right(strRecordRAWFilename, Len(strRecordRAWFilename) - intLastBackslash)
             End If
             'Display Current File Being Used In Text Properties of Form Window
             Text = "JALROTEC Pressure Sensitive URP Raw Data Dump - " & strShortRAWFilename
@@ -461,7 +461,7 @@ Partial Public Class frmMain
             WriteCOM(vbCrLf)
             Wait(intSerialSendDelay)
             'Flush strings
-            comPort.ReadExisting()
+            ReadWaiting()
             comPort.DiscardInBuffer()
             ' The partial-line buffers are emptied after the port flush, so no half sample is
             ' joined to the next terminal reply.

@@ -16,11 +16,6 @@ Partial Public Class frmMain
 	Inherits System.Windows.Forms.Form
 
 	''' <summary>
-	''' Ctr1 is passed by reference to receive the raw counter value.
-	''' </summary>
-	Public Declare Function QueryPerformanceCounter Lib "Kernel32" (ByRef X As Long) As Short
-
-	''' <summary>
 	''' Resynchronises the device with X and CONN exchanges, then requests its settings with GSET.
 	''' All timing rests on fixed waits, not on replies.
 	''' </summary>
@@ -31,7 +26,7 @@ Partial Public Class frmMain
 			' ReadExisting and DiscardInBuffer empty both the stream and the driver buffer. Both
 			' string buffers are cleared so that stale or partial lines are not joined to the next
 			' reply.
-			comPort.ReadExisting()
+			ReadWaiting()
 			comPort.DiscardInBuffer()
 			strBufferCompleteData = ""
 			strBuffer = ""
@@ -58,7 +53,7 @@ Partial Public Class frmMain
 			WriteCOM(txtSend2.Text + vbCrLf)
 			Wait(intSerialSendDelay)
 
-			comPort.ReadExisting()
+			ReadWaiting()
 			comPort.DiscardInBuffer()
 			strBufferCompleteData = ""
 			strBuffer = ""
@@ -87,7 +82,7 @@ Partial Public Class frmMain
 		' This block repeats the exchange above step for step.
 		If (booCOMPortOrJALROTECConnected = True) Then
 
-			comPort.ReadExisting()
+			ReadWaiting()
 			comPort.DiscardInBuffer()
 			strBufferCompleteData = ""
 			strBuffer = ""
@@ -104,7 +99,7 @@ Partial Public Class frmMain
 			WriteCOM(txtSend2.Text + vbCrLf)
 			Wait(intSerialSendDelay)
 
-			comPort.ReadExisting()
+			ReadWaiting()
 			comPort.DiscardInBuffer()
 			strBufferCompleteData = ""
 			strBuffer = ""
@@ -500,7 +495,7 @@ Partial Public Class frmMain
 
 				Wait(intSerialSendDelay)
 
-				comPort.ReadExisting()
+				ReadWaiting()
 				comPort.DiscardInBuffer()
 				strBufferCompleteData = ""
 				strBuffer = ""
@@ -706,7 +701,7 @@ Partial Public Class frmMain
 
 	End Sub
 
-	Private Sub chkShowWhenStreaming_CheckedChanged(sender As System.Object, e As System.EventArgs)
+	Private Sub chkShowWhenStreaming_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chkShowWhenStreaming.CheckedChanged
 
 		' Thresholds stay zeroed while this is checked. Unchecking reloads them from the current
 		' numDBT fields, which overwrites any value set elsewhere in the meantime.

@@ -443,9 +443,20 @@ Partial Public Class frmMain
     ''' succeeded. The frequency does not change while the system is running, so it only needs to be
     ''' read once. Elapsed seconds are (Ctr2 - Ctr1) / Freq. For example, with Freq = 10,000,000 and
     ''' a difference of 25,000 ticks, the interval is 0.0025 s, or 2.5 ms.
+    ''' Both read System.Diagnostics.Stopwatch, which gives the same counter in .NET and under Mono,
+    ''' where Kernel32 is not there to call.
     ''' </summary>
-    Public Declare Function QueryPerformanceCounter Lib "Kernel32" (ByRef X As Long) As Short
-    Public Declare Function QueryPerformanceFrequency Lib "Kernel32" (ByRef X As Long) As Short
+    Public Function QueryPerformanceCounter(ByRef X As Long) As Short
+        X = Stopwatch.GetTimestamp()
+        Return 1
+    End Function
+    ''' <summary>
+    ''' Writes the counter's ticks per second into X.
+    ''' </summary>
+    Public Function QueryPerformanceFrequency(ByRef X As Long) As Short
+        X = Stopwatch.Frequency
+        Return 1
+    End Function
 
 #End Region
     

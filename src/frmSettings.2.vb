@@ -100,38 +100,6 @@ Partial Public Class frmSettings
 
     End Sub
 
-    Sub WC(ByVal strCommand)
-
-        ' When no port is connected, the command is dropped without any message or error.
-        If booCOMPortOrJALROTECConnected = True Then
-
-            'reset this first so we can be sure to capture new data after command is sent.
-            booSettingsDatareceived = False
-
-            strBufferCompleteData = ""
-
-            frmMain.txtSend2.Text = ""
-
-            booSentFromTerminal = True
-
-            ' strCommand is untyped, so CStr turns whatever the caller passed into the text that
-            ' is sent.
-            strLastCommandSent = CStr(strCommand)
-
-            frmMain.txtSend2.Text = strLastCommandSent
-
-            'CR \r LF \n combinations: \r 0d CR only like PowerSwitch, \n 0a LF only, \r\n 0d0a CR followed by a LF
-            'WRITE PORT
-            frmMain.WriteCOM("" & strLastCommandSent & vbCrLf)
-
-            ' Every command is followed by a Wait of intSerialSendDelay, so commands sent one
-            ' after another are spaced at least that far apart.
-            Wait(intSerialSendDelay)
-
-        End If
-
-    End Sub
-
     Private Sub tmrCheckSettingsReceived_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
     End Sub

@@ -36,7 +36,7 @@ Partial Public Class frmTimeLockMDI
             ' This strips the short name from the end of the full path, so "C:\Data\run.psl" minus
             ' "run.psl" leaves "C:\Data\". It relies on the short name being the tail of the full
             ' path, which is how it is set further down.
-            OpenFileDialog.InitialDirectory = Left(strRecordPSLFilename, Len(strRecordPSLFilename) - Len(strShortPSLFilename))
+            OpenFileDialog.InitialDirectory = Strings.Left(strRecordPSLFilename, Len(strRecordPSLFilename) - Len(strShortPSLFilename))
         End If
         OpenFileDialog.FileName = ""
         OpenFileDialog.Filter = "Pressure Sensitive Logs (*.psl)|*.psl|All files (*.*)|*.*"
@@ -48,7 +48,7 @@ Partial Public Class frmTimeLockMDI
             ' that is 8, so Right keeps the last 15 - 8 = 7 characters, "run.psl".
             i = InStrRev(strRecordPSLFilename, "\")
             If Not (i = 0) Then
-                strShortPSLFilename = Right(strRecordPSLFilename, Len(strRecordPSLFilename) - i)
+                strShortPSLFilename = Strings.Right(strRecordPSLFilename, Len(strRecordPSLFilename) - i)
             Else
                 ' No "\" was found in the name
             End If

@@ -1,0 +1,77 @@
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs the program's windows on one UI thread of their own for the whole test run, as the
+''' program's message loop does, and closes each message box the program shows, keeping its text.
+''' </summary>
+Public Module UiThread
+
+    Private frmHost As Form
+    Public ReadOnly lstMessages As New List(Of String)
+
+    Private Sub Start()
+        If frmHost IsNot Nothing Then Exit Sub
+        Dim evtReady As New ManualResetEvent(False)
+        Dim thrUi As New Thread(
+            Sub()
+                frmHost = New Form()
+                Dim hndHost As IntPtr = frmHost.Handle
+                Dim tmrCloser As New System.Windows.Forms.Timer()
+                tmrCloser.Interval = 100
+                AddHandler tmrCloser.Tick, AddressOf CloseMessageBoxes
+                tmrCloser.Start()
+                evtReady.Set()
+                Application.Run()
+            End Sub)
+        thrUi.SetApartmentState(ApartmentState.STA)
+        thrUi.IsBackground = True
+        thrUi.Start()
+        evtReady.WaitOne()
+    End Sub
+
+    ''' <summary>
+    ''' Runs the action on the UI thread and returns when it has finished.
+    ''' </summary>
+    Public Sub Run(ByVal actAction As Action)
+        Start()
+        frmHost.Invoke(actAction)
+    End Sub
+
+    Public Function Run(Of T)(ByVal fncFunction As Func(Of T)) As T
+        Start()
+        Return CType(frmHost.Invoke(fncFunction), T)
+    End Function
+
+    ''' <summary>
+    ''' Waits, letting the UI thread work, until the condition holds or the seconds pass.
+    ''' </summary>
+    Public Function WaitFor(ByVal fncCondition As Func(Of Boolean), Optional ByVal intSeconds As Integer = 20) As Boolean
+        Dim swWait As Stopwatch = Stopwatch.StartNew()
+        Do While swWait.Elapsed.TotalSeconds < intSeconds
+            If Run(fncCondition) Then Return True
+            Thread.Sleep(100)
+        Loop
+        Return False
+    End Function
+
+    Private Sub CloseMessageBoxes(ByVal sender As Object, ByVal e As EventArgs)
+        For Each frmOpen As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If frmOpen.GetType().Name = "MessageBoxForm" Then
+                Dim fldText = frmOpen.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                SyncLock lstMessages
+                    lstMessages.Add(frmOpen.Text & ": " & If(fldText Is Nothing, "", CStr(fldText.GetValue(frmOpen))))
+                End SyncLock
+                frmOpen.Close()
+            End If
+        Next
+    End Sub
+
+    Public Function MessagesShown() As String
+        SyncLock lstMessages
+            Return String.Join(vbLf, lstMessages)
+        End SyncLock
+    End Function
+
+End Module
