@@ -23,7 +23,7 @@ sed '/<dllmap dll="MonoPosixHelper"/i\
 
 # --test builds everything and runs the tests, which start the pad's stand-in themselves.
 if [ "$1" = "--test" ]; then
-    # The test host may end without stopping the stand-in's socat (/dev/ttyUSB9), so it is
+    # The test host may end without stopping the stand-in's socat (/dev/ttyUSB9 and the test run's id), so it is
     # stopped here.
     trap 'pkill -f "link=/dev/ttyUSB9" 2>/dev/null; rm -f "$MONO_CONFIG_COPY"' EXIT
     dotnet build stubs/Pad/Pad.vbproj || exit 1

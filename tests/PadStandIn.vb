@@ -4,8 +4,9 @@
 ''' </summary>
 Public Module PadStandIn
 
-    Public Const strPort As String = "/dev/ttyUSB9"
-    Public Const strPressFile As String = "/tmp/quarorix-test-pad.in"
+    ' Named after this test run's process, so that test runs side by side don't share a pad.
+    Public ReadOnly strPort As String = "/dev/ttyUSB9" & Process.GetCurrentProcess().Id
+    Public ReadOnly strPressFile As String = "/tmp/quarorix-test-pad" & Process.GetCurrentProcess().Id & ".in"
     Private prcSocat As Process
 
     ''' <summary>
