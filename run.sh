@@ -23,9 +23,9 @@ sed '/<dllmap dll="MonoPosixHelper"/i\
 
 # --test builds everything and runs the tests, which start the pad's stand-in themselves.
 if [ "$1" = "--test" ]; then
-    # The test host may end without stopping the stand-in's socat (/dev/ttyUSB9 and the test run's id), so it is
-    # stopped here.
-    trap 'pkill -f "link=/dev/ttyUSB9" 2>/dev/null; rm -f "$MONO_CONFIG_COPY"' EXIT
+    # The test host may end without stopping the stand-in's socat (/dev/ttyUSB9 and the test run's id), so the
+    # orphaned ones are stopped here.
+    trap 'pkill -P 1 -f "link=/dev/ttyUSB9" 2>/dev/null; rm -f "$MONO_CONFIG_COPY"' EXIT
     dotnet build stubs/Pad/Pad.vbproj || exit 1
     MONO_IOMAP=all MONO_CONFIG="$MONO_CONFIG_COPY" dotnet test tests/QUARORIX.Tests.vbproj
     exit

@@ -98,6 +98,10 @@ Partial Public Class frmMain
                     intStopCharPos2 = InStr(strGetSettings, "STOP")
                     If intStopCharPos2 > 1 Then
                         booGSETSTOPReceived = True
+                        If booCopyGSETtoClipboard = True Then
+                            Clipboard.SetText(strGetSettings)
+                            booCopyGSETtoClipboard = False
+                        End If
                     End If
                 End If
 

@@ -674,6 +674,8 @@ Partial Public Class frmMain
 
 		' Set before GSET is sent, so the flag is already in place when the reply arrives.
 		booCopyGSETtoClipboard = True
+		strGetSettings = ""
+		booGSETSTOPReceived = False
 
 		ShowAllReceivedRXDataToolStripMenuItem.Checked = True
 

@@ -27,4 +27,244 @@ Public Class MainWindowTests
             End Sub)
     End Sub
 
+    ''' <summary>
+    ''' Connects to the pad's stand-in as a user does, unless an earlier test already has.
+    ''' </summary>
+    Friend Shared Sub Connect()
+        PadStandIn.Start()
+        UiThread.Run(Sub() frmMain.Show())
+        If UiThread.Run(Function() Module1.booCOMPortOrJALROTECConnected) Then Exit Sub
+        UiThread.Run(
+            Sub()
+                frmMain.cboCOMPort.Text = PadStandIn.strPort
+                frmMain.cmdCheckSettings.PerformClick()
+            End Sub)
+        Assert.True(UiThread.WaitFor(Function() frmMain.txtMODL.Text <> "" And frmMain.numDBT4.Value > 0, 30), UiThread.MessagesShown())
+    End Sub
+
+    <Fact>
+    Public Sub J2_ConnectFillsTheSettingsFromTheGSETReply()
+        Connect()
+        UiThread.Run(
+            Sub()
+                Assert.True(frmMain.ledConnected.Value)
+                Assert.False(frmMain.ledNotConnected.Value)
+                Assert.Equal("&Disconnect", frmMain.cmdCheckSettings.Text)
+                Assert.Equal("Command mode", frmMain.txtMode.Text)
+                Assert.Equal("QUARORIX-5", frmMain.txtMODL.Text)
+                Assert.Equal("1.00", frmMain.txtFIRM.Text)
+                Assert.Equal("230400", frmMain.txtSerialSpeed.Text)
+                Assert.Equal(20, Module1.intButtonDownThresholds(5))
+                Assert.True(frmMain.chkChannel3Installed.Checked)
+            End Sub)
+        Assert.Contains("Connected over serial: JALROTEC", UiThread.MessagesShown())
+    End Sub
+
+    <Fact>
+    Public Sub J3_ForceModeShowsAPressOnItsButton()
+        Connect()
+        UiThread.Run(
+            Sub()
+                frmMain.IndividualButtonDataToolStripMenuItem.PerformClick()
+                frmMain.PressureToolStripMenuItem.PerformClick()
+                frmMain.IndividualButtonLogsToolStripMenuItem.PerformClick()
+                frmMain.IndividualButtonSampleCountsToolStripMenuItem.PerformClick()
+                frmMain.ToolStripButton1.PerformClick()
+            End Sub)
+        PadStandIn.Send("press 2 850 600")
+        Assert.True(UiThread.WaitFor(Function() Val(frmMain.txtM2.Text) >= 849, 10), UiThread.Run(Function() Module1.strBufferCompleteData & "|" & frmMain.txtM2.Text & "|" & Module1.intBase10B2 & "|" & Module1.strLastCommandSent))
+    End Sub
+
+    <Fact>
+    Public Sub J4_RecordWritesHeaderSamplesAndEnd()
+        Connect()
+        Dim strFile As String = Path.Combine(Path.GetTempPath(), "quarorix-j4.psl")
+        UiThread.lstMessages.Clear()
+        UiThread.Run(
+            Sub()
+                Module1.strRecordPSLFilename = ""
+                frmMain.ToolStripButtonRecordFile.PerformClick()
+                frmMain.ToolStripButton1.PerformClick()
+                Module1.strRecordPSLFilename = strFile
+                frmMain.ToolStripButtonRecordFile.PerformClick()
+            End Sub)
+        Assert.Contains("Please choose Choose Pressure Sensitive Log File before clicking on record.", UiThread.MessagesShown())
+        PadStandIn.Send("press 4 640 300")
+        Threading.Thread.Sleep(1500)
+        UiThread.Run(Sub() frmMain.ToolStripButtonStopFile.PerformClick())
+        Assert.True(UiThread.WaitFor(Function() File.ReadAllText(strFile).Contains("[END]"), 10))
+        Dim strLines() As String = File.ReadAllLines(strFile)
+        Assert.Equal({"[Model]", "QUARORIX-5", "[Buttons Installed]", "True, True, True, True, True"}, strLines.Take(4).ToArray())
+        Dim intStart As Integer = Array.IndexOf(strLines, "[START]")
+        Dim strSamples() As String = strLines.Skip(intStart + 1).Take(strLines.Length - intStart - 2).ToArray()
+        Assert.Equal("[END]", strLines.Last())
+        Assert.True(strSamples.Length > 50)
+        Assert.Matches("^1,\d{4}/\d\d/\d\d \d\d:\d\d:\d\d\.\d{3},[0-9.E-]+,[0-v]{10}[0-3]$", strSamples(0))
+        Assert.InRange(strSamples.Max(Function(l) Module1.ToWeight(l.Split(","c)(3).Substring(6, 2))), 639, 641)
+    End Sub
+
+    <Fact>
+    Public Sub J5_RunnerStartsAndStopsRecordingAsItsFileSays()
+        Connect()
+        Dim strFile As String = Path.Combine(Path.GetTempPath(), "quarorix-j5.psl")
+        Dim strRunner As String = Path.Combine(Application.StartupPath, "QUARORIX_runner.txt")
+        File.Delete(strFile)
+        File.WriteAllText(strRunner, strFile & vbCrLf & "True" & vbCrLf)
+        Try
+            UiThread.Run(Sub() frmMain.ToolStripButtonRunner.PerformClick())
+            Assert.True(UiThread.WaitFor(Function() Module1.booPSLFileRecording, 10))
+            Assert.Equal("Runner mode", UiThread.Run(Function() frmMain.txtMode.Text))
+            PadStandIn.Send("press 5 300 200")
+            Threading.Thread.Sleep(1000)
+            File.WriteAllText(strRunner, strFile & vbCrLf & "False" & vbCrLf)
+            Assert.True(UiThread.WaitFor(Function() Not Module1.booPSLFileRecording, 10))
+            UiThread.Run(Sub() frmMain.ToolStripButtonRunner.PerformClick())
+        Finally
+            File.Delete(strRunner)
+        End Try
+        Dim strLines() As String = File.ReadAllLines(strFile)
+        Assert.Equal("[Model]", strLines(0))
+        Assert.Contains("[START]", strLines)
+        Assert.Equal("[END]", strLines.Last())
+    End Sub
+
+    <Fact>
+    Public Sub J6_TerminalSendsTypedCommandsAndShowsTheReplies()
+        Connect()
+        UiThread.lstMessages.Clear()
+        UiThread.Run(
+            Sub()
+                frmMain.ToolStripButtonStop.PerformClick()
+                frmMain.cmdClearReceive.PerformClick()
+                frmMain.ShowAllReceivedRXDataToolStripMenuItem.Checked = True
+                frmMain.txtSend2.Text = "CONN"
+                frmMain.Button1.PerformClick()
+                frmMain.txtSend2.Text = "FIRM"
+                Dim mtdKeyDown = GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                mtdKeyDown.Invoke(frmMain.txtSend2, {New KeyEventArgs(Keys.Enter)})
+            End Sub)
+        Assert.True(UiThread.WaitFor(Function() frmMain.rtbSerialReceived.Text.Contains("1.00") And frmMain.rtbSerialReceived.Text.Contains("JALROTEC"), 10))
+        UiThread.Run(
+            Sub()
+                Assert.Equal("", frmMain.txtSend2.Text)
+                frmMain.cmdClearReceive.PerformClick()
+                Assert.Equal("", frmMain.rtbSerialReceived.Text)
+                frmMain.ShowAllReceivedRXDataToolStripMenuItem.Checked = False
+            End Sub)
+        Assert.Contains("QUARORIX Firmware Ver: 1.00", UiThread.MessagesShown())
+    End Sub
+
+    <Fact>
+    Public Sub J7_PadQueriesShowModelFirmwareAndCopyTheSettings()
+        Connect()
+        UiThread.lstMessages.Clear()
+        UiThread.Run(
+            Sub()
+                frmMain.ModelToolStripMenuItem.PerformClick()
+            End Sub)
+        Assert.True(UiThread.WaitFor(Function() UiThread.MessagesShown().Contains("QUARORIX Model: QUARORIX-5"), 10))
+        UiThread.Run(Sub() frmMain.FirmwareToolStripMenuItem.PerformClick())
+        Assert.True(UiThread.WaitFor(Function() UiThread.MessagesShown().Contains("QUARORIX Firmware Ver: 1.00"), 10))
+        UiThread.Run(Sub() frmMain.CopyAllSettingsToClipboardToolStripMenuItem.PerformClick())
+        Assert.True(UiThread.WaitFor(Function() Not Module1.booCopyGSETtoClipboard, 10))
+        Dim strCopied As String = UiThread.Run(Function() Clipboard.GetText())
+        Assert.Contains("MODL=QUARORIX-5", strCopied)
+        Assert.Contains("DBT4=20", strCopied)
+        Assert.Contains("STOP", strCopied)
+        UiThread.Run(
+            Sub()
+                frmMain.ShowAllReceivedRXDataToolStripMenuItem.PerformClick()
+                frmMain.txtTAR0.Text = ""
+                frmMain.cmdGetSettingsFromQUARORIX.PerformClick()
+            End Sub)
+        Assert.True(UiThread.WaitFor(Function() frmMain.txtTAR0.Text <> "", 10))
+    End Sub
+
+    <Fact>
+    Public Sub J8_KeyboardPreviewLightsThePressedKey()
+        Dim mtdKey = GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Dim mtdKeyUp = GetType(Control).GetMethod("OnKeyUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        UiThread.Run(
+            Sub()
+                frmMain.Show()
+                mtdKey.Invoke(frmMain, {New KeyEventArgs(Keys.Q)})
+                Assert.Equal(Control.DefaultBackColor, frmMain.Button1.BackColor)
+                frmMain.KeyboardHIDPreviewToolStripMenuItem.PerformClick()
+                mtdKey.Invoke(frmMain, {New KeyEventArgs(Keys.Q)})
+                mtdKey.Invoke(frmMain, {New KeyEventArgs(Keys.F5)})
+                Assert.Equal(Color.Yellow, frmMain.Button1.BackColor)
+                Assert.Equal(CStr(CInt(Keys.F5)), frmMain.lblKey.Text)
+                mtdKeyUp.Invoke(frmMain, {New KeyEventArgs(Keys.Q)})
+                Assert.Equal(Control.DefaultBackColor, frmMain.Button1.BackColor)
+                frmMain.txtKeyBoardHID.Text = "q5"
+                frmMain.cmdCopyHIDPreview.PerformClick()
+                Assert.Equal("q5", Clipboard.GetText())
+                frmMain.cmdClearHIDPreview.PerformClick()
+                Assert.Equal("", frmMain.txtKeyBoardHID.Text)
+                frmMain.KeyboardHIDPreviewToolStripMenuItem.PerformClick()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub J9_DebugWindowShowsTheDebugLines()
+        UiThread.Run(
+            Sub()
+                frmMain.Show()
+                frmMain.GlobalDebugWindowlToolStripMenuItem.PerformClick()
+                Assert.True(QUARORIX.My.MyProject.Forms.frmDebugWindow.Visible)
+                Assert.Contains("Running", QUARORIX.My.MyProject.Forms.frmDebugWindow.txtDebug.Text)
+                frmMain.ToolStripButtonDebug.PerformClick()
+                Assert.False(Module1.booGlobalDebug)
+                Assert.False(Application.OpenForms.OfType(Of frmDebugWindow)().Any())
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub J10_ProcessPriorityFollowsTheMenu()
+        UiThread.Run(
+            Sub()
+                frmMain.HighToolStripMenuItem.PerformClick()
+                Assert.Equal(ProcessPriorityClass.High, Process.GetCurrentProcess().PriorityClass)
+                Assert.False(frmMain.NormalToolStripMenuItem.Checked)
+                frmMain.NormalToolStripMenuItem.PerformClick()
+                Assert.Equal(ProcessPriorityClass.Normal, Process.GetCurrentProcess().PriorityClass)
+                Assert.False(frmMain.HighToolStripMenuItem.Checked)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub J11_AboutAndHelpOpen()
+        Dim strAbout As String = ""
+        UiThread.Run(
+            Sub()
+                Dim tmrClose As New System.Windows.Forms.Timer()
+                tmrClose.Interval = 300
+                AddHandler tmrClose.Tick,
+                    Sub()
+                        tmrClose.Stop()
+                        strAbout = QUARORIX.My.MyProject.Forms.frmAbout.lblProductName.Text & " " & QUARORIX.My.MyProject.Forms.frmAbout.lblVersion.Text
+                        QUARORIX.My.MyProject.Forms.frmAbout.Close()
+                    End Sub
+                tmrClose.Start()
+                frmMain.AboutToolStripMenuItem.PerformClick()
+                frmMain.HowDoIUseTheBBTKUSBTTLModuleToolStripMenuItem.PerformClick()
+                Assert.Contains("QUARORIX Manual.pdf", QUARORIX.My.MyProject.Forms.frmHelp.rtbHelp.Text)
+                QUARORIX.My.MyProject.Forms.frmHelp.Close()
+            End Sub)
+        Assert.Equal("QUARORIX Version 1.0.0.0", strAbout)
+    End Sub
+
+    <Fact>
+    Public Sub J12_ToolbarOpensTheOtherWindows()
+        UiThread.Run(
+            Sub()
+                frmMain.ToolStripButtonLoadFileAndDisplay.PerformClick()
+                Assert.True(QUARORIX.My.MyProject.Forms.frmPSLAnalysisMDI.Visible)
+                QUARORIX.My.MyProject.Forms.frmPSLAnalysisMDI.Close()
+                frmMain.ToolStripButtonTimeLock.PerformClick()
+                Assert.True(QUARORIX.My.MyProject.Forms.frmTimeLockMDI.Visible)
+                QUARORIX.My.MyProject.Forms.frmTimeLockMDI.Close()
+            End Sub)
+    End Sub
+
 End Class

@@ -30,8 +30,8 @@
 '   press B PEAK MS   button B (1 to 5) rises to PEAK grams and falls back within MS ms
 '   ttl I on|off      TTL input I (1 or 2) goes high or low
 ' Arguments: the press file (/tmp/quarorix-pad.in when none) and the sample period in
-' milliseconds (10 when none). The file is read from its start, so whoever starts the pad
-' empties it first.
+' milliseconds (25 when none, a pace the program keeps up with under Mono). The file is read
+' from its start, so whoever starts the pad empties it first.
 
 Module modPad
 
@@ -89,7 +89,7 @@ Module modPad
     Private stmOut As Stream
 
     Private strPressPath As String = strDefaultPressPath
-    Private intSamplePeriod As Integer = 10
+    Private intSamplePeriod As Integer = 25
 
     ''' <summary>
     ''' One press of one button, timed on swClock.
