@@ -233,7 +233,7 @@ Public Class frmButton1MDI
 
         frmPSLAnalysisMDI.ShowWaitCursor()
         frmPSLAnalysisMDI.lblStatusUpdate.Text = "Clearing highlights..."
-        frmTimeLockMDI.lblStatusUpdate.Invalidate()
+        frmPSLAnalysisMDI.lblStatusUpdate.Invalidate()
         ' DoEvents lets the status text paint before the loop below holds the UI thread.
         Application.DoEvents()
 
@@ -334,7 +334,7 @@ Public Class frmButton1MDI
                 ' The save is skipped if the dialog returned an empty name.
                 If Len(strFileName) > 0 Then
 
-                    frmTimeLockMDI.ShowWaitCursor()
+                    frmPSLAnalysisMDI.ShowWaitCursor()
                     frmPSLAnalysisMDI.lblStatusUpdate.Text = "Exporting..."
                     frmPSLAnalysisMDI.lblStatusUpdate.Invalidate()
                     Application.DoEvents()

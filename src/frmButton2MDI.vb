@@ -166,6 +166,10 @@ Public Class frmButton2MDI
         End If
     End Sub
 
+    Private Sub ShowButtonPlotToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowButtonPlotToolStripMenuItem.Click
+        ScatterPlot2.Visible = ShowButtonPlotToolStripMenuItem.Checked
+    End Sub
+
     Private Sub HighlightDataToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HighlightDataToolStripMenuItem.Click
         lngHighlightDataSample = curButton2.XPosition
         colHighlightedLineColor = ScatterPlot2.LineColor
@@ -230,7 +234,7 @@ Public Class frmButton2MDI
 
         frmPSLAnalysisMDI.ShowWaitCursor()
         frmPSLAnalysisMDI.lblStatusUpdate.Text = "Clearing highlights..."
-        frmTimeLockMDI.lblStatusUpdate.Invalidate()
+        frmPSLAnalysisMDI.lblStatusUpdate.Invalidate()
         ' Lets the status text paint before the loop starts.
         Application.DoEvents()
 
@@ -293,7 +297,7 @@ Public Class frmButton2MDI
                 strFolderName = fdgSaveFileDialog.FileName
                 ' Skips the export when no file name was given.
                 If Len(strFolderName) > 0 Then
-                    frmTimeLockMDI.ShowWaitCursor()
+                    frmPSLAnalysisMDI.ShowWaitCursor()
                     frmPSLAnalysisMDI.lblStatusUpdate.Text = "Exporting..."
                     frmPSLAnalysisMDI.lblStatusUpdate.Invalidate()
                     Application.DoEvents()

@@ -211,7 +211,7 @@ Partial Class frmButton3MDI
         Me.XAxis3.Caption = "QUARORIX Log Sample Number"
         Me.XAxis3.InteractionMode = NationalInstruments.UI.ScaleInteractionMode.None
         Me.XAxis3.MajorDivisions.LabelFormat = New NationalInstruments.UI.FormatString(NationalInstruments.UI.FormatStringMode.Numeric, "########")
-        Me.XAxis3.Mode = NationalInstruments.UI.AxisMode.Fixed
+        Me.XAxis3.Mode = NationalInstruments.UI.AxisMode.AutoScaleVisibleExact
         '
         'YAxis3
         '

@@ -86,6 +86,14 @@ Public Class frmButton3MDI
         Me.nicButton3.UndoZoomPan()
     End Sub
 
+    Private Sub ToolStripMenuItem15_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripMenuItem15.Click
+        Me.nicButton3.ResetZoomPan()
+    End Sub
+
+    Private Sub ShowButtonPlotToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ShowButtonPlotToolStripMenuItem.Click
+        Me.ScatterPlot3.Visible = Me.ShowButtonPlotToolStripMenuItem.Checked
+    End Sub
+
     Private Sub nicButton3_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles nicButton3.KeyPress
         ' Matches are case-sensitive, so upper-case letters do nothing. Keys only arrive here
         ' while the graph has focus.
@@ -218,7 +226,7 @@ Public Class frmButton3MDI
         Dim lngCurrentDataRow As Long
         frmPSLAnalysisMDI.ShowWaitCursor()
         frmPSLAnalysisMDI.lblStatusUpdate.Text = "Clearing highlights..."
-        frmTimeLockMDI.lblStatusUpdate.Invalidate()
+        frmPSLAnalysisMDI.lblStatusUpdate.Invalidate()
         ' Letting pending messages run makes the status text repaint before the loop holds the UI
         ' thread.
         System.Windows.Forms.Application.DoEvents()
@@ -271,7 +279,7 @@ Public Class frmButton3MDI
             If (objSaveFileDialog.ShowDialog(Me) = System.Windows.Forms.DialogResult.OK) Then
                 strFilename = objSaveFileDialog.FileName
                 If Len(strFilename) > 0 Then
-                    frmTimeLockMDI.ShowWaitCursor()
+                    frmPSLAnalysisMDI.ShowWaitCursor()
 
                     frmPSLAnalysisMDI.lblStatusUpdate.Text = "Exporting..."
                     frmPSLAnalysisMDI.lblStatusUpdate.Invalidate()

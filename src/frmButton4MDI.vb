@@ -207,6 +207,10 @@ Public Class frmButton4MDI
         End If
     End Sub
 
+    Private Sub ShowButtonPlotToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ShowButtonPlotToolStripMenuItem.Click
+        Me.ScatterPlot4.Visible = Me.ShowButtonPlotToolStripMenuItem.Checked
+    End Sub
+
     Private Sub HighlightDataToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles HighlightDataToolStripMenuItem.Click
         ' Highlight data sample on spreadsheet
         lngHighlightDataSample = Me.curButton4.XPosition
@@ -241,7 +245,7 @@ Public Class frmButton4MDI
 
         frmPSLAnalysisMDI.ShowWaitCursor()
         frmPSLAnalysisMDI.lblStatusUpdate.Text = "Clearing highlights..."
-        frmTimeLockMDI.lblStatusUpdate.Invalidate()
+        frmPSLAnalysisMDI.lblStatusUpdate.Invalidate()
 
         ' Do events to update screen
         Application.DoEvents()
@@ -301,7 +305,7 @@ Public Class frmButton4MDI
                 ' An empty name skips the export without any message.
                 If Len(strExportFile) > 0 Then
                     ' A file name was selected. begin export
-                    frmTimeLockMDI.ShowWaitCursor()
+                    frmPSLAnalysisMDI.ShowWaitCursor()
                     frmPSLAnalysisMDI.lblStatusUpdate.Text = "Exporting..."
                     frmPSLAnalysisMDI.lblStatusUpdate.Invalidate()
 

@@ -167,6 +167,12 @@ Public Class frmButton5MDI
 
     End Sub
 
+    Private Sub ShowButtonPlotToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowButtonPlotToolStripMenuItem.Click
+
+        ScatterPlot5.Visible = ShowButtonPlotToolStripMenuItem.Checked
+
+    End Sub
+
     Private Sub HighlightDataToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HighlightDataToolStripMenuItem.Click
 
 
@@ -243,7 +249,7 @@ Public Class frmButton5MDI
 
         frmPSLAnalysisMDI.ShowWaitCursor()
         frmPSLAnalysisMDI.lblStatusUpdate.Text = "Clearing highlights..."
-        frmTimeLockMDI.lblStatusUpdate.Invalidate()
+        frmPSLAnalysisMDI.lblStatusUpdate.Invalidate()
         ' Lets the status text repaint before the loop blocks the UI.
         Application.DoEvents()
 
@@ -310,7 +316,7 @@ Public Class frmButton5MDI
                 Dim strFileName As String = saveFileDialog1.FileName
                 If Len(strFileName) > 0 Then
 
-                    frmTimeLockMDI.ShowWaitCursor()
+                    frmPSLAnalysisMDI.ShowWaitCursor()
                     frmPSLAnalysisMDI.lblStatusUpdate.Text = "Exporting..."
                     frmPSLAnalysisMDI.lblStatusUpdate.Invalidate()
                     Application.DoEvents()

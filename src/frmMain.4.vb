@@ -769,15 +769,17 @@ Partial Public Class frmMain
             'get the unit settings
             Call GetRunningSettings()
 
-            'setup the playback format
-            If ToolStripComboRaw.Text = "Standard" Then
-                Call ProcessSerial_Std()
-            End If
-
-
-
             'ended the watch cursor
             Enable_Main()
+
+            'setup the playback format
+            If ToolStripComboRaw.Text = "Standard" Then
+                ' ProcessSerial_Std runs until the program ends. It starts once this tick has
+                ' returned (nothing after this line lets queued calls run), because under Mono a
+                ' Timer does not tick again while its Tick handler runs, and the next connect
+                ' needs this timer.
+                BeginInvoke(New MethodInvoker(AddressOf ProcessSerial_Std))
+            End If
         Else
             strMessageText = "Cannot open COM port: " & strCOMPort & vbCrLf & vbCrLf
             strMessageText = strMessageText & "Confirm that the JALROTEC Pressure Sensitive URP is connected or choose another COM port."

@@ -32,6 +32,7 @@ Partial Public Class frmMain
             Me.ledMode.OnColor = Color.White
             Me.ledMode.Value = True
             Me.txtMode.Text = "Unknown"
+            cmdCheckSettings.Text = "&Connect"
             Enable_Main()
         Else
             strMessageText = "Cannot open COM port: " & strCOMPort & vbCrLf & vbCrLf & _

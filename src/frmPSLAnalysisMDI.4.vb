@@ -499,22 +499,22 @@ SkipLoadRawDataFromFile2:
             If Button4GraphDataToolStripMenuItem.Checked = True Then frmButton4MDI.fpTimingDataB4.Sheets(0).RemoveRows(lngLineCounter - 2, (intDataLines + 1000) - (lngLineCounter - 2))
             If Button5GraphDataToolStripMenuItem.Checked = True Then frmButton5MDI.fpTimingDataB5.Sheets(0).RemoveRows(lngLineCounter - 2, (intDataLines + 1000) - (lngLineCounter - 2))
 
-            ' Grids of unchecked buttons are not resized or cleared in this method, so rows left
-            ' from an earlier load still count here. lngDataRows ends as the row count of the
-            ' highest-numbered grid that has any rows.
-            If frmButton1MDI.fpTimingDataB1.Sheets(0).RowCount > 0 Then
+            ' Grids of unchecked buttons are not resized or filled in this method, so only checked
+            ' grids count here. lngDataRows ends as the row count of the highest-numbered checked
+            ' grid, the number of samples loaded.
+            If Button1GraphDataToolStripMenuItem.Checked = True Then
                 lngDataRows = frmButton1MDI.fpTimingDataB1.Sheets(0).RowCount
             End If
-            If frmButton2MDI.fpTimingDataB2.Sheets(0).RowCount > 0 Then
+            If Button2GraphDataToolStripMenuItem.Checked = True Then
                 lngDataRows = frmButton2MDI.fpTimingDataB2.Sheets(0).RowCount
             End If
-            If frmButton3MDI.fpTimingDataB3.Sheets(0).RowCount > 0 Then
+            If Button3GraphDataToolStripMenuItem.Checked = True Then
                 lngDataRows = frmButton3MDI.fpTimingDataB3.Sheets(0).RowCount
             End If
-            If frmButton4MDI.fpTimingDataB4.Sheets(0).RowCount > 0 Then
+            If Button4GraphDataToolStripMenuItem.Checked = True Then
                 lngDataRows = frmButton4MDI.fpTimingDataB4.Sheets(0).RowCount
             End If
-            If frmButton5MDI.fpTimingDataB5.Sheets(0).RowCount > 0 Then
+            If Button5GraphDataToolStripMenuItem.Checked = True Then
                 lngDataRows = frmButton5MDI.fpTimingDataB5.Sheets(0).RowCount
             End If
 

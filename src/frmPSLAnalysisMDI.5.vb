@@ -328,7 +328,7 @@ Partial Public Class frmPSLAnalysisMDI
                     Dim k As Long
                     Dim l As Integer
 
-                    frmTimeLockMDI.ShowWaitCursor()
+                    ShowWaitCursor()
 
                     lblStatusUpdate.Text = "Exporting..."
                     lblStatusUpdate.Invalidate()

@@ -361,7 +361,7 @@ Partial Public Class frmPSLAnalysisMDI
                         ' after it.
                         d.Close()
                         fs.Close()
-                        lblStatusUpdate.Text = "Converted " & lngLineCounter - 2 & " samples"
+                        lblStatusUpdate.Text = "Converted " & lngLineCounter - 1 & " samples"
                         prgProgressBar.Value = 100
                         prgProgressBar.Invalidate()
                         Application.DoEvents()

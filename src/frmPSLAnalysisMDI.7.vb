@@ -337,7 +337,7 @@ Partial Public Class frmPSLAnalysisMDI
                 objReader.Dispose()
                 file.Close()
 
-                lblStatusUpdate.Text = "Split " & lngFileLine - 2 & " samples"
+                lblStatusUpdate.Text = "Split " & lngFileLine - 1 & " samples"
                 prgProgressBar.Value = 100
                 prgProgressBar.Invalidate()
                 System.Windows.Forms.Application.DoEvents()

@@ -773,7 +773,8 @@ Partial Public Class frmSettings
         Dim strSendAllSettingsValues() As String
 
 
-        strSendAllSettingsValues = Split(txtSendAllSettings.Text, vbNewLine)
+        ' Lines typed into the box end in LF alone under Mono, and in CR LF under Windows.
+        strSendAllSettingsValues = Split(Replace(txtSendAllSettings.Text, vbCr, ""), vbLf)
         intCount2 = -1
 
         ShowWaitCursor()
@@ -810,8 +811,10 @@ Partial Public Class frmSettings
         ShowCursor()
 
         MsgBox("Done", MsgBoxStyle.Information)
-        ' The bar returns to 0 only after the Done box is closed.
+        ' The bar returns to 0 only after the Done box is closed, and to the percentage scale that
+        ' MainProgressBar sets values on.
         prgProgressBar.Value = 0
+        prgProgressBar.Maximum = 100
 
     End Sub
 End Class

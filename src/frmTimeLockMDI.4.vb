@@ -112,10 +112,10 @@ Partial Public Class frmTimeLockMDI
         Dim strRawData As String
         strRawData = frmTimeLockExpGenMDI.fpExpGen.Sheets(0).Cells(intExpGenRowCounter - 1, intFirstKeyDownExpGenCol).Value
         ' Each time field is read from fixed character positions and scaled. For example, fields
-        ' "01", "02", "03", "456" at characters 12, 15, 18 and 21 give 360000 + 120000 + 3000 +
-        ' 456 = 483456. A text too short makes Mid$ return an empty string, CDbl then throws, and
+        ' "01", "02", "03", "456" at characters 12, 15, 18 and 21 give 3600000 + 120000 + 3000 +
+        ' 456 = 3723456. A text too short makes Mid$ return an empty string, CDbl then throws, and
         ' TimelockData reports the error.
-        intKeyDownHS = CDbl(Mid$(strRawData, 12, 2)) * 360000
+        intKeyDownHS = CDbl(Mid$(strRawData, 12, 2)) * 3600000
         intKeyDownMS = CDbl(Mid$(strRawData, 15, 2)) * 60000
         intKeyDownSEC = CDbl(Mid$(strRawData, 18, 2)) * 1000
         intKeyDownMIN = CInt(Mid$(strRawData, 21, 3))
@@ -139,7 +139,7 @@ Partial Public Class frmTimeLockMDI
                 ' The log cell must contain a comma, and the time is the second field. Otherwise
                 ' the index throws.
                 strTempraw = Trim(vntArray(1))
-                intKeyDownHS = CDbl(Mid$(strTempraw, 12, 2)) * 360000
+                intKeyDownHS = CDbl(Mid$(strTempraw, 12, 2)) * 3600000
                 intKeyDownMS = CDbl(Mid$(strTempraw, 15, 2)) * 60000
                 intKeyDownSEC = CDbl(Mid$(strTempraw, 18, 2)) * 1000
                 intKeyDownMIN = CInt(Mid$(strTempraw, 21, 3))
@@ -147,7 +147,7 @@ Partial Public Class frmTimeLockMDI
 
                 vntArray = Split(strPSLData(1), ",")
                 strTempraw = Trim(vntArray(1))
-                intKeyDownHS = CDbl(Mid$(strTempraw, 12, 2)) * 360000
+                intKeyDownHS = CDbl(Mid$(strTempraw, 12, 2)) * 3600000
                 intKeyDownMS = CDbl(Mid$(strTempraw, 15, 2)) * 60000
                 intKeyDownSEC = CDbl(Mid$(strTempraw, 18, 2)) * 1000
                 intKeyDownMIN = CInt(Mid$(strTempraw, 21, 3))
@@ -192,7 +192,7 @@ Partial Public Class frmTimeLockMDI
                     If intExpGenRowCounter < intCSVFileLineCounter Then
                         intExpGenRowCounter = intExpGenRowCounter + 1
                         strRawData = frmTimeLockExpGenMDI.fpExpGen.Sheets(0).Cells(intExpGenRowCounter - 1, intFirstKeyDownExpGenCol).Value
-                        intKeyDownHS = CDbl(Mid$(strRawData, 12, 2)) * 360000
+                        intKeyDownHS = CDbl(Mid$(strRawData, 12, 2)) * 3600000
                         intKeyDownMS = CDbl(Mid$(strRawData, 15, 2)) * 60000
                         intKeyDownSEC = CDbl(Mid$(strRawData, 18, 2)) * 1000
                         intKeyDownMIN = CInt(Mid$(strRawData, 21, 3))
@@ -207,7 +207,7 @@ Partial Public Class frmTimeLockMDI
                     If intExpGenRowCounter < intCSVFileLineCounter Then
                         intExpGenRowCounter = intExpGenRowCounter + 1
                         strRawData = frmTimeLockExpGenMDI.fpExpGen.Sheets(0).Cells(intExpGenRowCounter - 1, intFirstKeyDownExpGenCol).Value
-                        intKeyDownHS = CDbl(Mid$(strRawData, 12, 2)) * 360000
+                        intKeyDownHS = CDbl(Mid$(strRawData, 12, 2)) * 3600000
                         intKeyDownMS = CDbl(Mid$(strRawData, 15, 2)) * 60000
                         intKeyDownSEC = CDbl(Mid$(strRawData, 18, 2)) * 1000
                         intKeyDownMIN = CInt(Mid$(strRawData, 21, 3))
@@ -224,7 +224,7 @@ Partial Public Class frmTimeLockMDI
                     If intExpGenRowCounter < intCSVFileLineCounter Then
                         intExpGenRowCounter = intExpGenRowCounter + 1
                         strRawData = frmTimeLockExpGenMDI.fpExpGen.Sheets(0).Cells(intExpGenRowCounter - 1, intFirstKeyDownExpGenCol).Value
-                        intKeyDownHS = CDbl(Mid$(strRawData, 12, 2)) * 360000
+                        intKeyDownHS = CDbl(Mid$(strRawData, 12, 2)) * 3600000
                         intKeyDownMS = CDbl(Mid$(strRawData, 15, 2)) * 60000
                         intKeyDownSEC = CDbl(Mid$(strRawData, 18, 2)) * 1000
                         intKeyDownMIN = CInt(Mid$(strRawData, 21, 3))
@@ -288,7 +288,7 @@ Partial Public Class frmTimeLockMDI
         ' The event row is read from the same starting index as pass 1, so both passes pair log
         ' rows with the same event rows.
         strRawData = frmTimeLockExpGenMDI.fpExpGen.Sheets(0).Cells(intExpGenRowCounter - 1, intAllKeysUpExpGenCol).Value
-        intKeyDownHS = CDbl(Mid$(strRawData, 12, 2)) * 360000
+        intKeyDownHS = CDbl(Mid$(strRawData, 12, 2)) * 3600000
         intKeyDownMS = CDbl(Mid$(strRawData, 15, 2)) * 60000
         intKeyDownSEC = CDbl(Mid$(strRawData, 18, 2)) * 1000
         intKeyDownMIN = CInt(Mid$(strRawData, 21, 3))
@@ -308,7 +308,7 @@ Partial Public Class frmTimeLockMDI
                 Dim strTempraw As String
                 vntArray = Split(strPSLData(2), ",")
                 strTempraw = Trim(vntArray(1))
-                intKeyDownHS = CDbl(Mid$(strTempraw, 12, 2)) * 360000
+                intKeyDownHS = CDbl(Mid$(strTempraw, 12, 2)) * 3600000
                 intKeyDownMS = CDbl(Mid$(strTempraw, 15, 2)) * 60000
                 intKeyDownSEC = CDbl(Mid$(strTempraw, 18, 2)) * 1000
                 intKeyDownMIN = CInt(Mid$(strTempraw, 21, 3))
@@ -316,7 +316,7 @@ Partial Public Class frmTimeLockMDI
 
                 vntArray = Split(strPSLData(1), ",")
                 strTempraw = Trim(vntArray(1))
-                intKeyDownHS = CDbl(Mid$(strTempraw, 12, 2)) * 360000
+                intKeyDownHS = CDbl(Mid$(strTempraw, 12, 2)) * 3600000
                 intKeyDownMS = CDbl(Mid$(strTempraw, 15, 2)) * 60000
                 intKeyDownSEC = CDbl(Mid$(strTempraw, 18, 2)) * 1000
                 intKeyDownMIN = CInt(Mid$(strTempraw, 21, 3))
@@ -352,7 +352,7 @@ Partial Public Class frmTimeLockMDI
                     If intExpGenRowCounter < intCSVFileLineCounter Then
                         intExpGenRowCounter = intExpGenRowCounter + 1
                         strRawData = frmTimeLockExpGenMDI.fpExpGen.Sheets(0).Cells(intExpGenRowCounter - 1, intAllKeysUpExpGenCol).Value
-                        intKeyDownHS = CDbl(Mid$(strRawData, 12, 2)) * 360000
+                        intKeyDownHS = CDbl(Mid$(strRawData, 12, 2)) * 3600000
                         intKeyDownMS = CDbl(Mid$(strRawData, 15, 2)) * 60000
                         intKeyDownSEC = CDbl(Mid$(strRawData, 18, 2)) * 1000
                         intKeyDownMIN = CInt(Mid$(strRawData, 21, 3))
@@ -367,7 +367,7 @@ Partial Public Class frmTimeLockMDI
                     If intExpGenRowCounter < intCSVFileLineCounter Then
                         intExpGenRowCounter = intExpGenRowCounter + 1
                         strRawData = frmTimeLockExpGenMDI.fpExpGen.Sheets(0).Cells(intExpGenRowCounter - 1, intAllKeysUpExpGenCol).Value
-                        intKeyDownHS = CDbl(Mid$(strRawData, 12, 2)) * 360000
+                        intKeyDownHS = CDbl(Mid$(strRawData, 12, 2)) * 3600000
                         intKeyDownMS = CDbl(Mid$(strRawData, 15, 2)) * 60000
                         intKeyDownSEC = CDbl(Mid$(strRawData, 18, 2)) * 1000
                         intKeyDownMIN = CInt(Mid$(strRawData, 21, 3))
@@ -384,7 +384,7 @@ Partial Public Class frmTimeLockMDI
                     If intExpGenRowCounter < intCSVFileLineCounter Then
                         intExpGenRowCounter = intExpGenRowCounter + 1
                         strRawData = frmTimeLockExpGenMDI.fpExpGen.Sheets(0).Cells(intExpGenRowCounter - 1, intAllKeysUpExpGenCol).Value
-                        intKeyDownHS = CDbl(Mid$(strRawData, 12, 2)) * 360000
+                        intKeyDownHS = CDbl(Mid$(strRawData, 12, 2)) * 3600000
                         intKeyDownMS = CDbl(Mid$(strRawData, 15, 2)) * 60000
                         intKeyDownSEC = CDbl(Mid$(strRawData, 18, 2)) * 1000
                         intKeyDownMIN = CInt(Mid$(strRawData, 21, 3))

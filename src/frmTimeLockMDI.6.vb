@@ -235,7 +235,7 @@ Partial Public Class frmTimeLockMDI
                 strPSLLine = "[Individual LEDS On When Threshold Reached]" & vbCrLf & booPSLLEDOuputsEnabled
                 fileOutput.WriteLine(strPSLLine)
 
-                strPSLLine = "[Type Keystroke When Button Threshold Reached]" & vbCrLf & "NOT SURE WHAT VATIABLE?"
+                strPSLLine = "[Type Keystroke When Button Threshold Reached]" & vbCrLf & boostream
                 fileOutput.WriteLine(strPSLLine)
 
                 strPSLLine = "[Keyboard Characters Debouncing Window]" & vbCrLf & intHIDDebounceWindow

@@ -167,8 +167,8 @@ Partial Public Class frmTimeLockMDI
             intLocalCounter4 = 2
 
             ' Sheet rows are zero-based, so tag number intLocalCounter4 reads sheet row
-            ' intLocalCounter4 - 1 in column 26. The first event is tag 2, sheet row 1.
-            strLogLine = frmTimeLockExpGenMDI.fpExpGen.Sheets(0).Cells(intLocalCounter4 - 1, 26).Value
+            ' intLocalCounter4 - 1 in the key-down column. The first event is tag 2, sheet row 1.
+            strLogLine = frmTimeLockExpGenMDI.fpExpGen.Sheets(0).Cells(intLocalCounter4 - 1, intFirstKeyDownExpGenCol).Value
 
             ' Only fixed character positions are read: hours at 12-13, minutes at 15-16, seconds
             ' at 18-19 and milliseconds at 21-23. The result is milliseconds of the day, and the
@@ -269,7 +269,7 @@ Partial Public Class frmTimeLockMDI
                             If intLocalCounter4 < intCSVFileLineCounter Then
                                 intLocalCounter4 = intLocalCounter4 + 1
 
-                                strLogLine = frmTimeLockExpGenMDI.fpExpGen.Sheets(0).Cells(intLocalCounter4 - 1, 26).Value
+                                strLogLine = frmTimeLockExpGenMDI.fpExpGen.Sheets(0).Cells(intLocalCounter4 - 1, intFirstKeyDownExpGenCol).Value
 
                                 lngHour = Mid$(strLogLine, 12, 2) * 60 * 60 * 1000
                                 lngMinute = Mid$(strLogLine, 15, 2) * 60 * 1000
@@ -288,7 +288,7 @@ Partial Public Class frmTimeLockMDI
                             If intLocalCounter4 < intCSVFileLineCounter Then
                                 intLocalCounter4 = intLocalCounter4 + 1
 
-                                strLogLine = frmTimeLockExpGenMDI.fpExpGen.Sheets(0).Cells(intLocalCounter4 - 1, 26).Value
+                                strLogLine = frmTimeLockExpGenMDI.fpExpGen.Sheets(0).Cells(intLocalCounter4 - 1, intFirstKeyDownExpGenCol).Value
 
                                 lngHour = Mid$(strLogLine, 12, 2) * 60 * 60 * 1000
                                 lngMinute = Mid$(strLogLine, 15, 2) * 60 * 1000
@@ -312,7 +312,7 @@ Partial Public Class frmTimeLockMDI
                             If intLocalCounter4 < intCSVFileLineCounter Then
                                 intLocalCounter4 = intLocalCounter4 + 1
 
-                                strLogLine = frmTimeLockExpGenMDI.fpExpGen.Sheets(0).Cells(intLocalCounter4 - 1, 26).Value
+                                strLogLine = frmTimeLockExpGenMDI.fpExpGen.Sheets(0).Cells(intLocalCounter4 - 1, intFirstKeyDownExpGenCol).Value
 
                                 lngHour = Mid$(strLogLine, 12, 2) * 60 * 60 * 1000
                                 lngMinute = Mid$(strLogLine, 15, 2) * 60 * 1000

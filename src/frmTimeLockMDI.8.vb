@@ -165,7 +165,7 @@ Partial Public Class frmTimeLockMDI
             'GET FROM THE NEW SPREADSHEET FILE THE STARTING TIME 
 
             'Extract the experiment generated data start date and time stamp
-            strExpGenDateTimeStamp = frmTimeLockExpGenMDI.fpExpGen.Sheets(0).Cells(intExpGenRowCount - 1, 27).Value
+            strExpGenDateTimeStamp = frmTimeLockExpGenMDI.fpExpGen.Sheets(0).Cells(intExpGenRowCount - 1, intAllKeysUpExpGenCol).Value
 
             ' Only the time of day is used, as milliseconds since midnight, and the date part is
             ' ignored. Hour is at characters 12-13, minute at 15-16, second at 18-19 and
@@ -282,7 +282,7 @@ Partial Public Class frmTimeLockMDI
                             If intExpGenRowCount < intCSVFileLineCounter Then
                                 intExpGenRowCount = intExpGenRowCount + 1
 
-                                strExpGenDateTimeStamp = frmTimeLockExpGenMDI.fpExpGen.Sheets(0).Cells(intExpGenRowCount - 1, 27).Value
+                                strExpGenDateTimeStamp = frmTimeLockExpGenMDI.fpExpGen.Sheets(0).Cells(intExpGenRowCount - 1, intAllKeysUpExpGenCol).Value
 
                                 lngHours1 = Mid(strExpGenDateTimeStamp, 12, 2) * 3600000
                                 lngMinutes1 = Mid(strExpGenDateTimeStamp, 15, 2) * 60000
@@ -305,7 +305,7 @@ Partial Public Class frmTimeLockMDI
                             If intExpGenRowCount < intCSVFileLineCounter Then
                                 intExpGenRowCount = intExpGenRowCount + 1
 
-                                strExpGenDateTimeStamp = frmTimeLockExpGenMDI.fpExpGen.Sheets(0).Cells(intExpGenRowCount - 1, 27).Value
+                                strExpGenDateTimeStamp = frmTimeLockExpGenMDI.fpExpGen.Sheets(0).Cells(intExpGenRowCount - 1, intAllKeysUpExpGenCol).Value
 
                                 lngHours1 = Mid(strExpGenDateTimeStamp, 12, 2) * 3600000
                                 lngMinutes1 = Mid(strExpGenDateTimeStamp, 15, 2) * 60000
@@ -330,7 +330,7 @@ Partial Public Class frmTimeLockMDI
                             If intExpGenRowCount < intCSVFileLineCounter Then
                                 intExpGenRowCount = intExpGenRowCount + 1
 
-                                strExpGenDateTimeStamp = frmTimeLockExpGenMDI.fpExpGen.Sheets(0).Cells(intExpGenRowCount - 1, 27).Value
+                                strExpGenDateTimeStamp = frmTimeLockExpGenMDI.fpExpGen.Sheets(0).Cells(intExpGenRowCount - 1, intAllKeysUpExpGenCol).Value
 
                                 lngHours1 = Mid(strExpGenDateTimeStamp, 12, 2) * 3600000
                                 lngMinutes1 = Mid(strExpGenDateTimeStamp, 15, 2) * 60000

@@ -23,7 +23,6 @@ Public Class MainWindowTests
                 Assert.Equal("230400", frmMain.cboCOMSpeed.Text)
                 Assert.Equal(255, frmMain.cboPollingRate.Items.Count)
                 Assert.Equal({"Standard", "Raw Serial to CSV"}, frmMain.ToolStripComboRaw.Items.Cast(Of Object).Select(Function(o) CStr(o)).ToArray())
-                Assert.True(frmMain.ledNotConnected.Value)
             End Sub)
     End Sub
 
@@ -34,16 +33,24 @@ Public Class MainWindowTests
         PadStandIn.Start()
         UiThread.Run(Sub() frmMain.Show())
         If UiThread.Run(Function() Module1.booCOMPortOrJALROTECConnected) Then Exit Sub
+        Dim intShown As Integer = UiThread.lstMessages.Count
+        ' A handler that shows a message box enables the button again only once the box has closed.
+        Assert.True(UiThread.WaitFor(Function() frmMain.cmdCheckSettings.CanSelect, 10))
         UiThread.Run(
             Sub()
                 frmMain.cboCOMPort.Text = PadStandIn.strPort
                 frmMain.cmdCheckSettings.PerformClick()
             End Sub)
-        Assert.True(UiThread.WaitFor(Function() frmMain.txtMODL.Text <> "" And frmMain.numDBT4.Value > 0, 30), UiThread.MessagesShown())
+        ' ProcessSerial_Std shows this message, so the loop that keeps the UI thread from then on
+        ' has started, and it cannot start inside the next call that the test makes.
+        Assert.True(UiThread.WaitFor(Function() UiThread.MessagesShown().Split(vbLf(0)).Skip(intShown).Any(Function(s) s.Contains("Connected over serial: JALROTEC")), 60), UiThread.MessagesShown())
+        Assert.True(UiThread.WaitFor(Function() frmMain.txtMODL.Text <> "" And frmMain.numDBT4.Value > 0, 60), UiThread.MessagesShown())
     End Sub
 
     <Fact>
     Public Sub J2_ConnectFillsTheSettingsFromTheGSETReply()
+        UiThread.lstMessages.Clear()
+        UiThread.Run(Sub() If Module1.booCOMPortOrJALROTECConnected Then frmMain.cmdDisconnect.PerformClick())
         Connect()
         UiThread.Run(
             Sub()
@@ -57,7 +64,20 @@ Public Class MainWindowTests
                 Assert.Equal(20, Module1.intButtonDownThresholds(5))
                 Assert.True(frmMain.chkChannel3Installed.Checked)
             End Sub)
-        Assert.Contains("Connected over serial: JALROTEC", UiThread.MessagesShown())
+        UiThread.Run(Sub() frmMain.cmdDisconnect.PerformClick())
+        UiThread.Run(
+            Sub()
+                Assert.True(frmMain.ledNotConnected.Value)
+                Assert.False(Module1.booCOMPortOrJALROTECConnected)
+                Assert.Equal("&Connect", frmMain.cmdCheckSettings.Text)
+                frmMain.cboCOMPort.Text = "/dev/ttyUSB_none"
+                frmMain.cmdCheckSettings.PerformClick()
+            End Sub)
+        Assert.True(UiThread.WaitFor(Function() UiThread.MessagesShown().Contains("Cannot open COM port: /dev/ttyUSB_none"), 10), UiThread.MessagesShown())
+        Connect()
+        UiThread.Run(Sub() frmMain.ResetCOMPortToolStripMenuItem.PerformClick())
+        UiThread.Run(Sub() Assert.False(frmMain.comPort.IsOpen Or frmMain.ledConnected.Value))
+        Connect()
     End Sub
 
     <Fact>
@@ -65,14 +85,28 @@ Public Class MainWindowTests
         Connect()
         UiThread.Run(
             Sub()
-                frmMain.IndividualButtonDataToolStripMenuItem.PerformClick()
-                frmMain.PressureToolStripMenuItem.PerformClick()
-                frmMain.IndividualButtonLogsToolStripMenuItem.PerformClick()
-                frmMain.IndividualButtonSampleCountsToolStripMenuItem.PerformClick()
+                If Not frmMain.PressureToolStripMenuItem.Checked Then frmMain.PressureToolStripMenuItem.PerformClick()
+                If Not frmMain.IndividualButtonLogsToolStripMenuItem.Checked Then frmMain.IndividualButtonLogsToolStripMenuItem.PerformClick()
                 frmMain.ToolStripButton1.PerformClick()
             End Sub)
         PadStandIn.Send("press 2 850 600")
         Assert.True(UiThread.WaitFor(Function() Val(frmMain.txtM2.Text) >= 849, 10), UiThread.Run(Function() Module1.strBufferCompleteData & "|" & frmMain.txtM2.Text & "|" & Module1.intBase10B2 & "|" & Module1.strLastCommandSent))
+        UiThread.Run(
+            Sub()
+                Assert.True(frmMain.swiButton2.Value Or frmMain.txtU2.Text <> "")
+                Assert.Contains("849", frmMain.txtButton2Data.Text.Replace("850", "849").Replace("851", "849"))
+                frmMain.cmdButton2Copy.PerformClick()
+                frmMain.txtStreamCutoff.Text = "150"
+                frmMain.cmdStreamCutoff.PerformClick()
+                Assert.Equal(150, frmMain.tmrButtonStreaming.Interval)
+            End Sub)
+        Assert.True(UiThread.WaitFor(Function() frmMain.txtU2.Text <> "", 10))
+        Assert.True(UiThread.WaitFor(Function() Clipboard.GetText().Contains("849") Or Clipboard.GetText().Contains("850"), 5))
+        UiThread.Run(
+            Sub()
+                frmMain.cmdClear.PerformClick()
+                Assert.Equal("", frmMain.txtM2.Text & frmMain.txtButton2Data.Text)
+            End Sub)
     End Sub
 
     <Fact>
@@ -162,9 +196,9 @@ Public Class MainWindowTests
             Sub()
                 frmMain.ModelToolStripMenuItem.PerformClick()
             End Sub)
-        Assert.True(UiThread.WaitFor(Function() UiThread.MessagesShown().Contains("QUARORIX Model: QUARORIX-5"), 10))
+        Assert.True(UiThread.WaitFor(Function() UiThread.MessagesShown().Contains("QUARORIX Model: QUARORIX-5"), 10), UiThread.MessagesShown())
         UiThread.Run(Sub() frmMain.FirmwareToolStripMenuItem.PerformClick())
-        Assert.True(UiThread.WaitFor(Function() UiThread.MessagesShown().Contains("QUARORIX Firmware Ver: 1.00"), 10))
+        Assert.True(UiThread.WaitFor(Function() UiThread.MessagesShown().Contains("QUARORIX Firmware Ver: 1.00"), 10), UiThread.MessagesShown())
         UiThread.Run(Sub() frmMain.CopyAllSettingsToClipboardToolStripMenuItem.PerformClick())
         Assert.True(UiThread.WaitFor(Function() Not Module1.booCopyGSETtoClipboard, 10))
         Dim strCopied As String = UiThread.Run(Function() Clipboard.GetText())

@@ -35,14 +35,23 @@ Public Module UiThread
     ''' Runs the action on the UI thread and returns when it has finished.
     ''' </summary>
     Public Sub Run(ByVal actAction As Action)
-        Start()
+        WaitForMessageBoxesToClose()
         frmHost.Invoke(actAction)
     End Sub
 
     Public Function Run(Of T)(ByVal fncFunction As Func(Of T)) As T
-        Start()
+        WaitForMessageBoxesToClose()
         Return CType(frmHost.Invoke(fncFunction), T)
     End Function
+
+    ' A message box that is open makes the program's other windows refuse clicks until it closes.
+    Private Sub WaitForMessageBoxesToClose()
+        Start()
+        Dim fncOpen As Func(Of Boolean) = Function() Application.OpenForms.Cast(Of Form)().Any(Function(f) f.GetType().Name = "MessageBoxForm")
+        Do While CBool(frmHost.Invoke(fncOpen))
+            Thread.Sleep(50)
+        Loop
+    End Sub
 
     ''' <summary>
     ''' Waits, letting the UI thread work, until the condition holds or the seconds pass.
