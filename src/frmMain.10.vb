@@ -3,6 +3,9 @@ Imports System.IO.Ports
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
+    ' Set when tmrOpenCOMPort_Tick first starts ProcessSerial_Std.
+    Dim booProcessSerialStarted As Boolean = False
+
     ''' <summary>
     ''' Writes text to the unit when the port is open. Nothing is sent, and nothing is said, when it
     ''' is closed.

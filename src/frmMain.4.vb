@@ -777,8 +777,12 @@ Partial Public Class frmMain
                 ' ProcessSerial_Std runs until the program ends. It starts once this tick has
                 ' returned (nothing after this line lets queued calls run), because under Mono a
                 ' Timer does not tick again while its Tick handler runs, and the next connect
-                ' needs this timer.
-                BeginInvoke(New MethodInvoker(AddressOf ProcessSerial_Std))
+                ' needs this timer. It starts once: a later connect's replies go to the loop
+                ' already running.
+                If booProcessSerialStarted = False Then
+                    booProcessSerialStarted = True
+                    BeginInvoke(New MethodInvoker(AddressOf ProcessSerial_Std))
+                End If
             End If
         Else
             strMessageText = "Cannot open COM port: " & strCOMPort & vbCrLf & vbCrLf

@@ -44,7 +44,7 @@ Public Class MainWindowTests
         ' ProcessSerial_Std shows this message, so the loop that keeps the UI thread from then on
         ' has started, and it cannot start inside the next call that the test makes.
         Assert.True(UiThread.WaitFor(Function() UiThread.MessagesShown().Split(vbLf(0)).Skip(intShown).Any(Function(s) s.Contains("Connected over serial: JALROTEC")), 60), UiThread.MessagesShown())
-        Assert.True(UiThread.WaitFor(Function() frmMain.txtMODL.Text <> "" And frmMain.numDBT4.Value > 0, 60), UiThread.MessagesShown())
+        Assert.True(UiThread.WaitFor(Function() frmMain.txtMODL.Text <> "" And frmMain.numDBT4.Value > 0 And frmMain.cmdCheckSettings.CanSelect And frmMain.cmdCheckSettings.Text = "&Disconnect", 60), UiThread.MessagesShown())
     End Sub
 
     <Fact>
@@ -91,17 +91,17 @@ Public Class MainWindowTests
             End Sub)
         PadStandIn.Send("press 2 850 600")
         Assert.True(UiThread.WaitFor(Function() Val(frmMain.txtM2.Text) >= 849, 10), UiThread.Run(Function() Module1.strBufferCompleteData & "|" & frmMain.txtM2.Text & "|" & Module1.intBase10B2 & "|" & Module1.strLastCommandSent))
+        Assert.True(UiThread.WaitFor(Function() frmMain.swiButton2.Value Or frmMain.txtU2.Text <> "", 5))
         UiThread.Run(
             Sub()
-                Assert.True(frmMain.swiButton2.Value Or frmMain.txtU2.Text <> "")
                 Assert.Contains("849", frmMain.txtButton2Data.Text.Replace("850", "849").Replace("851", "849"))
                 frmMain.cmdButton2Copy.PerformClick()
+                Assert.Contains("849", Clipboard.GetText().Replace("850", "849").Replace("851", "849"))
                 frmMain.txtStreamCutoff.Text = "150"
                 frmMain.cmdStreamCutoff.PerformClick()
                 Assert.Equal(150, frmMain.tmrButtonStreaming.Interval)
             End Sub)
-        Assert.True(UiThread.WaitFor(Function() frmMain.txtU2.Text <> "", 10))
-        Assert.True(UiThread.WaitFor(Function() Clipboard.GetText().Contains("849") Or Clipboard.GetText().Contains("850"), 5))
+        Assert.True(UiThread.WaitFor(Function() frmMain.txtU2.Text <> "", 10), UiThread.Run(Function() frmMain.txtD2.Text & "|" & frmMain.txtM2.Text & "|" & frmMain.swiButton2.Value))
         UiThread.Run(
             Sub()
                 frmMain.cmdClear.PerformClick()

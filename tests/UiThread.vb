@@ -13,22 +13,32 @@ Public Module UiThread
 
     Private Sub Start()
         If frmHost IsNot Nothing Then Exit Sub
+        ' The main window lists the ports as it loads, so the pad's port exists before any window.
+        PadStandIn.Start()
         Dim evtReady As New ManualResetEvent(False)
+        Dim exFailed As Exception = Nothing
         Dim thrUi As New Thread(
             Sub()
-                frmHost = New Form()
-                Dim hndHost As IntPtr = frmHost.Handle
-                Dim tmrCloser As New System.Windows.Forms.Timer()
-                tmrCloser.Interval = 100
-                AddHandler tmrCloser.Tick, AddressOf CloseMessageBoxes
-                tmrCloser.Start()
+                Try
+                    frmHost = New Form()
+                    Dim hndHost As IntPtr = frmHost.Handle
+                    Dim tmrCloser As New System.Windows.Forms.Timer()
+                    tmrCloser.Interval = 100
+                    AddHandler tmrCloser.Tick, AddressOf CloseMessageBoxes
+                    tmrCloser.Start()
+                Catch ex As Exception
+                    ' No display, for one: every test then says so rather than waiting for ever.
+                    exFailed = ex
+                    frmHost = Nothing
+                End Try
                 evtReady.Set()
-                Application.Run()
+                If exFailed Is Nothing Then Application.Run()
             End Sub)
         thrUi.SetApartmentState(ApartmentState.STA)
         thrUi.IsBackground = True
         thrUi.Start()
         evtReady.WaitOne()
+        If exFailed IsNot Nothing Then Throw New InvalidOperationException("The UI thread did not start", exFailed)
     End Sub
 
     ''' <summary>
