@@ -16,7 +16,7 @@ Public Class MainWindowRuleTests
     ''' <summary>
     ''' Writes a force in the pad's two base-71 digits.
     ''' </summary>
-    Private Shared Function Base71(ByVal intGrams As Integer) As String
+    Friend Shared Function Base71(ByVal intGrams As Integer) As String
         Return Chr(48 + intGrams \ 71) & Chr(48 + intGrams Mod 71)
     End Function
 

@@ -84,7 +84,7 @@ Public Class TimeLockWindowTests
     Private Shared Function SampleLine(ByVal intRow As Integer, ByVal dteStart As DateTime) As String
         Dim strForces As String = ""
         For intButton As Integer = 1 To 5
-            strForces = strForces & Chr(48 + Grams(intButton, intRow) \ 71) & Chr(48 + Grams(intButton, intRow) Mod 71)
+            strForces = strForces & MainWindowRuleTests.Base71(Grams(intButton, intRow))
         Next
         Return (intRow + 1) & "," & dteStart.AddMilliseconds(10 * intRow).ToString("yyyy/MM/dd HH:mm:ss.fff", CultureInfo.InvariantCulture) _
             & "," & (intRow * 10 + 3.25).ToString(CultureInfo.InvariantCulture) & "," & strForces & "0001320000".Chars(Math.Max(0, intRow - 30))
