@@ -7,6 +7,24 @@ Partial Public Class frmMain
     Dim booProcessSerialStarted As Boolean = False
 
     ''' <summary>
+    ''' Closing the main window, by File > Exit or by its close box, ends the stream loop as
+    ''' cmdDone_Click does.
+    ''' </summary>
+    Private Sub frmMain_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        booProcessBuffer = False
+    End Sub
+
+    ''' <summary>
+    ''' Runs the stream loop, and ends the program once the loop returns, which it does only when
+    ''' the main window is gone: the loop runs inside a queued call of the message loop, and Mono's
+    ''' message loop then loses the quit that closing the window posts.
+    ''' </summary>
+    Private Sub ProcessSerialUntilClosed()
+        ProcessSerial_Std()
+        End
+    End Sub
+
+    ''' <summary>
     ''' Writes text to the unit when the port is open. Nothing is sent, and nothing is said, when it
     ''' is closed.
     ''' </summary>

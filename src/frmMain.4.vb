@@ -774,14 +774,14 @@ Partial Public Class frmMain
 
             'setup the playback format
             If ToolStripComboRaw.Text = "Standard" Then
-                ' ProcessSerial_Std runs until the program ends. It starts once this tick has
+                ' ProcessSerial_Std runs until the main window is gone. It starts once this tick has
                 ' returned (nothing after this line lets queued calls run), because under Mono a
                 ' Timer does not tick again while its Tick handler runs, and the next connect
                 ' needs this timer. It starts once: a later connect's replies go to the loop
                 ' already running.
                 If booProcessSerialStarted = False Then
                     booProcessSerialStarted = True
-                    BeginInvoke(New MethodInvoker(AddressOf ProcessSerial_Std))
+                    BeginInvoke(New MethodInvoker(AddressOf ProcessSerialUntilClosed))
                 End If
             End If
         Else

@@ -463,7 +463,7 @@ Partial Public Class frmMain
 
     Private Sub cmdCopySerialReceived_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCopySerialReceived.Click
         Dim strReceiveData1 As String
-        rtbSerialReceived.SelectAll()
+        rtbSerialReceived.Select(0, rtbSerialReceived.TextLength)
         strReceiveData1 = rtbSerialReceived.SelectedText
         ' Clipboard.SetText throws on an empty string, so an empty view copies nothing.
         If strReceiveData1 = "" Then

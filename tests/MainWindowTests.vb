@@ -181,6 +181,10 @@ Public Class MainWindowTests
         UiThread.Run(
             Sub()
                 Assert.Equal("", frmMain.txtSend2.Text)
+                ' The loop has put the caret after the last line break, where Mono's SelectAll selects nothing.
+                Clipboard.SetText("-")
+                frmMain.cmdCopySerialReceived.PerformClick()
+                Assert.Equal(frmMain.rtbSerialReceived.Text, Clipboard.GetText())
                 frmMain.cmdClearReceive.PerformClick()
                 Assert.Equal("", frmMain.rtbSerialReceived.Text)
                 frmMain.ShowAllReceivedRXDataToolStripMenuItem.Checked = False
