@@ -20,6 +20,11 @@ Public Module UiThread
         Dim thrUi As New Thread(
             Sub()
                 Try
+                    ' Mono answers an exception that no handler takes with Application.Exit, which
+                    ' closes the program's windows. The end of the test run aborts this thread, and
+                    ' the main window closing then would end the program (End) while the run is
+                    ' ending, which waits for this thread for ever. The exception is kept instead.
+                    AddHandler Application.ThreadException, AddressOf KeepException
                     frmHost = New Form()
                     Dim hndHost As IntPtr = frmHost.Handle
                     Dim tmrCloser As New System.Windows.Forms.Timer()
@@ -85,6 +90,12 @@ Public Module UiThread
                 frmOpen.Close()
             End If
         Next
+    End Sub
+
+    Private Sub KeepException(ByVal sender As Object, ByVal e As ThreadExceptionEventArgs)
+        SyncLock lstMessages
+            lstMessages.Add("Exception: " & e.Exception.Message)
+        End SyncLock
     End Sub
 
     Public Function MessagesShown() As String
