@@ -321,6 +321,7 @@ Public Class frmButton1MDI
         Dim strFileName As String
         Dim dlgTabDelimitedFileSave As SaveFileDialog
         Dim strCellContent As String
+        Dim streamwriterTabFile As System.IO.StreamWriter = Nothing
 
         ' Export screen to tab delimited format.
         Try
@@ -341,7 +342,7 @@ Public Class frmButton1MDI
 
                     ' FileMode.Create overwrites an existing file of the same name.
                     Dim streamPSLFile As New System.IO.FileStream(strFileName, IO.FileMode.Create, IO.FileAccess.Write)
-                    Dim streamwriterTabFile As New System.IO.StreamWriter(streamPSLFile)
+                    streamwriterTabFile = New System.IO.StreamWriter(streamPSLFile)
 
                     ' These are last indices, used with inclusive loops. An empty sheet writes
                     ' only the header line.
@@ -398,6 +399,8 @@ Public Class frmButton1MDI
                 End If
             End If
         Catch ErrorMessage As Exception
+            ' Closing the writer closes the file stream too.
+            If streamwriterTabFile IsNot Nothing Then streamwriterTabFile.Close()
             MessageBox.Show _
                 ("Cannot export. File may be be locked, corrupt or not the correct version for this software. Please try another file." & vbCrLf & vbCrLf & "Error message:" & vbCrLf & vbCrLf & ErrorMessage.Message & vbCrLf & vbCrLf & ErrorMessage.StackTrace & "", _
                 "Pressure Sensitive Log Analysis", _

@@ -345,6 +345,8 @@ Public Class frmButton2MDI
                 End If
             End If
         Catch ex As Exception
+            ' Closing the writer closes the file stream too.
+            If txtTextFileStream IsNot Nothing Then txtTextFileStream.Close()
             MessageBox.Show("Cannot export. File may be be locked, corrupt or not the correct version for this software. Please try another file." & vbCrLf & vbCrLf & _
                             "Error message:" & vbCrLf & vbCrLf & ex.Message & vbCrLf & vbCrLf & _
                             ex.StackTrace & _

@@ -333,6 +333,8 @@ Public Class frmButton3MDI
                 End If
             End If
         Catch ex As Exception
+            ' Closing the writer closes the file stream too.
+            If Transcript IsNot Nothing Then Transcript.Close()
             MessageBox.Show("Cannot export. File may be be locked, corrupt or not the correct version for this software. Please try another file." & vbNewLine & vbNewLine & "Error message:" & vbNewLine & vbNewLine & ex.Message & vbNewLine & vbNewLine & ex.StackTrace & "", "Pressure Sensitive Log Analysis", MessageBoxButtons.OKCancel, MessageBoxIcon.Error)
             frmPSLAnalysisMDI.ShowCursor()
             frmPSLAnalysisMDI.lblStatusUpdate.Text = "Ready"

@@ -373,6 +373,8 @@ Public Class frmButton4MDI
                 End If
             End If
         Catch ex As Exception
+            ' Closing the writer closes the file stream too.
+            If srtFile IsNot Nothing Then srtFile.Close()
             ' Tell the user.
             MessageBox.Show("Cannot export. File may be be locked, corrupt or not the correct version for this software. Please try another file." & vbCrLf & vbCrLf & "Error message:" & vbCrLf & vbCrLf & ex.Message & vbCrLf & vbCrLf & ex.StackTrace & "", "Pressure Sensitive Log Analysis", MessageBoxButtons.OKCancel, MessageBoxIcon.Error)
             ' Journals or waveform file may not be available

@@ -306,6 +306,7 @@ Public Class frmButton5MDI
 
         Dim intColumnCount As Integer
         Dim lngRowCount As Long
+        Dim file As System.IO.StreamWriter = Nothing
 
         Try
 
@@ -325,7 +326,7 @@ Public Class frmButton5MDI
 
                     ' FileMode.Create replaces an existing file of the same name.
                     fs1 = New System.IO.FileStream(strFileName, System.IO.FileMode.Create, System.IO.FileAccess.Write)
-                    Dim file As New System.IO.StreamWriter(fs1)
+                    file = New System.IO.StreamWriter(fs1)
                     lngRowCount = fpTimingDataB5.Sheets(0).RowCount - 1
                     intColumnCount = fpTimingDataB5.Sheets(0).ColumnCount - 1
 
@@ -384,6 +385,8 @@ Public Class frmButton5MDI
                 End If
             End If
         Catch ex As Exception
+            ' Closing the writer closes the file stream too.
+            If file IsNot Nothing Then file.Close()
 
             MessageBox.Show("Cannot export. File may be be locked, corrupt or not " & _
             "the correct version for " & _

@@ -330,6 +330,13 @@ Partial Public Class frmPSLAnalysisMDI
             file.WriteLine("" & intPSLCalibrationWeight)
             file.WriteLine("Sample No, B1 Elasped, B1 Force, B2 Elapsed, B2 Force, B3 Elapsed, B3 Force, B4 Elapsed, B4 Force, B5 Elapsed, B5 Force")
             file.Flush()
+            ' Each loaded button exports its sheet's rows. A button whose data was not loaded keeps
+            ' a count of 0, so its fields stay empty.
+            If Button1GraphDataToolStripMenuItem.Checked Then intB1ExportRowStatusValue = frmButton1MDI.fpTimingDataB1.Sheets(0).RowCount
+            If Button2GraphDataToolStripMenuItem.Checked Then intB2ExportRowStatusValue = frmButton2MDI.fpTimingDataB2.Sheets(0).RowCount
+            If Button3GraphDataToolStripMenuItem.Checked Then intB3ExportRowStatusValue = frmButton3MDI.fpTimingDataB3.Sheets(0).RowCount
+            If Button4GraphDataToolStripMenuItem.Checked Then intB4ExportRowStatusValue = frmButton4MDI.fpTimingDataB4.Sheets(0).RowCount
+            If Button5GraphDataToolStripMenuItem.Checked Then intB5ExportRowStatusValue = frmButton5MDI.fpTimingDataB5.Sheets(0).RowCount
             intNumberOfRowsToExport = intB1ExportRowStatusValue
             If intB2ExportRowStatusValue > intNumberOfRowsToExport Then intNumberOfRowsToExport = intB2ExportRowStatusValue
             If intB3ExportRowStatusValue > intNumberOfRowsToExport Then intNumberOfRowsToExport = intB3ExportRowStatusValue
@@ -340,6 +347,8 @@ Partial Public Class frmPSLAnalysisMDI
             For i = 0 To intNumberOfRowsToExport - 1
                 ' Check if RowCount goes out of range of data on the 4 other buttons, a write empty element...
                 If i < intB1ExportRowStatusValue Then
+                    dblB1ElapsedExportTime = frmButton1MDI.fpTimingDataB1.Sheets(0).Cells(i, 2).Value
+                    intRowB1ExportForceValue = frmButton1MDI.fpTimingDataB1.Sheets(0).Cells(i, 0).Value
                     strB1ExportDataToFile = dblB1ElapsedExportTime
                     strRowB1ElapsedValuePointer = intRowB1ExportForceValue
                 Else
@@ -347,6 +356,8 @@ Partial Public Class frmPSLAnalysisMDI
                     strRowB1ElapsedValuePointer = ""
                 End If
                 If i < intB2ExportRowStatusValue Then
+                    dblB2ElapsedExportTime = frmButton2MDI.fpTimingDataB2.Sheets(0).Cells(i, 2).Value
+                    intRowB2ExportForceValue = frmButton2MDI.fpTimingDataB2.Sheets(0).Cells(i, 0).Value
                     strB2ExportDataToFile = dblB2ElapsedExportTime
                     strRowB2ElapsedValuePointer = intRowB2ExportForceValue
                 Else
@@ -354,6 +365,8 @@ Partial Public Class frmPSLAnalysisMDI
                     strRowB2ElapsedValuePointer = ""
                 End If
                 If i < intB3ExportRowStatusValue Then
+                    dblB3ElapsedExportTime = frmButton3MDI.fpTimingDataB3.Sheets(0).Cells(i, 2).Value
+                    intRowB3ExportForceValue = frmButton3MDI.fpTimingDataB3.Sheets(0).Cells(i, 0).Value
                     strB3ExportDataToFile = dblB3ElapsedExportTime
                     strRowB3ElapsedValuePointer = intRowB3ExportForceValue
                 Else
@@ -361,6 +374,8 @@ Partial Public Class frmPSLAnalysisMDI
                     strRowB3ElapsedValuePointer = ""
                 End If
                 If i < intB4ExportRowStatusValue Then
+                    dblB4ElapsedExportTime = frmButton4MDI.fpTimingDataB4.Sheets(0).Cells(i, 2).Value
+                    intRowB4ExportForceValue = frmButton4MDI.fpTimingDataB4.Sheets(0).Cells(i, 0).Value
                     strB4ExportDataToFile = dblB4ElapsedExportTime
                     strRowB4ElapsedValuePointer = intRowB4ExportForceValue
                 Else
@@ -368,6 +383,8 @@ Partial Public Class frmPSLAnalysisMDI
                     strRowB4ElapsedValuePointer = ""
                 End If
                 If i < intB5ExportRowStatusValue Then
+                    dblB5ElapsedExportTime = frmButton5MDI.fpTimingDataB5.Sheets(0).Cells(i, 2).Value
+                    intRowB5ExportForceValue = frmButton5MDI.fpTimingDataB5.Sheets(0).Cells(i, 0).Value
                     strB5ExportDataToFile = dblB5ElapsedExportTime
                     strRowB5ElapsedValuePointer = intRowB5ExportForceValue
                 Else

@@ -11,6 +11,7 @@ Partial Public Class frmPSLAnalysisMDI
 
         Dim intLEDButton1Power As Integer
         Dim intLEDButton2Power As Integer
+        Dim srRecordPSLFile As System.IO.StreamReader = Nothing
 
         Try
             Dim booHIDOutputsEnabled As Boolean
@@ -32,7 +33,7 @@ Partial Public Class frmPSLAnalysisMDI
             'open RECORD file
             ShowWaitCursor()
 
-            Dim srRecordPSLFile As New System.IO.StreamReader(strRecordPSLFilename)
+            srRecordPSLFile = New System.IO.StreamReader(strRecordPSLFilename)
 
             Dim arrButton() As String
             Dim lineInput As String
@@ -530,7 +531,8 @@ SkipLoadRawDataFromFile2:
             Wait(2000)
         Catch ex As Exception
             ' Any failure above ends here, from a missing file to a short or non-numeric field. OK
-            ' and Cancel are handled alike, since the result is not checked.
+            ' and Cancel are handled alike, since the result is not checked. The log is closed.
+            If srRecordPSLFile IsNot Nothing Then srRecordPSLFile.Close()
             MessageBox.Show("Cannot load PSL file." & vbNewLine & vbNewLine & "File may be be corrupt, not the current version or locked." & _
                             vbNewLine & vbNewLine & "Please try another file.", "Pressure Sensitive Log Analysis", _
                             MessageBoxButtons.OKCancel, MessageBoxIcon.Error)

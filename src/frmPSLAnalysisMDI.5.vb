@@ -214,6 +214,7 @@ Partial Public Class frmPSLAnalysisMDI
             If r <> False Then
                 Dim stream1 As IO.Stream = saveFile.OpenFile()
                 frmButton1MDI.fpTimingDataB1.SaveExcel(stream1, FarPoint.Excel.ExcelSaveFlags.UseOOXMLFormat)
+                stream1.Close()
             End If
             saveFile.Dispose()
         Catch ex As Exception
@@ -237,6 +238,7 @@ Partial Public Class frmPSLAnalysisMDI
             If r <> False Then
                 Dim stream1 As IO.Stream = saveFile.OpenFile()
                 frmButton2MDI.fpTimingDataB2.SaveExcel(stream1, FarPoint.Excel.ExcelSaveFlags.UseOOXMLFormat)
+                stream1.Close()
             End If
             saveFile.Dispose()
         Catch ex As Exception
@@ -258,6 +260,7 @@ Partial Public Class frmPSLAnalysisMDI
             If r <> False Then
                 Dim stream1 As IO.Stream = saveFile.OpenFile()
                 frmButton3MDI.fpTimingDataB3.SaveExcel(stream1, FarPoint.Excel.ExcelSaveFlags.UseOOXMLFormat)
+                stream1.Close()
             End If
             saveFile.Dispose()
         Catch ex As Exception
@@ -279,6 +282,7 @@ Partial Public Class frmPSLAnalysisMDI
             If r <> False Then
                 Dim stream1 As IO.Stream = saveFile.OpenFile()
                 frmButton4MDI.fpTimingDataB4.SaveExcel(stream1, FarPoint.Excel.ExcelSaveFlags.UseOOXMLFormat)
+                stream1.Close()
             End If
             saveFile.Dispose()
         Catch ex As Exception
@@ -300,6 +304,7 @@ Partial Public Class frmPSLAnalysisMDI
             If r <> False Then
                 Dim stream1 As IO.Stream = saveFile.OpenFile()
                 frmButton5MDI.fpTimingDataB5.SaveExcel(stream1, FarPoint.Excel.ExcelSaveFlags.UseOOXMLFormat)
+                stream1.Close()
             End If
             saveFile.Dispose()
         Catch ex As Exception
@@ -314,6 +319,7 @@ Partial Public Class frmPSLAnalysisMDI
     End Sub
 
     Private Sub ExportPSLFileMetaDataSettingsToTABFiletxtToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportPSLFileMetaDataSettingsToTABFiletxtToolStripMenuItem.Click
+        Dim file As System.IO.StreamWriter = Nothing
         Try
             Dim SFD As New SaveFileDialog
             SFD.InitialDirectory = My.Computer.FileSystem.SpecialDirectories.MyDocuments
@@ -339,7 +345,7 @@ Partial Public Class frmPSLAnalysisMDI
                     ' Closing the writer before the FileStream flushes its buffered text into the
                     ' stream; reversing the two Close calls would drop whatever is still buffered.
                     ' FileMode.Create above overwrites an existing file of the same name.
-                    Dim file As New System.IO.StreamWriter(fs)
+                    file = New System.IO.StreamWriter(fs)
 
                     ' k and l are the last row and column indexes, not counts. On an empty sheet k
                     ' is -1, the row loop never runs, and the file holds only the header line.
@@ -398,7 +404,8 @@ Partial Public Class frmPSLAnalysisMDI
             End If
         Catch ex As Exception
             ' Any failure while writing ends up here. The status and progress bar are put back the
-            ' same way as for the Excel exports.
+            ' same way as for the Excel exports. Closing the writer closes the file stream too.
+            If file IsNot Nothing Then file.Close()
             MessageBox.Show("Cannot export. File may be be locked, corrupt or not the correct version for this software. Please try another file." + vbCrLf + vbCrLf + "Error message:" + vbCrLf + vbCrLf + ex.Message + vbCrLf + vbCrLf + ex.StackTrace + "", "Pressure Sensitive Log Analysis", MessageBoxButtons.OKCancel, MessageBoxIcon.Error)
             ShowCursor()
             lblStatusUpdate.Text = "Ready"
@@ -418,6 +425,7 @@ Partial Public Class frmPSLAnalysisMDI
             If r <> False Then
                 Dim stream1 As IO.Stream = saveFile.OpenFile()
                 frmPSLMetaDataMDI.fpPSLMetaData.SaveExcel(stream1, FarPoint.Excel.ExcelSaveFlags.UseOOXMLFormat)
+                stream1.Close()
             End If
             saveFile.Dispose()
         Catch ex As Exception

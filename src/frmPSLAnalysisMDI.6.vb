@@ -6,6 +6,8 @@ Partial Public Class frmPSLAnalysisMDI
     'File parser variables
 
     Private Sub ConvertPSLFileToTabFileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConvertPSLFileToTabFileToolStripMenuItem.Click
+        Dim d As StreamWriter = Nothing
+        Dim reader As StreamReader = Nothing
         Try
 
 
@@ -89,6 +91,8 @@ Partial Public Class frmPSLAnalysisMDI
                     ' synchronous conversion.
                     Application.DoEvents()
 
+                Else
+                    Exit Sub
                 End If
                 SaveFileDialog1.InitialDirectory = My.Computer.FileSystem.SpecialDirectories.MyDocuments
                 SaveFileDialog1.Filter = "Tab Delimited Files (*.txt)|*.txt|All Files (*.*)|*.*"
@@ -106,8 +110,8 @@ Partial Public Class frmPSLAnalysisMDI
                         Application.DoEvents()
                         'Set a file object to re-write everything
                         Dim fs As FileStream = New FileStream(strDataFileCreated, FileMode.Create, FileAccess.Write)
-                        Dim d As StreamWriter = New StreamWriter(fs)
-                        Dim reader As StreamReader = New StreamReader(strRecordPSLFilename)
+                        d = New StreamWriter(fs)
+                        reader = New StreamReader(strRecordPSLFilename)
 
                         'Read the Header info from the file
                         'Read Model
@@ -378,7 +382,10 @@ Partial Public Class frmPSLAnalysisMDI
             End With
         Catch ex As Exception
             ' Any malformed header value, short data line or locked file lands here. The progress
-            ' bar and status are reset so the form is ready for another try.
+            ' bar and status are reset so the form is ready for another try. Closing the writer
+            ' keeps what was converted and closes the file stream with it.
+            If d IsNot Nothing Then d.Close()
+            If reader IsNot Nothing Then reader.Close()
             MessageBox.Show("Cannot convert PSL file. File may be be corrupt, not the correct version for this software or locked. Please try another file." & vbCrLf & vbCrLf & "Error message:" & vbCrLf & vbCrLf & ex.Message & vbCrLf & vbCrLf & ex.StackTrace & "", "Pressure Sensitive Log Analysis", MessageBoxButtons.OKCancel, MessageBoxIcon.Error)
             ShowCursor()
             lblStatusUpdate.Text = "Ready"

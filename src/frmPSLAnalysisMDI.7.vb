@@ -25,6 +25,9 @@ Partial Public Class frmPSLAnalysisMDI
     ''' ends in the Catch below.
     ''' </summary>
     Private Sub SplitPSLFileIntoEqualPartspslToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SplitPSLFileIntoEqualPartspslToolStripMenuItem.Click
+        ' This local hides the form-level file field, so only this writer is touched here.
+        Dim file As System.IO.StreamWriter = Nothing
+        Dim objReader As System.IO.StreamReader = Nothing
         Try
             Dim strLineItem As String
             Dim strReadLine As String
@@ -92,8 +95,6 @@ Partial Public Class frmPSLAnalysisMDI
                 lblStatusUpdate.Invalidate()
                 System.Windows.Forms.Application.DoEvents()
 
-                ' This local hides the form-level file field, so only this writer is touched here.
-                Dim file As System.IO.StreamWriter
                 ' False overwrites any existing part file of the same name rather than appending
                 ' to it.
                 file = My.Computer.FileSystem.OpenTextFileWriter(strPSLPartName, False)
@@ -101,7 +102,7 @@ Partial Public Class frmPSLAnalysisMDI
                 ' The header is read strictly by position: a title line, discarded into
                 ' strReadLine, then its value line. The reads must keep the same order and count
                 ' as the sections in the file, or every later value lands in the wrong setting.
-                Dim objReader As New System.IO.StreamReader(strRecordPSLFilename)
+                objReader = New System.IO.StreamReader(strRecordPSLFilename)
                 strReadLine = objReader.ReadLine()
                 strPSLModel = objReader.ReadLine()
                 strReadLine = objReader.ReadLine()
@@ -357,7 +358,9 @@ Partial Public Class frmPSLAnalysisMDI
 
         Catch ex As Exception
             ' Shows the message and stack trace, then resets the status, cursor and progress bar.
-            ' Files already written stay on disk.
+            ' Files already written stay on disk; the open part and the log are closed.
+            If file IsNot Nothing Then file.Close()
+            If objReader IsNot Nothing Then objReader.Close()
             MessageBox.Show("Cannot split PSL file. File may be be corrupt, not the correct version for this software or locked. Please try another file." & vbCrLf & vbCrLf & "Error message:" & vbCrLf & vbCrLf & ex.Message & vbCrLf & vbCrLf & ex.StackTrace & "", "Pressure Sensitive Log Analysis", MessageBoxButtons.OKCancel, MessageBoxIcon.Error)
             ShowCursor()
             lblStatusUpdate.Text = "Ready"
