@@ -29,7 +29,7 @@ Public Class frmTimeLockExpGenMDI
                 ' keeps 8 characters: "run1.csv".
                 strWorkingWorkBookName = Strings.Right(strPath, Len(strPath) - iIndex)
             End If
-            Me.Text = Me.Text & " - " & strWorkingWorkBookName
+            Me.Text = "Experiment Data - " & strWorkingWorkBookName
             ' Repaints the new title before the load call blocks the UI thread.
             System.Windows.Forms.Application.DoEvents()
 
@@ -149,6 +149,8 @@ Public Class frmTimeLockExpGenMDI
                          vbCrLf & ex.StackTrace & ""
             MessageBox.Show(strResults, "Timelock Experiment Data to QUARORIX Log File", MessageBoxButtons.OKCancel, MessageBoxIcon.Error)
             'clean up
+            If swFile IsNot Nothing Then swFile.Close()
+            If fsOutput IsNot Nothing Then fsOutput.Close()
             frmTimeLockMDI.ShowCursor()
             ' Puts the status and progress bar back to idle after a failure.
             frmTimeLockMDI.lblStatusUpdate.Text = "Ready"

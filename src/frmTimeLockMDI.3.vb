@@ -297,8 +297,9 @@ Partial Public Class frmTimeLockMDI
 
 
         ' The first test sees the last header line read above. After that, each pass reads one
-        ' line and writes it only if it is not [END]. Sample n of the file goes to grid row n - 1.
-        Do While strPSLTemp <> "[END]"
+        ' line and writes it only if it is not [END] or blank. Sample n of the file goes to grid
+        ' row n - 1. A file that ends without [END] stops at its end.
+        Do While strPSLTemp <> "[END]" And strPSLTemp IsNot Nothing
             lngPSLFileLineCounter = lngPSLFileLineCounter + 1
             ' Caps the grid at 1,500,000 samples. The rest of the file is not read.
             If lngPSLFileLineCounter > 1500000 Then
@@ -313,9 +314,12 @@ Partial Public Class frmTimeLockMDI
 
             ' Column 0 keeps the whole raw line, and field 0 is not split out. Fields 1 and 2 go
             ' to columns 1 and 2 as text.
-            If strPSLTemp <> "[END]" Then
+            If strPSLTemp <> "[END]" And strPSLTemp <> "" Then
                 ' strPSLTemp = 8228,2016-10-18 23:2:22,729567,05FFC,08,50,
                 Dim strPSLTemParts() As String = Split(strPSLTemp, ",")
+                ' A file with lines shorter than the estimate assumes holds more samples, so the
+                ' grid grows by another 1,000 rows whenever it is full.
+                If lngPSLFileLineCounter > frmTimeLockQUARORIXDataMDI.fpRawData.Sheets(0).Rows.Count Then frmTimeLockQUARORIXDataMDI.fpRawData.Sheets(0).Rows.Count = lngPSLFileLineCounter + 1000
 
                 ' strPSLTemParts(0) = 8228
                 frmTimeLockQUARORIXDataMDI.fpRawData.Sheets(0).Cells(lngPSLFileLineCounter - 1, 0).Value = strPSLTemp
@@ -380,18 +384,21 @@ Partial Public Class frmTimeLockMDI
                 frmTimeLockQUARORIXDataMDI.fpRawData.Sheets(0).Cells(lngPSLFileLineCounter - 1, 8).Value = TTL1
                 frmTimeLockQUARORIXDataMDI.fpRawData.Sheets(0).Cells(lngPSLFileLineCounter - 1, 9).Value = TTL2
                 MainProgressBar(lngPSLFileLineCounter, lngEstimatedRowCount)
+            ElseIf strPSLTemp = "" And strPSLTemp IsNot Nothing Then
+                ' A blank line holds no sample, so it takes no row.
+                lngPSLFileLineCounter = lngPSLFileLineCounter - 1
             End If
         Loop
         ' Both ways out of the loop leave the counter one past the last written row. A normal end
-        ' counts the [END] line, which is not written, and truncation stops at 1,500,001 before
-        ' writing that sample. After this decrement the counter equals the number of samples
+        ' counts the [END] line or the file's end, neither written, and truncation stops at 1,500,001
+        ' before writing that sample. After this decrement the counter equals the number of samples
         ' shown.
         lngPSLFileLineCounter = lngPSLFileLineCounter - 1
         filPSLFile.Close()
         filPSLFile.Dispose()
         ' Drops the unused padding rows. With an estimate of 1,000 and 990 samples, rows 990
-        ' onward go: 1,000 + 1,000 - 990 = 1,010 rows.
-        frmTimeLockQUARORIXDataMDI.fpRawData.Sheets(0).RemoveRows(lngPSLFileLineCounter, lngEstimatedRowCount + 1000 - lngPSLFileLineCounter)
+        ' onward go: 2,000 grid rows - 990 = 1,010 rows.
+        frmTimeLockQUARORIXDataMDI.fpRawData.Sheets(0).RemoveRows(lngPSLFileLineCounter, frmTimeLockQUARORIXDataMDI.fpRawData.Sheets(0).Rows.Count - lngPSLFileLineCounter)
         lblStatusUpdate.Text = "Loaded " & lngPSLFileLineCounter & " samples"
         prgProgressBar.Value = 100
         prgProgressBar.Invalidate()

@@ -104,10 +104,10 @@ Partial Public Class frmTimeLockMDI
         strPSLData(1) = frmTimeLockQUARORIXDataMDI.fpRawData.Sheets(0).Cells(1, 0).Value
 
         longColumns = 2
-        Dim intRowCounter As Integer = CInt(1)
-        ' Reading starts at event sheet row intExpGenRowCounter - 1 = 1. The number written to
+        Dim intRowCounter As Integer = CInt(0)
+        ' Reading starts at event sheet row intExpGenRowCounter - 1 = 0. The number written to
         ' column 10 is that row index plus one.
-        Dim intExpGenRowCounter As Integer = 2
+        Dim intExpGenRowCounter As Integer = 1
 
         Dim strRawData As String
         strRawData = frmTimeLockExpGenMDI.fpExpGen.Sheets(0).Cells(intExpGenRowCounter - 1, intFirstKeyDownExpGenCol).Value
@@ -127,9 +127,9 @@ Partial Public Class frmTimeLockMDI
         longPSLData(2) = 0
         Dim longTotalNumRows As Long
         longTotalNumRows = frmTimeLockQUARORIXDataMDI.fpRawData.Sheets(0).RowCount
-        For longCounter As Long = 2 To longTotalNumRows - 1
-            ' intRowCounter starts at 1 and rises once per match, so at most intCSVFileLineCounter
-            ' - 1 events are placed. After that the loop only shifts the window.
+        For longCounter As Long = 2 To longTotalNumRows
+            ' intRowCounter starts at 0 and rises once per match, so at most intCSVFileLineCounter
+            ' events are placed. After that the loop only shifts the window.
             If intRowCounter >= intCSVFileLineCounter Then
             Else
 
@@ -281,8 +281,8 @@ Partial Public Class frmTimeLockMDI
         strPSLData(1) = frmTimeLockQUARORIXDataMDI.fpRawData.Sheets(0).Cells(1, 0).Value
 
         longColumns = 2
-        Dim intRowCounter As Integer = CInt(1)
-        Dim intExpGenRowCounter As Integer = 2
+        Dim intRowCounter As Integer = CInt(0)
+        Dim intExpGenRowCounter As Integer = 1
 
         Dim strRawData As String
         ' The event row is read from the same starting index as pass 1, so both passes pair log
@@ -300,7 +300,7 @@ Partial Public Class frmTimeLockMDI
         longPSLData(2) = 0
         Dim longTotalNumRows As Long
         longTotalNumRows = frmTimeLockQUARORIXDataMDI.fpRawData.Sheets(0).RowCount
-        For longCounter As Long = 2 To longTotalNumRows - 1
+        For longCounter As Long = 2 To longTotalNumRows
             If intRowCounter >= intCSVFileLineCounter Then
             Else
 

@@ -289,6 +289,7 @@ Partial Public Class frmTimeLockMDI
                                               Or FarPoint.Excel.ExcelSaveFlags.SaveAsViewed _
                                               Or FarPoint.Excel.ExcelSaveFlags.UseOOXMLFormat _
                                               )
+                myStream.Close()
 
             End If
 
@@ -338,6 +339,7 @@ Partial Public Class frmTimeLockMDI
                                               Or FarPoint.Excel.ExcelSaveFlags.SaveAsViewed _
                                               Or FarPoint.Excel.ExcelSaveFlags.UseOOXMLFormat _
                                               )
+                myStream.Close()
 
             End If
 

@@ -251,6 +251,7 @@ Public Class frmTimeLockQUARORIXDataMDI
         If lngActiveRow < 0 Then lngActiveRow = 0
         ' This pointer only feeds the progress bar and the backward bound. The scan itself starts
         ' at lngActiveRow.
+        Dim intLastMatch As Integer = intFirstKeyDownSearchPointer
         If intFirstKeyDownSearchPointer > 0 And intFirstKeyDownSearchPointer < hugTotalRows Then intFirstKeyDownSearchPointer = intFirstKeyDownSearchPointer + 1
         For intPointer = lngActiveRow To hugTotalRows
             Call frmTimeLockMDI.MainProgressBar(intFirstKeyDownSearchPointer, hugTotalRows)
@@ -264,6 +265,8 @@ Public Class frmTimeLockQUARORIXDataMDI
                 Exit For
             End If
         Next intPointer
+        ' With no match the pointer goes back to the last match, the backward search's bound.
+        If intPointer > hugTotalRows Then intFirstKeyDownSearchPointer = intLastMatch
 
         ' After a match the next forward search starts one row below it; a hit at row 40 leaves
         ' 41. With no match the loop ends at RowCount, so this becomes RowCount + 1. Further
@@ -292,7 +295,7 @@ Public Class frmTimeLockQUARORIXDataMDI
         ' match it started from. While the pointer is 0 the bound is -1 and the loop does not run.
         hugTotalRows = intFirstKeyDownSearchPointer - 1
         If lngActiveRow < 0 Then lngActiveRow = 0
-        If lngActiveRow > hugTotalRows Then lngActiveRow = hugTotalRows
+        If lngActiveRow > intFirstKeyDownSearchPointer Then lngActiveRow = intFirstKeyDownSearchPointer
         lngActiveRow = lngActiveRow - 1
         For intPointer = lngActiveRow To 0 Step -1
             Call frmTimeLockMDI.MainProgressBar(intFirstKeyDownSearchPointer, hugTotalRows)
@@ -350,7 +353,7 @@ Public Class frmTimeLockQUARORIXDataMDI
         ' all-keys-up pointer.
         hugTotalRows = intAllKeysUpSearchPointer - 1
         If lngActiveRow < 0 Then lngActiveRow = 0
-        If lngActiveRow > hugTotalRows Then lngActiveRow = hugTotalRows
+        If lngActiveRow > intAllKeysUpSearchPointer Then lngActiveRow = intAllKeysUpSearchPointer
         lngActiveRow = lngActiveRow - 1
         For intPointer = lngActiveRow To 0 Step -1
             Call frmTimeLockMDI.MainProgressBar(intAllKeysUpSearchPointer, hugTotalRows)
@@ -387,6 +390,7 @@ Public Class frmTimeLockQUARORIXDataMDI
         If lngActiveRow < 0 Then lngActiveRow = 0
         ' As in the first-key-down search, the pointer feeds only the progress bar and the
         ' backward bound. The scan starts at lngActiveRow.
+        Dim intLastMatch As Integer = intAllKeysUpSearchPointer
         If intAllKeysUpSearchPointer > 0 And intAllKeysUpSearchPointer < hugTotalRows Then intAllKeysUpSearchPointer = intAllKeysUpSearchPointer + 1
 
         For intPointer = lngActiveRow To hugTotalRows
@@ -399,6 +403,7 @@ Public Class frmTimeLockQUARORIXDataMDI
                 Exit For
             End If
         Next intPointer
+        If intPointer > hugTotalRows Then intAllKeysUpSearchPointer = intLastMatch
 
         lngActiveRow = intPointer + 1
 

@@ -29,9 +29,8 @@ Public Class TimeLockWindowTests
         "[Calibration Values For Each Button]", "1960, 2030, 2000, 1980, 2050", "[START]"}
 
     ''' <summary>
-    ''' The experiment of log A, "Trial, Button, First Key Down, All Keys Up". The time lock begins
-    ''' at the sheet's second row (Exp Gen Row 2), so the line after the titles is the session's
-    ''' start. Trial 1 is button 2's press, at the very samples 5 and 13; trial 2 button 4's, 2 ms
+    ''' The experiment of log A, "Trial, Button, First Key Down, All Keys Up". The line after the
+    ''' titles is the session's start, at the very sample 0 (Exp Gen Row 1). Trial 1 is button 2's press, at the very samples 5 and 13; trial 2 button 4's, 2 ms
     ''' after sample 17 and 2 ms before sample 26. The reader drops each line's last field, so
     ''' every line ends in a comma.
     ''' </summary>
@@ -212,6 +211,11 @@ Public Class TimeLockWindowTests
                                  Enumerable.Range(32, 5).Select(Function(r) shtLog.Cells(r, 8).Value & "," & shtLog.Cells(r, 9).Value).ToArray())
                     Assert.Equal("Loaded 40 samples", frmTimeLock.lblStatusUpdate.Text)
                 End Sub)
+            ' A log cut off before [END], with a blank line among its samples, loads each sample.
+            Dim dteStart As New DateTime(2026, 12, 15, 10, 20, 30)
+            OpenFiles(WriteExperiment("a.csv", strExperimentA), WriteFile("c.psl", strPSLHeader.Concat({SampleLine(0, dteStart), "", SampleLine(1, dteStart)})))
+            Assert.Equal({"Loaded 2 samples", "2", SampleLine(1, dteStart)},
+                         UiThread.Run(Function() {frmTimeLock.lblStatusUpdate.Text, CStr(frmLog.fpRawData.Sheets(0).RowCount), CStr(frmLog.fpRawData.Sheets(0).Cells(1, 0).Value)}))
         Finally
             CloseWindow()
         End Try
@@ -223,10 +227,10 @@ Public Class TimeLockWindowTests
         Try
             OpenFiles(WriteExperiment("a.csv", strExperimentA), LogA())
             TimeLock()
-            Assert.Equal({"5=2", "17=3"}, Marked(10))
-            Assert.Equal({"5=" & strDay & "10:20:30.050", "17=" & strDay & "10:20:30.172"}, Marked(11))
-            Assert.Equal({"13=2", "26=3"}, Marked(12))
-            Assert.Equal({"13=" & strDay & "10:20:30.130", "26=" & strDay & "10:20:30.258"}, Marked(13))
+            Assert.Equal({"0=1", "5=2", "17=3"}, Marked(10))
+            Assert.Equal({"0=" & strDay & "10:20:30.000", "5=" & strDay & "10:20:30.050", "17=" & strDay & "10:20:30.172"}, Marked(11))
+            Assert.Equal({"0=1", "13=2", "26=3"}, Marked(12))
+            Assert.Equal({"0=" & strDay & "10:20:30.000", "13=" & strDay & "10:20:30.130", "26=" & strDay & "10:20:30.258"}, Marked(13))
             ' The marked samples are where the presses begin and where every button is up again.
             Assert.True(Pressed(5) And Not Pressed(4) And Pressed(17) And Not Pressed(16))
             Assert.True(Pressed(12) And Not Pressed(13) And Pressed(25) And Not Pressed(26))
@@ -277,14 +281,16 @@ Public Class TimeLockWindowTests
     Public Sub J25_NavigationMovesThroughTheMarksAndHighlights()
         OpenWindow()
         Try
-            OpenFiles(WriteExperiment("a.csv", strExperimentA), LogA())
+            ' A third trial goes down and up at the samples just after trial 2's, 18 and 27.
+            OpenFiles(WriteExperiment("a.csv", strExperimentA.Concat({"3,5," & strDay & "10:20:30.180," & strDay & "10:20:30.270,"}).ToArray()), LogA())
             TimeLock()
             Module1.intFirstKeyDownSearchPointer = 0
             Module1.intAllKeysUpSearchPointer = 0
             ' Each step: the menu item of the log window, then the active cell it leads to. With no
-            ' further mark the active cell stays.
-            For Each strStep As String In {"Next First=5,11", "Next First=17,11", "Next First=17,11", "Previous First=5,11",
-                                           "Next All=13,13", "Next All=26,13", "Previous All=13,13"}
+            ' further mark the active cell stays. All four searches share one start row, and a
+            ' backward one takes the mark just above the last.
+            For Each strStep As String In {"Next First=0,11", "Next First=5,11", "Next First=17,11", "Next First=18,11", "Previous First=17,11",
+                                           "Next All=26,13", "Next All=27,13", "Previous All=26,13", "Next First=26,13", "Previous First=5,11"}
                 Dim strItem As String = strStep.Split("="c)(0)
                 UiThread.Run(
                     Sub()
@@ -358,8 +364,8 @@ Public Class TimeLockWindowTests
                 "1,2," & strDay & "10:59:59.965," & strDay & "10:59:59.980,",
                 "2,4," & strDay & "11:00:00.004," & strDay & "11:00:00.055,"}), WritePSL("b.psl", New DateTime(2026, 12, 15, 10, 59, 59, 950), 16))
             TimeLock()
-            Assert.Equal({"2=2", "5=3"}, Marked(10))
-            Assert.Equal({"3=2", "11=3"}, Marked(12))
+            Assert.Equal({"0=1", "2=2", "5=3"}, Marked(10))
+            Assert.Equal({"0=1", "3=2", "11=3"}, Marked(12))
         Finally
             CloseWindow()
         End Try
