@@ -61,6 +61,8 @@ Partial Public Class frmTimeLockMDI
             ' stored as 81. If the open dialog is cancelled it stays 0.
             lngNumberOfSamplesInPSLFile = (lngFileSizeOfPSLFile - 814) / 53
             Application.DoEvents()
+        Else
+            Exit Sub
         End If
 
         dlgSaveTABFileDialog.InitialDirectory = My.Computer.FileSystem.SpecialDirectories.MyDocuments
@@ -280,15 +282,14 @@ Partial Public Class frmTimeLockMDI
                 ' Now you are ready to read rest of the lines in the PSL file -- 
                 ' Rapidly cycle through each sample 
                 strPSLLine = fileContents.ReadLine
-                ' The loop ends only on a literal "[END]" line. Without one, ReadLine returns
-                ' Nothing at end of file, Split yields a single empty field, and reading field 3
-                ' throws.
+                ' The loop ends on a literal "[END]" line, or at the end of a file without one,
+                ' such as a cut-off recording, which is taken as "[END]".
                 While strPSLLine <> "[END]"
 
                     ' This counter is also incremented on the pass that reads "[END]", so it ends
                     ' one higher than the number of rows written.
                     lngPSLFileLineCounter = lngPSLFileLineCounter + 1
-                    strPSLLine = fileContents.ReadLine  ' Should begin with "[DATA]"
+                    If fileContents.EndOfStream Then strPSLLine = "[END]" Else strPSLLine = fileContents.ReadLine ' Should begin with "[DATA]"
                     If strPSLLine <> "[END]" Then
 
                         ' Split this one line up into individual values
@@ -370,10 +371,11 @@ Partial Public Class frmTimeLockMDI
 
                 ShowCursor()
             End If
+        Else
+            Exit Sub
         End If
 
-        ' These steps run whether or not either dialog was confirmed, because they sit outside
-        ' both If blocks.
+        ' These steps run once both dialogs are confirmed.
         Wait(2000)
         NEW_ExpGen_Timelockfile()
         NEW_ExpGen_Timelockfile_Pass2()

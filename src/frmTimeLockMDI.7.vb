@@ -191,7 +191,7 @@ Partial Public Class frmTimeLockMDI
 
                     ' intLocalCounter3 counts events from 1, so intCSVFileLineCounter - 1 events
                     ' are placed. After that, the remaining lines are copied with empty columns.
-                    If intLocalCounter3 < intCSVFileLineCounter Then
+                    If intLocalCounter3 < intCSVFileLineCounter And Not SkipSearch Then
 
 
                         'Avoid Compass timing lapses
@@ -326,16 +326,17 @@ Partial Public Class frmTimeLockMDI
                     ' line and a new line is read. Each log line takes at most one event per pass,
                     ' so a later event is matched against later lines.
                     strLogLineSplit(2) = strLogLineSplit(1)
-                    strLogLineSplit(1) = filPSLFile.ReadLine
+                    If filPSLFile.EndOfStream Then strLogLineSplit(1) = "[END]" Else strLogLineSplit(1) = filPSLFile.ReadLine
                     localcounter4 = localcounter4 + 1
                 End If
             Loop
 
             ' The loop stops as soon as either window line is "[END]", so both held lines are
-            ' written here. The "[END]" marker is kept without the added tabs.
+            ' written here, the current one unless it was already written tagged. The "[END]"
+            ' marker is kept without the added tabs.
             If strLogLineSplit(2) = "[END]" Then
                 file.WriteLine(strLogLineSplit(2))
-            Else
+            ElseIf Not SkipSearch Then
                 file.WriteLine(strLogLineSplit(2) & Chr(9) & Chr(9))
             End If
             If strLogLineSplit(1) = "[END]" Then
@@ -365,6 +366,8 @@ Partial Public Class frmTimeLockMDI
             MessageBox.Show("Cannot timelock PSL file. File may be be corrupt, not the correct version for this software or locked. Please try another file." & vbNewLine & vbNewLine & "Error message:" & vbNewLine & vbNewLine & excError.Message & vbNewLine & vbNewLine & excError.StackTrace & "", "Timelock Experiment Data to QUARORIX Log File", MessageBoxButtons.OKCancel, MessageBoxIcon.Error)
 
             ShowCursor()
+            If filPSLFile IsNot Nothing Then filPSLFile.Close()
+            If file IsNot Nothing Then file.Close()
 
             ' The status and progress bar are put back to their idle state after the error is
             ' shown.

@@ -16,6 +16,7 @@ Partial Public Class frmTimeLockMDI
     ''' </summary>
     Private Sub NEW_ExpGen_Timelockfile_Pass2()
 
+        Dim file As StreamWriter
         Try
 
             Dim strNewRow(2) As String
@@ -61,7 +62,7 @@ Partial Public Class frmTimeLockMDI
             ' FileMode.Create empties any existing TAB file before the header is copied.
             Dim fstream As New FileStream(strFilename2, FileMode.Create, FileAccess.Write)
             ' This local shadows the field of the same name, so the field is never written here.
-            Dim file As New StreamWriter(fstream)
+            file = New StreamWriter(fstream)
 
             'Extract the header lines from the existing QUARORIX file to populate with experiment generated data at the end of this sub
             strPSLTemp = filPSLFile2.ReadLine()
@@ -184,7 +185,7 @@ Partial Public Class frmTimeLockMDI
             lngPSLDateTimeStampInTicksArr(1) = 0
             lngPSLDateTimeStampInTicksArr(2) = 0
 
-            ' The log must end with an "[END]" line, because only that marker stops the loop.
+            ' The loop stops at the log's "[END]" line, or at the end of a log without one.
             While Not strPSLLineTemp(1) = "[END]" And Not strPSLLineTemp(2) = "[END]"
 
                 'Ensure it gets the right data off the spreadsheet
@@ -192,7 +193,7 @@ Partial Public Class frmTimeLockMDI
 
                     'Just ensure no problem occurs with an index going over the upper bound intCSVFileLineCounter
 
-                    If intExpGenRecordCounter < intCSVFileLineCounter Then
+                    If intExpGenRecordCounter < intCSVFileLineCounter And blnTimelockStart = False Then
 
                         Dim arrPSLTimestamp2() As String
 
@@ -348,7 +349,7 @@ Partial Public Class frmTimeLockMDI
                 End If
                 'Shift these 2 lines down below 
                 strPSLLineTemp(2) = strPSLLineTemp(1)
-                strPSLLineTemp(1) = filPSLFile2.ReadLine()
+                If filPSLFile2.EndOfStream Then strPSLLineTemp(1) = "[END]" Else strPSLLineTemp(1) = filPSLFile2.ReadLine()
                 'Keep a count of the number of lines added to the PSL file
                 intLineCounter = intLineCounter + 1
 
@@ -357,7 +358,7 @@ Partial Public Class frmTimeLockMDI
             'File to weigh into PSL log from UV spectrophotometer
             If strPSLLineTemp(2) = "[END]" Then
                 file.WriteLine(strPSLLineTemp(2))
-            Else
+            ElseIf blnTimelockStart = False Then
                 file.WriteLine(strPSLLineTemp(2) & vbTab & vbTab)
             End If
 
@@ -396,6 +397,8 @@ Partial Public Class frmTimeLockMDI
                                 MessageBoxButtons.OKCancel, MessageBoxIcon.Error)
 
             Me.ShowCursor()
+            If filPSLFile2 IsNot Nothing Then filPSLFile2.Close()
+            If file IsNot Nothing Then file.Close()
             'Revert back to pre 'loading PSL log file' states
             Me.lblStatusUpdate.Text = "Ready"
             Me.lblStatusUpdate.Invalidate()

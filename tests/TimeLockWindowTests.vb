@@ -5,7 +5,7 @@ Imports QUARORIX
 ''' <summary>
 ''' The time-lock window's jobs, through frmTimeLockMDI and its child windows as the program opens
 ''' them (the main window's Time lock button, My.Forms' default instances), on small .psl and
-''' experiment files each test writes. The file dialogs cannot be driven, so a file is opened the
+''' experiment files each test writes. The file dialogs are mostly not driven: a file is opened the
 ''' way the open handlers go on after their dialog: its name into the hidden file name box, then
 ''' the load. Each test closes the window, so the next one opens fresh child windows.
 ''' </summary>
@@ -365,6 +365,33 @@ Public Class TimeLockWindowTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Clicks Tools, Convert PSL File to TAB File and answers its file dialogs in turn: a file name
+    ''' is typed in and confirmed; an empty answer, or none left, cancels. Returns their titles.
+    ''' </summary>
+    Private Shared Function ConvertAnswering(ByVal ParamArray strAnswers() As String) As String()
+        Dim lstTitles As New List(Of String)
+        Dim frmWindow As frmTimeLockMDI = UiThread.Run(Function() frmTimeLock)
+        Dim iarClick As IAsyncResult = frmWindow.BeginInvoke(New Action(Sub() frmWindow.ConvertPSLFileToTABFiletxtToolStripMenuItem.PerformClick()))
+        Do Until iarClick.IsCompleted
+            UiThread.Run(
+                Sub()
+                    For Each frmDialog As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "DialogForm" AndAlso f.Visible).ToList()
+                        Dim strAnswer As String = strAnswers.ElementAtOrDefault(lstTitles.Count)
+                        lstTitles.Add(frmDialog.Text)
+                        If strAnswer = "" Then
+                            CType(frmDialog.CancelButton, Button).PerformClick()
+                        Else
+                            frmDialog.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = strAnswer
+                            CType(frmDialog.AcceptButton, Button).PerformClick()
+                        End If
+                    Next
+                End Sub)
+            Threading.Thread.Sleep(100)
+        Loop
+        Return lstTitles.ToArray()
+    End Function
+
     <Fact>
     Public Sub TimeLockGraphAndConvertAskForTheFilesFirst()
         OpenWindow()
@@ -385,9 +412,27 @@ Public Class TimeLockWindowTests
             Assert.Contains("Please load an Experiment Data CSV file before attempting to timelock to a PSL file.", strShown)
             Assert.Equal(4, Split(strShown, vbLf).Length)
             Assert.Empty(Marked(10))
+            ' Cancelling the .psl's dialog, or the .txt's, converts nothing.
+            Assert.Equal({"Open"}, ConvertAnswering("", Path.Combine(strFolder, "n.txt")))
+            Assert.Equal({"Open", "Save As"}, ConvertAnswering(LogA(), ""))
+            Assert.Equal(strShown, NewMessages(intFrom))
         Finally
             CloseWindow()
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Runs a pass of the conversion, NEW_ExpGen_Timelockfile or NEW_ExpGen_Timelockfile_Pass2, on
+    ''' the TAB file strTAB, on the window's UI thread. A pass still running after 15 s fails the
+    ''' test, and its reader is closed so that it ends.
+    ''' </summary>
+    Private Shared Sub RunPass(ByVal strTAB As String, ByVal strPass As String)
+        Dim frmWindow As frmTimeLockMDI = UiThread.Run(Function() frmTimeLock)
+        GetType(frmTimeLockMDI).GetField("strTABFilename", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(frmWindow, strTAB)
+        Dim iarPass As IAsyncResult = frmWindow.BeginInvoke(New Action(Sub() CallPrivate(frmWindow, strPass)))
+        If iarPass.AsyncWaitHandle.WaitOne(15000) Then Exit Sub
+        CType(GetType(frmTimeLockMDI).GetField(If(strPass.EndsWith("2"), "filPSLFile2", "filPSLFile"), BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frmWindow), StreamReader).Close()
+        Assert.Fail(strPass & " did not end on " & strTAB)
     End Sub
 
     ''' <summary>
@@ -407,7 +452,8 @@ Public Class TimeLockWindowTests
             strSamples(i) = String.Join(",", strFields) & vbTab & strFields(1) & vbTab & strFields(2) & vbTab _
                 & String.Join(vbTab, Enumerable.Range(1, 5).Select(Function(b) Grams(b, i))) & vbTab & "0" & vbTab & "0"
         Next
-        Dim strTAB As String = WriteFile("a.txt", strPSLHeader.Concat({"JALROTEC QUARORIX Raw Data" & vbTab & "PC RTC"}).Concat(strSamples).Concat({"[END]"}))
+        Dim strTABLines As IEnumerable(Of String) = strPSLHeader.Concat({"JALROTEC QUARORIX Raw Data" & vbTab & "PC RTC"}).Concat(strSamples)
+        Dim strTAB As String = WriteFile("a.txt", strTABLines.Concat({"[END]"}))
         OpenWindow()
         Try
             OpenFiles(WriteExperiment("a.csv", strExperimentA), "")
@@ -427,6 +473,28 @@ Public Class TimeLockWindowTests
                           "13:" & vbTab & vbTab & vbTab & "2" & vbTab & strDay & "10:20:30.130",
                           "17:" & vbTab & "3" & vbTab & strDay & "10:20:30.172" & vbTab & vbTab,
                           "26:" & vbTab & vbTab & vbTab & "3" & vbTab & strDay & "10:20:30.258"}, strTags)
+            ' A sample takes one trial a pass, the last sample too. Trials 1 and 2 go down 4 ms
+            ' either side of sample 5 and up 2 ms before and at sample 13, so trial 2 takes the
+            ' sample after; trial 3 goes down and up nearest the last sample.
+            OpenFiles(WriteExperiment("c.csv", {strExperimentA(0),
+                "1,2," & strDay & "10:20:30.046," & strDay & "10:20:30.128,",
+                "2,2," & strDay & "10:20:30.054," & strDay & "10:20:30.130,",
+                "3,4," & strDay & "10:20:30.386," & strDay & "10:20:30.388,"}), "")
+            Dim strWant() As String = strTABLines.Select(Function(s, i) If(i < 38, s, s & vbTab & vbTab & vbTab & vbTab)).Concat({"[END]"}).ToArray()
+            strWant(38 + 5) = strSamples(5) & vbTab & "2" & vbTab & strDay & "10:20:30.046" & vbTab & vbTab
+            strWant(38 + 6) = strSamples(6) & vbTab & "3" & vbTab & strDay & "10:20:30.054" & vbTab & vbTab
+            strWant(38 + 13) = strSamples(13) & vbTab & vbTab & vbTab & "2" & vbTab & strDay & "10:20:30.128"
+            strWant(38 + 14) = strSamples(14) & vbTab & vbTab & vbTab & "3" & vbTab & strDay & "10:20:30.130"
+            strWant(38 + 39) = strSamples(39) & vbTab & "4" & vbTab & strDay & "10:20:30.386" & vbTab & "4" & vbTab & strDay & "10:20:30.388"
+            ' A TAB file without [END], or a pass-1 file without it, ends at its last line.
+            For Each strFile As String In {WriteFile("c.txt", strTABLines.Concat({"[END]"})), WriteFile("e.txt", strTABLines)}
+                RunPass(strFile, "NEW_ExpGen_Timelockfile")
+                RunPass(strFile, "NEW_ExpGen_Timelockfile_Pass2")
+                Assert.Equal(strWant, File.ReadAllLines(strFile))
+            Next
+            WriteFile("f.tmp", File.ReadAllLines(Path.Combine(strFolder, "e.tmp")).Take(38 + 40))
+            RunPass(Path.Combine(strFolder, "f.txt"), "NEW_ExpGen_Timelockfile_Pass2")
+            Assert.Equal(strWant, File.ReadAllLines(Path.Combine(strFolder, "f.txt")))
         Finally
             CloseWindow()
         End Try
