@@ -162,12 +162,12 @@ Partial Public Class frmTimeLockMDI
 
             localcounter4 = 2
 
-            intLocalCounter3 = 1
+            intLocalCounter3 = 0
 
-            intLocalCounter4 = 2
+            intLocalCounter4 = 1
 
             ' Sheet rows are zero-based, so tag number intLocalCounter4 reads sheet row
-            ' intLocalCounter4 - 1 in the key-down column. The first event is tag 2, sheet row 1.
+            ' intLocalCounter4 - 1 in the key-down column. The first event is tag 1, sheet row 0.
             strLogLine = frmTimeLockExpGenMDI.fpExpGen.Sheets(0).Cells(intLocalCounter4 - 1, intFirstKeyDownExpGenCol).Value
 
             ' Only fixed character positions are read: hours at 12-13, minutes at 15-16, seconds
@@ -189,7 +189,7 @@ Partial Public Class frmTimeLockMDI
 
                 If strLogLineSplit(1) <> "[END]" And strLogLineSplit(2) <> "[END]" Then
 
-                    ' intLocalCounter3 counts events from 1, so intCSVFileLineCounter - 1 events
+                    ' intLocalCounter3 counts events from 0, so intCSVFileLineCounter events
                     ' are placed. After that, the remaining lines are copied with empty columns.
                     If intLocalCounter3 < intCSVFileLineCounter And Not SkipSearch Then
 

@@ -156,8 +156,8 @@ Partial Public Class frmTimeLockMDI
             Dim intExpGenRecordCounter, intExpGenRowCount As Integer
 
             'START EXP GEN EXTRACTION HERE
-            intExpGenRecordCounter = 1
-            intExpGenRowCount = 2
+            intExpGenRecordCounter = 0
+            intExpGenRowCount = 1
 
             'Get the first row record and extract the date and time
             'get for the first data row: hour: minute: second: millisecond

@@ -30,9 +30,9 @@ Public Class TimeLockWindowTests
 
     ''' <summary>
     ''' The experiment of log A, "Trial, Button, First Key Down, All Keys Up". The line after the
-    ''' titles is the session's start, at the very sample 0 (Exp Gen Row 1). Trial 1 is button 2's press, at the very samples 5 and 13; trial 2 button 4's, 2 ms
-    ''' after sample 17 and 2 ms before sample 26. The reader drops each line's last field, so
-    ''' every line ends in a comma.
+    ''' titles is the session's start, at the very sample 0 (Exp Gen Row 1). Trial 1 is button 2's
+    ''' press, at the very samples 5 and 13; trial 2 button 4's, 2 ms after sample 17 and 2 ms
+    ''' before sample 26. The reader drops each line's last field, so every line ends in a comma.
     ''' </summary>
     Private Shared ReadOnly strExperimentA() As String = {
         "0,Start," & strDay & "10:20:30.000," & strDay & "10:20:30.000,",
@@ -475,7 +475,8 @@ Public Class TimeLockWindowTests
             Assert.Equal(38 + 40 + 1, strLines.Length)
             Dim strTags() As String = Enumerable.Range(0, 40).Where(Function(i) strLines(38 + i) <> strSamples(i) & vbTab & vbTab & vbTab & vbTab) _
                 .Select(Function(i) i & ":" & strLines(38 + i).Substring(strSamples(i).Length)).ToArray()
-            Assert.Equal({"5:" & vbTab & "2" & vbTab & strDay & "10:20:30.050" & vbTab & vbTab,
+            Assert.Equal({"0:" & vbTab & "1" & vbTab & strDay & "10:20:30.000" & vbTab & "1" & vbTab & strDay & "10:20:30.000",
+                          "5:" & vbTab & "2" & vbTab & strDay & "10:20:30.050" & vbTab & vbTab,
                           "13:" & vbTab & vbTab & vbTab & "2" & vbTab & strDay & "10:20:30.130",
                           "17:" & vbTab & "3" & vbTab & strDay & "10:20:30.172" & vbTab & vbTab,
                           "26:" & vbTab & vbTab & vbTab & "3" & vbTab & strDay & "10:20:30.258"}, strTags)
@@ -487,6 +488,7 @@ Public Class TimeLockWindowTests
                 "2,2," & strDay & "10:20:30.054," & strDay & "10:20:30.130,",
                 "3,4," & strDay & "10:20:30.386," & strDay & "10:20:30.388,"}), "")
             Dim strWant() As String = strTABLines.Select(Function(s, i) If(i < 38, s, s & vbTab & vbTab & vbTab & vbTab)).Concat({"[END]"}).ToArray()
+            strWant(38) = strSamples(0) & vbTab & "1" & vbTab & strDay & "10:20:30.000" & vbTab & "1" & vbTab & strDay & "10:20:30.000"
             strWant(38 + 5) = strSamples(5) & vbTab & "2" & vbTab & strDay & "10:20:30.046" & vbTab & vbTab
             strWant(38 + 6) = strSamples(6) & vbTab & "3" & vbTab & strDay & "10:20:30.054" & vbTab & vbTab
             strWant(38 + 13) = strSamples(13) & vbTab & vbTab & vbTab & "2" & vbTab & strDay & "10:20:30.128"

@@ -131,22 +131,18 @@ Namespace FarPoint.Win.Spread
         ''' <summary>
         ''' Writes the first sheet to the stream as an .xlsx workbook: the column header labels in
         ''' row 1 and the cells below, numbers as numbers, a number column in its places of
-        ''' decimals, and the columns about as wide as on screen. The callers hand the stream over
-        ''' and do not close it, so it is closed here once the workbook is written.
+        ''' decimals, and the columns about as wide as on screen. The stream stays open: the caller
+        ''' closes it.
         ''' </summary>
         Public Sub SaveExcel(ByVal stmTarget As System.IO.Stream, ByVal esfFlags As FarPoint.Excel.ExcelSaveFlags)
-            Try
-                Dim shtSheet As SheetView = ShownSheet()
-                Using wbkBook As New XLWorkbook()
-                    Dim strName As String = "Sheet1"
-                    If shtSheet IsNot Nothing AndAlso Not String.IsNullOrEmpty(shtSheet.SheetName) Then strName = shtSheet.SheetName
-                    Dim wksSheet As IXLWorksheet = wbkBook.Worksheets.Add(strName)
-                    If shtSheet IsNot Nothing Then WriteSheet(shtSheet, wksSheet)
-                    wbkBook.SaveAs(stmTarget)
-                End Using
-            Finally
-                stmTarget.Close()
-            End Try
+            Dim shtSheet As SheetView = ShownSheet()
+            Using wbkBook As New XLWorkbook()
+                Dim strName As String = "Sheet1"
+                If shtSheet IsNot Nothing AndAlso Not String.IsNullOrEmpty(shtSheet.SheetName) Then strName = shtSheet.SheetName
+                Dim wksSheet As IXLWorksheet = wbkBook.Worksheets.Add(strName)
+                If shtSheet IsNot Nothing Then WriteSheet(shtSheet, wksSheet)
+                wbkBook.SaveAs(stmTarget)
+            End Using
         End Sub
 
         Private Sub WriteSheet(ByVal shtSheet As SheetView, ByVal wksSheet As IXLWorksheet)
