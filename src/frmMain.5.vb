@@ -180,8 +180,9 @@ Partial Public Class frmMain
     Private Sub cmdStreamCutoff_Click(sender As System.Object, e As System.EventArgs) Handles cmdStreamCutoff.Click
         If booCOMPortOrJALROTECConnected = True Then
             ' Val reads the leading number and ignores the rest, so "20ms" gives 20. Empty or
-            ' non-numeric text gives 0, which a Timer rejects because Interval must be at least 1.
-            tmrButtonStreaming.Interval = Val(txtStreamCutoff.Text)
+            ' non-numeric text gives 0, which a Timer rejects because Interval must be at least 1,
+            ' so the cutoff is then kept as it was.
+            If Val(txtStreamCutoff.Text) >= 1 Then tmrButtonStreaming.Interval = Val(txtStreamCutoff.Text)
 
         Else
             strMessageText = "Cannot open COM port: " & strCOMPort & vbCrLf & vbCrLf & _
@@ -452,12 +453,12 @@ Partial Public Class frmMain
         End If
 
         ' Can run on the same tick as the block above. Both leave the button in the same released
-        ' state, so the repeat is harmless. This block also copies the stored up pressure, and
-        ' only when a down pressure is showing.
+        ' state, so the repeat is harmless; the count, zeroed there, is shown there alone. This
+        ' block also copies the stored up pressure, and only when a down pressure is showing.
         If intButton1StreamInactiveTriggerCount = 2 And txtD1.Text <> "" Then
             txtU1.Text = strButton1UpPressure
 
-            If IndividualButtonSampleCountsToolStripMenuItem.Checked Then
+            If IndividualButtonSampleCountsToolStripMenuItem.Checked And booShowButtonReadouts = True Then
                 lblButton1DataPoints.Text = intButton1DataCount
             End If
 
@@ -495,7 +496,7 @@ Partial Public Class frmMain
         If intButton2StreamInactiveTriggerCount = 2 And txtD2.Text <> "" Then
             txtU2.Text = strButton2UpPressure
 
-            If IndividualButtonSampleCountsToolStripMenuItem.Checked Then
+            If IndividualButtonSampleCountsToolStripMenuItem.Checked And booShowButtonReadouts = True Then
                 lblButton2DataPoints.Text = intButton2DataCount
             End If
 
@@ -532,7 +533,7 @@ Partial Public Class frmMain
         If intButton3StreamInactiveTriggerCount = 2 And txtD3.Text <> "" Then
             txtU3.Text = strButton3UpPressure
 
-            If IndividualButtonSampleCountsToolStripMenuItem.Checked Then
+            If IndividualButtonSampleCountsToolStripMenuItem.Checked And booShowButtonReadouts = True Then
                 lblButton3DataPoints.Text = intButton3DataCount
             End If
 
@@ -570,7 +571,7 @@ Partial Public Class frmMain
         If intButton4StreamInactiveTriggerCount = 2 And txtD4.Text <> "" Then
             txtU4.Text = strButton4UpPressure
 
-            If IndividualButtonSampleCountsToolStripMenuItem.Checked Then
+            If IndividualButtonSampleCountsToolStripMenuItem.Checked And booShowButtonReadouts = True Then
                 lblButton4DataPoints.Text = intButton4DataCount
             End If
 
@@ -608,7 +609,7 @@ Partial Public Class frmMain
         If intButton5StreamInactiveTriggerCount = 2 And txtD5.Text <> "" Then
             txtU5.Text = strButton5UpPressure
 
-            If IndividualButtonSampleCountsToolStripMenuItem.Checked Then
+            If IndividualButtonSampleCountsToolStripMenuItem.Checked And booShowButtonReadouts = True Then
                 lblButton5DataPoints.Text = intButton5DataCount
             End If
 

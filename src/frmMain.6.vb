@@ -50,7 +50,7 @@ Partial Public Class frmMain
             ' of the first LF, or -1 if no complete line is buffered. For example, "AB" & LF &
             ' "CD" gives 2.
             intStopCharPos = InStr(strBuffer, Chr(10)) - 1
-            If intStopCharPos > 0 Then
+            If intStopCharPos >= 0 Then
                 intBufferLength = Len(strBuffer)
                 ' The LF is excluded, but any CR sent before it stays in the line text.
                 strBufferCompleteData = strBuffer.Substring(0, intStopCharPos)
@@ -139,8 +139,8 @@ Partial Public Class frmMain
                 ' strLastCommandSent is set to "RUNE" by ToolStripButton1_Click, which is how
                 ' streamed lines get parsed as readings. Layout: five 2-character fields at
                 ' positions 1, 3, 5, 7 and 9 (Mid is 1-based), then a single TTL status character
-                ' at 11.
-                If strLastCommandSent = "RUNE" Then
+                ' at 11. A shorter line, such as an empty line or a short reply, is no reading.
+                If strLastCommandSent = "RUNE" And Len(strBufferCompleteData) >= 11 Then
                     'Take incoming 10 bytes and convert to integer value (decimal)
                     strBase71B1 = Mid(strBufferCompleteData, 1, 2)
                     intBase10B1 = ToWeight(strBase71B1)   'Convert
@@ -379,7 +379,7 @@ Partial Public Class frmMain
 
                 End If
 
-            End If  'intStopCharPos > 0 Then
+            End If  'intStopCharPos >= 0 Then
 
 
             ' Checked on every pass, even when no complete line was buffered, so stopping a
@@ -401,9 +401,8 @@ Partial Public Class frmMain
     Public Sub ProcessSerial_Raw()
         While booProcessBuffer = True
             intStopCharPos = InStr(strBuffer, Chr(10)) - 1
-            ' Unlike the standard parser, a line is taken only when at least two characters
-            ' precede the LF.
-            If intStopCharPos > 1 Then
+            ' As in the standard parser, every line is taken, an empty one too.
+            If intStopCharPos >= 0 Then
                 intBufferLength = Len(strBuffer)
                 strBufferCompleteData = strBuffer.Substring(0, intStopCharPos)
                 If booGlobalDebug = True Then

@@ -320,14 +320,14 @@ Partial Public Class frmMain
                             intVariableValue = CInt(strVariableValue)
                             ' Both comparisons are numeric, because the string is converted for
                             ' the comparison and for the addition. Codes 4..29 give Chr(97..122),
-                            ' "a".."z". Codes 31..38 give Chr(49..56), "1".."8". Code 39 gives
-                            ' "0". Example: 4 gives Chr(93 + 4) = "a". Any other code, including
-                            ' 30, leaves the combo box unchanged.
+                            ' "a".."z". Codes 30..38 give Chr(49..57), "1".."9". Code 39 gives
+                            ' "0". Example: 4 gives Chr(93 + 4) = "a". Any other code leaves the
+                            ' combo box unchanged.
                             If intVariableValue >= 4 And strVariableValue <= 29 Then
                                 cboCHB0.Text = Chr(93 + strVariableValue)
                             End If
-                            If intVariableValue >= 31 And strVariableValue <= 38 Then
-                                cboCHB0.Text = Chr(18 + strVariableValue)
+                            If intVariableValue >= 30 And strVariableValue <= 38 Then
+                                cboCHB0.Text = Chr(19 + strVariableValue)
                             End If
                             If intVariableValue = 39 Then
                                 cboCHB0.Text = "0"
@@ -337,8 +337,8 @@ Partial Public Class frmMain
                             If intVariableValue >= 4 And strVariableValue <= 29 Then
                                 cboCHB1.Text = Chr(93 + strVariableValue)
                             End If
-                            If intVariableValue >= 31 And strVariableValue <= 38 Then
-                                cboCHB1.Text = Chr(18 + strVariableValue)
+                            If intVariableValue >= 30 And strVariableValue <= 38 Then
+                                cboCHB1.Text = Chr(19 + strVariableValue)
                             End If
                             If intVariableValue = 39 Then
                                 cboCHB1.Text = "0"
@@ -348,8 +348,8 @@ Partial Public Class frmMain
                             If intVariableValue >= 4 And strVariableValue <= 29 Then
                                 cboCHB2.Text = Chr(93 + strVariableValue)
                             End If
-                            If intVariableValue >= 31 And strVariableValue <= 38 Then
-                                cboCHB2.Text = Chr(18 + strVariableValue)
+                            If intVariableValue >= 30 And strVariableValue <= 38 Then
+                                cboCHB2.Text = Chr(19 + strVariableValue)
                             End If
                             If intVariableValue = 39 Then
                                 cboCHB2.Text = "0"
@@ -359,8 +359,8 @@ Partial Public Class frmMain
                             If intVariableValue >= 4 And strVariableValue <= 29 Then
                                 cboCHB3.Text = Chr(93 + strVariableValue)
                             End If
-                            If intVariableValue >= 31 And strVariableValue <= 38 Then
-                                cboCHB3.Text = Chr(18 + strVariableValue)
+                            If intVariableValue >= 30 And strVariableValue <= 38 Then
+                                cboCHB3.Text = Chr(19 + strVariableValue)
                             End If
                             If intVariableValue = 39 Then
                                 cboCHB3.Text = "0"
@@ -370,8 +370,8 @@ Partial Public Class frmMain
                             If intVariableValue >= 4 And strVariableValue <= 29 Then
                                 cboCHB4.Text = Chr(93 + strVariableValue)
                             End If
-                            If intVariableValue >= 31 And strVariableValue <= 38 Then
-                                cboCHB4.Text = Chr(18 + strVariableValue)
+                            If intVariableValue >= 30 And strVariableValue <= 38 Then
+                                cboCHB4.Text = Chr(19 + strVariableValue)
                             End If
                             If intVariableValue = 39 Then
                                 cboCHB4.Text = "0"
@@ -382,8 +382,8 @@ Partial Public Class frmMain
                             If intVariableValue >= 4 And strVariableValue <= 29 Then
                                 cboTTLIn1.Text = Chr(93 + strVariableValue)
                             End If
-                            If intVariableValue >= 31 And strVariableValue <= 38 Then
-                                cboTTLIn1.Text = Chr(18 + strVariableValue)
+                            If intVariableValue >= 30 And strVariableValue <= 38 Then
+                                cboTTLIn1.Text = Chr(19 + strVariableValue)
                             End If
                             If intVariableValue = 39 Then
                                 cboTTLIn1.Text = "0"
@@ -393,8 +393,8 @@ Partial Public Class frmMain
                             If intVariableValue >= 4 And strVariableValue <= 29 Then
                                 cboTTLIn2.Text = Chr(93 + strVariableValue)
                             End If
-                            If intVariableValue >= 31 And strVariableValue <= 38 Then
-                                cboTTLIn2.Text = Chr(18 + strVariableValue)
+                            If intVariableValue >= 30 And strVariableValue <= 38 Then
+                                cboTTLIn2.Text = Chr(19 + strVariableValue)
                             End If
                             If intVariableValue = 39 Then
                                 cboTTLIn2.Text = "0"

@@ -288,16 +288,21 @@ Partial Public Class frmMain
 		strRunnerPath = System.Windows.Forms.Application.StartupPath & "\"
 
 		' The control file is reopened on every tick, so it can be changed while the timer runs.
-		' It must exist in the startup folder.
+		' Until it exists in the startup folder, the tick does nothing.
+		If My.Computer.FileSystem.FileExists(strRunnerPath & "QUARORIX_runner.txt") = False Then Exit Sub
+
 		fileRunner = My.Computer.FileSystem.OpenTextFileReader(strRunnerPath & "QUARORIX_runner.txt")
 
+		Try
 		strRecordPSLFilename = fileRunner.ReadLine()
 
 		booRunnerPSLActive = CBool(fileRunner.ReadLine)
 
+		Finally
 		fileRunner.Close()
 
 		fileRunner.Dispose()
+		End Try
 
 		' Should we start the PSL file recording?
 

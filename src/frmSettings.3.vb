@@ -330,10 +330,10 @@ Partial Public Class frmSettings
                                 ' and 29 + 93 = 122 gives "z".
                                 cboCHB0.Text = Chr(strVariableValue + 93)
                             End If
-                            If intVariableValue >= 31 And strVariableValue <= 38 Then
-                                ' Codes 31 to 38 become digits. 31 + 18 = 49 gives "1", and 38 +
-                                ' 18 = 56 gives "8".
-                                cboCHB0.Text = Chr(strVariableValue + 18)
+                            If intVariableValue >= 30 And strVariableValue <= 38 Then
+                                ' Codes 30 to 38 become digits. 30 + 19 = 49 gives "1", and 38 +
+                                ' 19 = 57 gives "9".
+                                cboCHB0.Text = Chr(strVariableValue + 19)
                             End If
                             If intVariableValue = 39 Then
                                 ' Code 39 is shown as the digit zero.
@@ -341,13 +341,13 @@ Partial Public Class frmSettings
                             End If
                         Case "CHB1"
                             intVariableValue = CInt(strVariableValue)
-                            ' Same mapping as CHB0: 4 to 29 give "a" to "z", 31 to 38 give "1" to
-                            ' "8", and 39 gives "0".
+                            ' Same mapping as CHB0: 4 to 29 give "a" to "z", 30 to 38 give "1" to
+                            ' "9", and 39 gives "0".
                             If intVariableValue >= 4 And strVariableValue <= 29 Then
                                 cboCHB1.Text = Chr(strVariableValue + 93)
                             End If
-                            If intVariableValue >= 31 And strVariableValue <= 38 Then
-                                cboCHB1.Text = Chr(strVariableValue + 18)
+                            If intVariableValue >= 30 And strVariableValue <= 38 Then
+                                cboCHB1.Text = Chr(strVariableValue + 19)
                             End If
                             If intVariableValue = 39 Then
                                 cboCHB1.Text = "0"
@@ -358,8 +358,8 @@ Partial Public Class frmSettings
                             If intVariableValue >= 4 And strVariableValue <= 29 Then
                                 cboCHB2.Text = Chr(strVariableValue + 93)
                             End If
-                            If intVariableValue >= 31 And strVariableValue <= 38 Then
-                                cboCHB2.Text = Chr(strVariableValue + 18)
+                            If intVariableValue >= 30 And strVariableValue <= 38 Then
+                                cboCHB2.Text = Chr(strVariableValue + 19)
                             End If
                             If intVariableValue = 39 Then
                                 cboCHB2.Text = "0"
@@ -370,8 +370,8 @@ Partial Public Class frmSettings
                             If intVariableValue >= 4 And strVariableValue <= 29 Then
                                 cboCHB3.Text = Chr(strVariableValue + 93)
                             End If
-                            If intVariableValue >= 31 And strVariableValue <= 38 Then
-                                cboCHB3.Text = Chr(strVariableValue + 18)
+                            If intVariableValue >= 30 And strVariableValue <= 38 Then
+                                cboCHB3.Text = Chr(strVariableValue + 19)
                             End If
                             If intVariableValue = 39 Then
                                 cboCHB3.Text = "0"
@@ -382,8 +382,8 @@ Partial Public Class frmSettings
                             If intVariableValue >= 4 And strVariableValue <= 29 Then
                                 cboCHB4.Text = Chr(strVariableValue + 93)
                             End If
-                            If intVariableValue >= 31 And strVariableValue <= 38 Then
-                                cboCHB4.Text = Chr(strVariableValue + 18)
+                            If intVariableValue >= 30 And strVariableValue <= 38 Then
+                                cboCHB4.Text = Chr(strVariableValue + 19)
                             End If
                             If intVariableValue = 39 Then
                                 cboCHB4.Text = "0"
@@ -395,8 +395,8 @@ Partial Public Class frmSettings
                             If intVariableValue >= 4 And strVariableValue <= 29 Then
                                 cboTTLIn1.Text = Chr(strVariableValue + 93)
                             End If
-                            If intVariableValue >= 31 And strVariableValue <= 38 Then
-                                cboTTLIn1.Text = Chr(strVariableValue + 18)
+                            If intVariableValue >= 30 And strVariableValue <= 38 Then
+                                cboTTLIn1.Text = Chr(strVariableValue + 19)
                             End If
                             If intVariableValue = 39 Then
                                 cboTTLIn1.Text = "0"
@@ -407,8 +407,8 @@ Partial Public Class frmSettings
                             If intVariableValue >= 4 And strVariableValue <= 29 Then
                                 cboTTLIn2.Text = Chr(strVariableValue + 93)
                             End If
-                            If intVariableValue >= 31 And strVariableValue <= 38 Then
-                                cboTTLIn2.Text = Chr(strVariableValue + 18)
+                            If intVariableValue >= 30 And strVariableValue <= 38 Then
+                                cboTTLIn2.Text = Chr(strVariableValue + 19)
                             End If
                             If intVariableValue = 39 Then
                                 cboTTLIn2.Text = "0"

@@ -246,12 +246,12 @@ Partial Public Class frmSettings
         strCHBConvertedValue = cboCHB0.Text
         ' This is the same mapping as the send path, but the number is stored padded to four
         ' digits, so "a" is saved as "0004" where the send path writes "4".
-        intChar = Asc(strCHBConvertedValue)
+        If strCHBConvertedValue = "" Then intChar = 0 Else intChar = Asc(strCHBConvertedValue)
         If intChar >= 97 And intChar <= 123 Then
             intChar = intChar - 93
         End If
         If intChar >= 49 And intChar <= 57 Then
-            intChar = intChar - 18
+            intChar = intChar - 19
         End If
         If intChar = 48 Then
             intChar = 39
@@ -260,12 +260,12 @@ Partial Public Class frmSettings
         SaveConfigSettings("CHB0", strCHBConvertedValue)
 
         strCHBConvertedValue = cboCHB1.Text
-        intChar = Asc(strCHBConvertedValue)
+        If strCHBConvertedValue = "" Then intChar = 0 Else intChar = Asc(strCHBConvertedValue)
         If intChar >= 97 And intChar <= 123 Then
             intChar = intChar - 93
         End If
         If intChar >= 49 And intChar <= 57 Then
-            intChar = intChar - 18
+            intChar = intChar - 19
         End If
         If intChar = 48 Then
             intChar = 39
@@ -274,12 +274,12 @@ Partial Public Class frmSettings
         SaveConfigSettings("CHB1", strCHBConvertedValue)
 
         strCHBConvertedValue = cboCHB2.Text
-        intChar = Asc(strCHBConvertedValue)
+        If strCHBConvertedValue = "" Then intChar = 0 Else intChar = Asc(strCHBConvertedValue)
         If intChar >= 97 And intChar <= 123 Then
             intChar = intChar - 93
         End If
         If intChar >= 49 And intChar <= 57 Then
-            intChar = intChar - 18
+            intChar = intChar - 19
         End If
         If intChar = 48 Then
             intChar = 39
@@ -288,12 +288,12 @@ Partial Public Class frmSettings
         SaveConfigSettings("CHB2", strCHBConvertedValue)
 
         strCHBConvertedValue = cboCHB3.Text
-        intChar = Asc(strCHBConvertedValue)
+        If strCHBConvertedValue = "" Then intChar = 0 Else intChar = Asc(strCHBConvertedValue)
         If intChar >= 97 And intChar <= 123 Then
             intChar = intChar - 93
         End If
         If intChar >= 49 And intChar <= 57 Then
-            intChar = intChar - 18
+            intChar = intChar - 19
         End If
         If intChar = 48 Then
             intChar = 39
@@ -302,12 +302,12 @@ Partial Public Class frmSettings
         SaveConfigSettings("CHB3", strCHBConvertedValue)
 
         strCHBConvertedValue = cboCHB4.Text
-        intChar = Asc(strCHBConvertedValue)
+        If strCHBConvertedValue = "" Then intChar = 0 Else intChar = Asc(strCHBConvertedValue)
         If intChar >= 97 And intChar <= 123 Then
             intChar = intChar - 93
         End If
         If intChar >= 49 And intChar <= 57 Then
-            intChar = intChar - 18
+            intChar = intChar - 19
         End If
         If intChar = 48 Then
             intChar = 39
@@ -443,18 +443,18 @@ Partial Public Class frmSettings
         '*** Socket designation (CHB) ***
         '*** CHB0
         strCHBConvertedValue = cboCHB0.Text
-        ' Only the first character of the box is used, and the box must hold text, because Asc
-        ' raises an error on an empty string. Lowercase codes 97 to 123 drop by 93, so "a" becomes
-        ' 4. Digits "1" to "9" (49 to 57) drop by 18, so "1" becomes 31, and "0" (48) becomes 39.
-        ' Any other character is sent as its own code, so "A" stays 65.
-        intChar = Asc(strCHBConvertedValue)
+        ' Only the first character of the box is used, and an empty box is sent as 0, no key,
+        ' because Asc raises an error on an empty string. Lowercase codes 97 to 123 drop by 93, so
+        ' "a" becomes 4. Digits "1" to "9" (49 to 57) drop by 19, so "1" becomes 30, and "0" (48)
+        ' becomes 39. Any other character is sent as its own code, so "A" stays 65.
+        If strCHBConvertedValue = "" Then intChar = 0 Else intChar = Asc(strCHBConvertedValue)
         ' The three tests cannot chain, because a shifted letter lands on 4 to 30 and a shifted
-        ' digit on 31 to 39, and neither range is matched by a later test.
+        ' digit on 30 to 38, and neither range is matched by a later test.
         If intChar >= 97 And intChar <= 123 Then
             intChar = intChar - 93
         End If
         If intChar >= 49 And intChar <= 57 Then
-            intChar = intChar - 18
+            intChar = intChar - 19
         End If
         If intChar = 48 Then
             intChar = 39
@@ -465,12 +465,12 @@ Partial Public Class frmSettings
 
         '*** CHB1
         strCHBConvertedValue = cboCHB1.Text
-        intChar = Asc(strCHBConvertedValue)
+        If strCHBConvertedValue = "" Then intChar = 0 Else intChar = Asc(strCHBConvertedValue)
         If intChar >= 97 And intChar <= 123 Then
             intChar = intChar - 93
         End If
         If intChar >= 49 And intChar <= 57 Then
-            intChar = intChar - 18
+            intChar = intChar - 19
         End If
         If intChar = 48 Then
             intChar = 39
@@ -481,12 +481,12 @@ Partial Public Class frmSettings
 
         '*** CHB2
         strCHBConvertedValue = cboCHB2.Text
-        intChar = Asc(strCHBConvertedValue)
+        If strCHBConvertedValue = "" Then intChar = 0 Else intChar = Asc(strCHBConvertedValue)
         If intChar >= 97 And intChar <= 123 Then
             intChar = intChar - 93
         End If
         If intChar >= 49 And intChar <= 57 Then
-            intChar = intChar - 18
+            intChar = intChar - 19
         End If
         If intChar = 48 Then
             intChar = 39
@@ -497,12 +497,12 @@ Partial Public Class frmSettings
 
         '*** CHB3
         strCHBConvertedValue = cboCHB3.Text
-        intChar = Asc(strCHBConvertedValue)
+        If strCHBConvertedValue = "" Then intChar = 0 Else intChar = Asc(strCHBConvertedValue)
         If intChar >= 97 And intChar <= 123 Then
             intChar = intChar - 93
         End If
         If intChar >= 49 And intChar <= 57 Then
-            intChar = intChar - 18
+            intChar = intChar - 19
         End If
         If intChar = 48 Then
             intChar = 39
@@ -513,12 +513,12 @@ Partial Public Class frmSettings
 
         '*** CHB4
         strCHBConvertedValue = cboCHB4.Text
-        intChar = Asc(strCHBConvertedValue)
+        If strCHBConvertedValue = "" Then intChar = 0 Else intChar = Asc(strCHBConvertedValue)
         If intChar >= 97 And intChar <= 123 Then
             intChar = intChar - 93
         End If
         If intChar >= 49 And intChar <= 57 Then
-            intChar = intChar - 18
+            intChar = intChar - 19
         End If
         If intChar = 48 Then
             intChar = 39
@@ -532,12 +532,12 @@ Partial Public Class frmSettings
         strCHBConvertedValue = Me.cboTTLIn1.Text
         ' The two TTL inputs use the same character mapping as the CHB boxes and go out under CHT0
         ' and CHT1.
-        intChar = Asc(strCHBConvertedValue)
+        If strCHBConvertedValue = "" Then intChar = 0 Else intChar = Asc(strCHBConvertedValue)
         If intChar >= 97 And intChar <= 123 Then
             intChar = intChar - 93
         End If
         If intChar >= 49 And intChar <= 57 Then
-            intChar = intChar - 18
+            intChar = intChar - 19
         End If
         If intChar = 48 Then
             intChar = 39
@@ -548,12 +548,12 @@ Partial Public Class frmSettings
 
         '*** TTL(TT1) Input 2
         strCHBConvertedValue = Me.cboTTLIn2.Text
-        intChar = Asc(strCHBConvertedValue)
+        If strCHBConvertedValue = "" Then intChar = 0 Else intChar = Asc(strCHBConvertedValue)
         If intChar >= 97 And intChar <= 123 Then
             intChar = intChar - 93
         End If
         If intChar >= 49 And intChar <= 57 Then
-            intChar = intChar - 18
+            intChar = intChar - 19
         End If
         If intChar = 48 Then
             intChar = 39
@@ -780,12 +780,12 @@ Partial Public Class frmSettings
         ShowWaitCursor()
         ' Maximum is set from the raw line count, which is never less than the number of non-empty
         ' lines kept, so the index used as Value below never passes Maximum. Four lines ending in
-        ' a line break split into five elements and give a Maximum of 3.
-        prgProgressBar.Maximum = strSendAllSettingsValues.Length - 2
+        ' a line break split into five elements and give a Maximum of 4.
+        prgProgressBar.Maximum = strSendAllSettingsValues.Length - 1
 
 
         '*** Clear any empty lines from the control's values ***
-        For intCount = 0 To strSendAllSettingsValues.Length - 2
+        For intCount = 0 To strSendAllSettingsValues.Length - 1
             If strSendAllSettingsValues(intCount) <> "" Then
                 intCount2 = intCount2 + 1
                 strSendAllSettingsValues(intCount2) = strSendAllSettingsValues(intCount)

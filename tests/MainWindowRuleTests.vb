@@ -49,8 +49,9 @@ Public Class MainWindowRuleTests
                 Module1.strLastCommandSent = "RUNE"
             End Sub)
         Dim intThreshold As Integer = UiThread.Run(Function() Module1.intButtonDownThresholds(1))
-        ' A force equal to the threshold is no press; TTL status 3 lights both inputs.
-        Receive("" & Base71(intThreshold) & "000000003" & vbLf)
+        ' An empty line and a short reply are no samples. A force equal to the threshold is no
+        ' press; TTL status 3 lights both inputs.
+        Receive(vbLf & "OK" & vbLf & Base71(intThreshold) & "000000003" & vbLf)
         Assert.True(UiThread.WaitFor(Function() frmMain.ledTTLin1.Value And frmMain.ledTTLin2.Value, 5))
         UiThread.Run(Sub() Assert.False(frmMain.swiButton1.Value))
         Receive(Base71(intThreshold + 1) & "000000000" & vbLf & Base71(400) & "000000000" & vbLf & Base71(90) & "000000000" & vbLf)

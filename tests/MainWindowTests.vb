@@ -63,6 +63,8 @@ Public Class MainWindowTests
                 Assert.Equal("230400", frmMain.txtSerialSpeed.Text)
                 Assert.Equal(20, Module1.intButtonDownThresholds(5))
                 Assert.True(frmMain.chkChannel3Installed.Checked)
+                ' Key codes 30 and 34 are the keys "1" and "5".
+                Assert.Equal({"1", "5"}, {frmMain.cboCHB0.Text, frmMain.cboCHB4.Text})
             End Sub)
         UiThread.Run(Sub() frmMain.cmdDisconnect.PerformClick())
         UiThread.Run(
@@ -98,6 +100,10 @@ Public Class MainWindowTests
                 frmMain.cmdButton2Copy.PerformClick()
                 Assert.Contains("849", Clipboard.GetText().Replace("850", "849").Replace("851", "849"))
                 frmMain.txtStreamCutoff.Text = "150"
+                frmMain.cmdStreamCutoff.PerformClick()
+                Assert.Equal(150, frmMain.tmrButtonStreaming.Interval)
+                ' An empty box keeps the cutoff.
+                frmMain.txtStreamCutoff.Text = ""
                 frmMain.cmdStreamCutoff.PerformClick()
                 Assert.Equal(150, frmMain.tmrButtonStreaming.Interval)
             End Sub)
@@ -143,9 +149,14 @@ Public Class MainWindowTests
         Dim strFile As String = Path.Combine(Path.GetTempPath(), "quarorix-j5.psl")
         Dim strRunner As String = Path.Combine(Application.StartupPath, "QUARORIX_runner.txt")
         File.Delete(strFile)
-        File.WriteAllText(strRunner, strFile & vbCrLf & "True" & vbCrLf)
+        File.Delete(strRunner)
+        UiThread.lstMessages.Clear()
         Try
+            ' Until its file is there, the runner waits.
             UiThread.Run(Sub() frmMain.ToolStripButtonRunner.PerformClick())
+            Threading.Thread.Sleep(1500)
+            Assert.Equal("", UiThread.MessagesShown())
+            File.WriteAllText(strRunner, strFile & vbCrLf & "True" & vbCrLf)
             Assert.True(UiThread.WaitFor(Function() Module1.booPSLFileRecording, 10))
             Assert.Equal("Runner mode", UiThread.Run(Function() frmMain.txtMode.Text))
             PadStandIn.Send("press 5 300 200")

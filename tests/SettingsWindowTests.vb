@@ -146,7 +146,10 @@ Public Class SettingsWindowTests
                     Assert.Equal("7", frmSettings.cboTTLIn2.Text)
                     ' Ctrl+Shift+Alt+D shows the box; lines typed into it end in LF alone here.
                     frmSettings.grpAllSettings.Visible = True
-                    frmSettings.txtSendAllSettings.Text = "DBT2" & vbLf & "45" & vbLf
+                    frmSettings.txtSendAllSettings.Text = ""
+                    frmSettings.cmdSendAllSettings.PerformClick()
+                    ' The last line is sent without a line break after it too.
+                    frmSettings.txtSendAllSettings.Text = "DBT2" & vbLf & "45"
                     frmSettings.cmdSendAllSettings.PerformClick()
                     frmSettings.grpAllSettings.Visible = False
                 End Sub)
@@ -252,8 +255,8 @@ Public Class SettingsWindowTests
                     frmParse.cboCHB4.Text = "k"
                     frmParse.chkLEDC.Checked = True
                     QUARORIX.Module1.strGetSettings = Join({"MODL=A=B", "", "DICH=101", "DBT3=42", "UBT4=7", "TAR1=81234",
-                        "CAL2=2222", "SERC=1", "TTLC=1", "LEDC=0", "KDEB=33", "CHB0=4", "CHB1=29", "CHB2=31", "CHB3=39",
-                        "CHB4=30", "CHT0=38", "CHT1=5", "STOP"}, vbCrLf) & vbCrLf
+                        "CAL2=2222", "SERC=1", "TTLC=1", "LEDC=0", "KDEB=33", "CHB0=4", "CHB1=29", "CHB2=30", "CHB3=39",
+                        "CHB4=40", "CHT0=38", "CHT1=5", "STOP"}, vbCrLf) & vbCrLf
                     QUARORIX.Module1.strBufferCompleteData = "STOP"
                     QUARORIX.Module1.strLastCommandSent = "GSET"
                     QUARORIX.Module1.booGSETSTOPReceived = True
@@ -277,9 +280,9 @@ Public Class SettingsWindowTests
                     Assert.True(frmParse.chkTTLO.Checked)
                     Assert.False(frmParse.chkLEDC.Checked)
                     Assert.Equal(33D, frmParse.numHIDDebounceWindow.Value)
-                    ' Key codes: 4 to 29 are "a" to "z", 31 to 38 are "1" to "8", 39 is "0", and any
+                    ' Key codes: 4 to 29 are "a" to "z", 30 to 38 are "1" to "9", 39 is "0", and any
                     ' other leaves the box as it was.
-                    Assert.Equal({"a", "z", "1", "0", "k", "8", "b"}, {frmParse.cboCHB0.Text, frmParse.cboCHB1.Text,
+                    Assert.Equal({"a", "z", "1", "0", "k", "9", "b"}, {frmParse.cboCHB0.Text, frmParse.cboCHB1.Text,
                         frmParse.cboCHB2.Text, frmParse.cboCHB3.Text, frmParse.cboCHB4.Text, frmParse.cboTTLIn1.Text,
                         frmParse.cboTTLIn2.Text})
                 End Sub)
@@ -309,25 +312,27 @@ Public Class SettingsWindowTests
                     frmSettings.cboCHB0.Text = "a"
                     frmSettings.cboCHB1.Text = "z"
                     frmSettings.cboCHB2.Text = "1"
-                    frmSettings.cboCHB3.Text = "8"
+                    frmSettings.cboCHB3.Text = "9"
                     frmSettings.cboCHB4.Text = "0"
-                    frmSettings.cboTTLIn1.Text = "m"
+                    ' An empty box is no key.
+                    frmSettings.cboTTLIn1.Text = ""
                     frmSettings.cmdSendSettingsToQUARORIX.PerformClick()
                 End Sub)
             GetSettings()
             Dim strDump As String = UiThread.Run(Function() QUARORIX.Module1.strGetSettings)
-            For Each strLine As String In {"SERC=1", "LEDC=0", "DBT3=0", "CHB0=4", "CHB1=29", "CHB2=31", "CHB3=38", "CHB4=39", "CHT0=16"}
+            For Each strLine As String In {"SERC=1", "LEDC=0", "DBT3=0", "CHB0=4", "CHB1=29", "CHB2=30", "CHB3=38", "CHB4=39", "CHT0=0"}
                 Assert.Contains(strLine & vbCrLf, strDump)
             Next
             UiThread.Run(
                 Sub()
+                    frmSettings.cboCHB0.Text = ""
                     frmSettings.cmdTest.Visible = True
                     frmSettings.cmdTest.PerformClick()
                     frmSettings.cmdTest.Visible = False
                 End Sub)
             Dim xmlConfig As New Xml.XmlDocument()
             xmlConfig.Load(AppDomain.CurrentDomain.SetupInformation.ConfigurationFile)
-            For Each strSetting As String In {"SERC=0001", "DBT3=0000", "CALW=0100", "CHB1=0029", "CHB4=0039", "TAR0=" & UiThread.Run(Function() frmSettings.txtTAR0.Text)}
+            For Each strSetting As String In {"SERC=0001", "DBT3=0000", "CALW=0100", "CHB0=0000", "CHB1=0029", "CHB4=0039", "TAR0=" & UiThread.Run(Function() frmSettings.txtTAR0.Text)}
                 Assert.Equal(strSetting.Substring(5), xmlConfig.SelectSingleNode("/configuration/appSettings/add[@key='" & strSetting.Substring(0, 4) & "']/@value").Value)
             Next
         Finally

@@ -158,8 +158,8 @@ Module modPad
             dicSettings("CAL" & i) = "" & CLng(100 * dblCountsPerGram(i))
             dicSettings("DBT" & i) = "20"
             dicSettings("UBT" & i) = "10"
-            ' Key codes 31 to 35 are the keys "1" to "5".
-            dicSettings("CHB" & i) = "" & (31 + i)
+            ' Key codes 30 to 34 are the keys "1" to "5".
+            dicSettings("CHB" & i) = "" & (30 + i)
         Next
         dicSettings("SERC") = "0"
         dicSettings("STRC") = "1"
