@@ -92,6 +92,7 @@ Public Class frmTimeLockQUARORIXDataMDI
     ''' there is one line per row, with tabs only between fields.
     ''' </summary>
     Public Sub ExportQUARORIXSpreadsheetToTabFile()
+        Dim swStreamWriter As System.IO.StreamWriter = Nothing
         Try
             Dim strText1 As String
             Dim strText2 As String
@@ -111,7 +112,7 @@ Public Class frmTimeLockQUARORIXDataMDI
                     Application.DoEvents()
                     ' FileMode.Create replaces any existing file of that name.
                     Dim fsStreamOut As New System.IO.FileStream(strFilePath, IO.FileMode.Create, IO.FileAccess.Write)
-                    Dim swStreamWriter As New System.IO.StreamWriter(fsStreamOut)
+                    swStreamWriter = New System.IO.StreamWriter(fsStreamOut)
 
                     Dim intRows As Integer
                     Dim intCol As Integer
@@ -155,6 +156,8 @@ Public Class frmTimeLockQUARORIXDataMDI
                 End If
             End If
         Catch ex As Exception
+            ' Closing the writer closes the file stream too.
+            If swStreamWriter IsNot Nothing Then swStreamWriter.Close()
             MessageBox.Show("Cannot export. File may be be locked, corrupt or not the correct version for this software. Please try another file." & vbCrLf & vbCrLf & "Error message:" & vbCrLf & vbCrLf & ex.Message & vbCrLf & vbCrLf & ex.StackTrace & "", "Timelock Experiment Data to QUARORIX Log File", MessageBoxButtons.OKCancel, MessageBoxIcon.Error)
             Call ShowCursor()
             frmTimeLockMDI.lblStatusUpdate.Text = "Ready"
