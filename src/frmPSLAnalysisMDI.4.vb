@@ -393,6 +393,9 @@ Partial Public Class frmPSLAnalysisMDI
                     strHourMinuteSeconds = Trim(arrLine(3))
 
                     If Button1GraphDataToolStripMenuItem.Checked = True Then
+                        ' A log whose lines are shorter than the estimate assumes holds more
+                        ' samples, so the grid grows by another 1,000 rows whenever it is full.
+                        If lngLineCounter - 2 >= frmButton1MDI.fpTimingDataB1.Sheets(0).Rows.Count Then frmButton1MDI.fpTimingDataB1.Sheets(0).Rows.Count = lngLineCounter - 2 + 1000
                         ' Grid columns are 0 for force, 1 and 2 copied from fields 1 and 2, and 3
                         ' and 4 for the two LED flags.
                         frmButton1MDI.fpTimingDataB1.Sheets(0).Cells(lngLineCounter - 2, 1).Value = arrLine(1)
@@ -421,6 +424,7 @@ Partial Public Class frmPSLAnalysisMDI
                         frmButton1MDI.fpTimingDataB1.Sheets(0).Cells(lngLineCounter - 2, 4).Value = intLEDButton2Power
                     End If
                     If Button2GraphDataToolStripMenuItem.Checked = True Then
+                        If lngLineCounter - 2 >= frmButton2MDI.fpTimingDataB2.Sheets(0).Rows.Count Then frmButton2MDI.fpTimingDataB2.Sheets(0).Rows.Count = lngLineCounter - 2 + 1000
                         frmButton2MDI.fpTimingDataB2.Sheets(0).Cells(lngLineCounter - 2, 1).Value = arrLine(1)
                         frmButton2MDI.fpTimingDataB2.Sheets(0).Cells(lngLineCounter - 2, 2).Value = arrLine(2)
                         strBase71B2 = Mid(arrLine(3), 3, 2)
@@ -437,6 +441,7 @@ Partial Public Class frmPSLAnalysisMDI
                         frmButton2MDI.fpTimingDataB2.Sheets(0).Cells(lngLineCounter - 2, 4).Value = intLEDButton2Power
                     End If
                     If Button3GraphDataToolStripMenuItem.Checked = True Then
+                        If lngLineCounter - 2 >= frmButton3MDI.fpTimingDataB3.Sheets(0).Rows.Count Then frmButton3MDI.fpTimingDataB3.Sheets(0).Rows.Count = lngLineCounter - 2 + 1000
                         frmButton3MDI.fpTimingDataB3.Sheets(0).Cells(lngLineCounter - 2, 1).Value = arrLine(1)
                         frmButton3MDI.fpTimingDataB3.Sheets(0).Cells(lngLineCounter - 2, 2).Value = arrLine(2)
                         strBase71B3 = Mid(arrLine(3), 5, 2)
@@ -453,6 +458,7 @@ Partial Public Class frmPSLAnalysisMDI
                         frmButton3MDI.fpTimingDataB3.Sheets(0).Cells(lngLineCounter - 2, 4).Value = intLEDButton2Power
                     End If
                     If Button4GraphDataToolStripMenuItem.Checked = True Then
+                        If lngLineCounter - 2 >= frmButton4MDI.fpTimingDataB4.Sheets(0).Rows.Count Then frmButton4MDI.fpTimingDataB4.Sheets(0).Rows.Count = lngLineCounter - 2 + 1000
                         frmButton4MDI.fpTimingDataB4.Sheets(0).Cells(lngLineCounter - 2, 1).Value = arrLine(1)
                         frmButton4MDI.fpTimingDataB4.Sheets(0).Cells(lngLineCounter - 2, 2).Value = arrLine(2)
                         strBase71B4 = Mid(arrLine(3), 7, 2)
@@ -469,6 +475,7 @@ Partial Public Class frmPSLAnalysisMDI
                         frmButton4MDI.fpTimingDataB4.Sheets(0).Cells(lngLineCounter - 2, 4).Value = intLEDButton2Power
                     End If
                     If Button5GraphDataToolStripMenuItem.Checked = True Then
+                        If lngLineCounter - 2 >= frmButton5MDI.fpTimingDataB5.Sheets(0).Rows.Count Then frmButton5MDI.fpTimingDataB5.Sheets(0).Rows.Count = lngLineCounter - 2 + 1000
                         frmButton5MDI.fpTimingDataB5.Sheets(0).Cells(lngLineCounter - 2, 1).Value = arrLine(1)
                         frmButton5MDI.fpTimingDataB5.Sheets(0).Cells(lngLineCounter - 2, 2).Value = arrLine(2)
                         strBase71B5 = Mid(arrLine(3), 9, 2)
@@ -492,13 +499,13 @@ SkipLoadRawDataFromFile2:
             srRecordPSLFile.Close()
             srRecordPSLFile.Dispose()
 
-            ' This removes every row from the first unfilled one to the end of the allocation. For
-            ' example, 2000 allocated rows and 990 samples remove 1010 rows starting at row 990.
-            If Button1GraphDataToolStripMenuItem.Checked = True Then frmButton1MDI.fpTimingDataB1.Sheets(0).RemoveRows(lngLineCounter - 2, (intDataLines + 1000) - (lngLineCounter - 2))
-            If Button2GraphDataToolStripMenuItem.Checked = True Then frmButton2MDI.fpTimingDataB2.Sheets(0).RemoveRows(lngLineCounter - 2, (intDataLines + 1000) - (lngLineCounter - 2))
-            If Button3GraphDataToolStripMenuItem.Checked = True Then frmButton3MDI.fpTimingDataB3.Sheets(0).RemoveRows(lngLineCounter - 2, (intDataLines + 1000) - (lngLineCounter - 2))
-            If Button4GraphDataToolStripMenuItem.Checked = True Then frmButton4MDI.fpTimingDataB4.Sheets(0).RemoveRows(lngLineCounter - 2, (intDataLines + 1000) - (lngLineCounter - 2))
-            If Button5GraphDataToolStripMenuItem.Checked = True Then frmButton5MDI.fpTimingDataB5.Sheets(0).RemoveRows(lngLineCounter - 2, (intDataLines + 1000) - (lngLineCounter - 2))
+            ' This removes every row from the first unfilled one to the end of the grid. For
+            ' example, 2000 grid rows and 990 samples remove 1010 rows starting at row 990.
+            If Button1GraphDataToolStripMenuItem.Checked = True Then frmButton1MDI.fpTimingDataB1.Sheets(0).RemoveRows(lngLineCounter - 2, frmButton1MDI.fpTimingDataB1.Sheets(0).Rows.Count - (lngLineCounter - 2))
+            If Button2GraphDataToolStripMenuItem.Checked = True Then frmButton2MDI.fpTimingDataB2.Sheets(0).RemoveRows(lngLineCounter - 2, frmButton2MDI.fpTimingDataB2.Sheets(0).Rows.Count - (lngLineCounter - 2))
+            If Button3GraphDataToolStripMenuItem.Checked = True Then frmButton3MDI.fpTimingDataB3.Sheets(0).RemoveRows(lngLineCounter - 2, frmButton3MDI.fpTimingDataB3.Sheets(0).Rows.Count - (lngLineCounter - 2))
+            If Button4GraphDataToolStripMenuItem.Checked = True Then frmButton4MDI.fpTimingDataB4.Sheets(0).RemoveRows(lngLineCounter - 2, frmButton4MDI.fpTimingDataB4.Sheets(0).Rows.Count - (lngLineCounter - 2))
+            If Button5GraphDataToolStripMenuItem.Checked = True Then frmButton5MDI.fpTimingDataB5.Sheets(0).RemoveRows(lngLineCounter - 2, frmButton5MDI.fpTimingDataB5.Sheets(0).Rows.Count - (lngLineCounter - 2))
 
             ' Grids of unchecked buttons are not resized or filled in this method, so only checked
             ' grids count here. lngDataRows ends as the row count of the highest-numbered checked
