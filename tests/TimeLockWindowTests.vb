@@ -463,12 +463,8 @@ Public Class TimeLockWindowTests
         OpenWindow()
         Try
             OpenFiles(WriteExperiment("a.csv", strExperimentA), "")
-            UiThread.Run(
-                Sub()
-                    frmTimeLock.GetType().GetField("strTABFilename", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(frmTimeLock, strTAB)
-                    CallPrivate(frmTimeLock, "NEW_ExpGen_Timelockfile")
-                    CallPrivate(frmTimeLock, "NEW_ExpGen_Timelockfile_Pass2")
-                End Sub)
+            RunPass(strTAB, "NEW_ExpGen_Timelockfile")
+            RunPass(strTAB, "NEW_ExpGen_Timelockfile_Pass2")
             Dim strLines() As String = File.ReadAllLines(strTAB)
             Assert.Equal(strPSLHeader.Concat({"JALROTEC QUARORIX Raw Data" & vbTab & "PC RTC"}), strLines.Take(38))
             Assert.Equal("[END]", strLines.Last())
