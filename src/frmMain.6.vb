@@ -6,7 +6,6 @@ Imports FarPoint.Win.Spread
 Imports FarPoint.Win.Spread.Model
 Imports NationalInstruments.UI
 Imports NationalInstruments.UI.WindowsForms
-Imports WinFormsRenderer = NationalInstruments.UI.WindowsForms
 
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
