@@ -220,10 +220,10 @@ Partial Public Class frmMain
 
         Dim strData As String
         Dim intData As Integer
-        Dim dblData As Double
+        Dim dblTime As Double
         Dim table As New DataTable()
 
-        dblData = 2.5
+        dblTime = 2.5
 
         If strButton1GlobalData <> vbNullString Then
 
@@ -240,10 +240,10 @@ Partial Public Class frmMain
                     ' fractional readings to whole numbers before they reach the Double column.
                     strData = Val(Trim(strLine))
                     intData = strData
-                    table.Rows.Add(intData, dblData)
+                    table.Rows.Add(intData, dblTime)
                     ' X steps by 2.5 per kept reading, starting at 2.5, so three readings sit at
                     ' 2.5, 5.0 and 7.5.
-                    dblData = dblData + 2.5
+                    dblTime = dblTime + 2.5
 
                 End If
 
