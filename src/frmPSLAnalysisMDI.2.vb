@@ -233,11 +233,11 @@ Partial Public Class frmPSLAnalysisMDI
 
         ' All five Y axes share one range taken from the highest force across all buttons, so the
         ' graphs can be compared by eye. The extra 10 keeps the peak below the top edge.
-        CType(frmButton1MDI.nicButton1.YAxes(0), Scale).Range = New Range(0, intHighestButtonForceOnAllButtons + 10)
-        CType(frmButton2MDI.nicButton2.YAxes(0), Scale).Range = New Range(0, intHighestButtonForceOnAllButtons + 10)
-        CType(frmButton3MDI.nicButton3.YAxes(0), Scale).Range = New Range(0, intHighestButtonForceOnAllButtons + 10)
-        CType(frmButton4MDI.nicButton4.YAxes(0), Scale).Range = New Range(0, intHighestButtonForceOnAllButtons + 10)
-        CType(frmButton5MDI.nicButton5.YAxes(0), Scale).Range = New Range(0, intHighestButtonForceOnAllButtons + 10)
+        frmButton1MDI.nicButton1.YAxes(0).Range = New Range(0, intHighestButtonForceOnAllButtons + 10)
+        frmButton2MDI.nicButton2.YAxes(0).Range = New Range(0, intHighestButtonForceOnAllButtons + 10)
+        frmButton3MDI.nicButton3.YAxes(0).Range = New Range(0, intHighestButtonForceOnAllButtons + 10)
+        frmButton4MDI.nicButton4.YAxes(0).Range = New Range(0, intHighestButtonForceOnAllButtons + 10)
+        frmButton5MDI.nicButton5.YAxes(0).Range = New Range(0, intHighestButtonForceOnAllButtons + 10)
 
         prgProgressBar.Value = 100
         prgProgressBar.Invalidate()
