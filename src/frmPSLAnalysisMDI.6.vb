@@ -6,7 +6,7 @@ Partial Public Class frmPSLAnalysisMDI
     'File parser variables
 
     Private Sub ConvertPSLFileToTabFileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConvertPSLFileToTabFileToolStripMenuItem.Click
-        Dim d As StreamWriter = Nothing
+        Dim swTabFile As StreamWriter = Nothing
         Dim reader As StreamReader = Nothing
         Try
 
@@ -110,7 +110,7 @@ Partial Public Class frmPSLAnalysisMDI
                         Application.DoEvents()
                         'Set a file object to re-write everything
                         Dim fs As FileStream = New FileStream(strDataFileCreated, FileMode.Create, FileAccess.Write)
-                        d = New StreamWriter(fs)
+                        swTabFile = New StreamWriter(fs)
                         reader = New StreamReader(strRecordPSLFilename)
 
                         'Read the Header info from the file
@@ -224,64 +224,64 @@ Partial Public Class frmPSLAnalysisMDI
 
                         'Write header to txt file
                         strPSLHeaderInfoLine = "[Model]" & ControlChars.NewLine & strPSLHeaderModel
-                        d.WriteLine(strPSLHeaderInfoLine)
+                        swTabFile.WriteLine(strPSLHeaderInfoLine)
                         strPSLHeaderInfoLine = "[Buttons Installed]"
-                        d.WriteLine(strPSLHeaderInfoLine)
+                        swTabFile.WriteLine(strPSLHeaderInfoLine)
                         ' Values are rejoined with ", " after trimming, so spacing in the output
                         ' may differ from the source line.
                         strPSLHeaderInfoLine = "" & strPSLHeaderButtonsInstalled(1) & ", " & strPSLHeaderButtonsInstalled(2) & ", " & strPSLHeaderButtonsInstalled(3) & ", " & strPSLHeaderButtonsInstalled(4) & ", " & strPSLHeaderButtonsInstalled(5) & ""
-                        d.WriteLine(strPSLHeaderInfoLine)
+                        swTabFile.WriteLine(strPSLHeaderInfoLine)
                         strPSLHeaderInfoLine = "[Firmware]" & ControlChars.NewLine & strPSLFirmwareVersion
-                        d.WriteLine(strPSLHeaderInfoLine)
+                        swTabFile.WriteLine(strPSLHeaderInfoLine)
                         strPSLHeaderInfoLine = "[Serial Speed]" & ControlChars.NewLine & intSerialSpeed
-                        d.WriteLine(strPSLHeaderInfoLine)
+                        swTabFile.WriteLine(strPSLHeaderInfoLine)
                         strPSLHeaderInfoLine = "[Stream Constantly]" & ControlChars.NewLine & booPSLConstantlyStreamEnabled
-                        d.WriteLine(strPSLHeaderInfoLine)
+                        swTabFile.WriteLine(strPSLHeaderInfoLine)
                         strPSLHeaderInfoLine = "[Stream When Threshold Reached]" & ControlChars.NewLine & booPSLStreamOnlyWhenThresholdReachedEnabled
-                        d.WriteLine(strPSLHeaderInfoLine)
+                        swTabFile.WriteLine(strPSLHeaderInfoLine)
                         strPSLHeaderInfoLine = "[Button Down Thresholds]"
-                        d.WriteLine(strPSLHeaderInfoLine)
+                        swTabFile.WriteLine(strPSLHeaderInfoLine)
                         strPSLHeaderInfoLine = "" & intPSLDownThresholds(1) & ", " & intPSLDownThresholds(2) & ", " & intPSLDownThresholds(3) & ", " & intPSLDownThresholds(4) & ", " & intPSLDownThresholds(5) & ""
-                        d.WriteLine(strPSLHeaderInfoLine)
+                        swTabFile.WriteLine(strPSLHeaderInfoLine)
                         strPSLHeaderInfoLine = "[Button Up Thresholds]"
-                        d.WriteLine(strPSLHeaderInfoLine)
+                        swTabFile.WriteLine(strPSLHeaderInfoLine)
                         strPSLHeaderInfoLine = "" & intPSLUpThresholds(1) & ", " & intPSLUpThresholds(2) & ", " & intPSLUpThresholds(3) & ", " & intPSLUpThresholds(4) & ", " & intPSLUpThresholds(5) & ""
-                        d.WriteLine(strPSLHeaderInfoLine)
+                        swTabFile.WriteLine(strPSLHeaderInfoLine)
                         strPSLHeaderInfoLine = "[TTL Event Mark When Threshold Reached]" & ControlChars.NewLine & booPSLTTLOutputsEnabled
-                        d.WriteLine(strPSLHeaderInfoLine)
+                        swTabFile.WriteLine(strPSLHeaderInfoLine)
                         strPSLHeaderInfoLine = "[Individual LEDS On When Threshold Reached]" & ControlChars.NewLine & booPSLLEDOuputsEnabled
-                        d.WriteLine(strPSLHeaderInfoLine)
+                        swTabFile.WriteLine(strPSLHeaderInfoLine)
                         strPSLHeaderInfoLine = "[Type Keystroke When Button Threshold Reached]" & ControlChars.NewLine & booKeyBoardOutputsEnabled
-                        d.WriteLine(strPSLHeaderInfoLine)
+                        swTabFile.WriteLine(strPSLHeaderInfoLine)
                         strPSLHeaderInfoLine = "[Keyboard Characters Debouncing Window]" & ControlChars.NewLine & intHIDDebounceWindow
-                        d.WriteLine(strPSLHeaderInfoLine)
+                        swTabFile.WriteLine(strPSLHeaderInfoLine)
                         strPSLHeaderInfoLine = "[Keyboard Characters To Type When Button Threshold Reached]"
-                        d.WriteLine(strPSLHeaderInfoLine)
+                        swTabFile.WriteLine(strPSLHeaderInfoLine)
                         ' Characters are trimmed when written, so surrounding spaces in the log's
                         ' character list are not kept.
                         strPSLHeaderInfoLine = "" & Trim(strPSLHIDCharsToOutput(1)) & ", " & Trim(strPSLHIDCharsToOutput(2)) & ", " & Trim(strPSLHIDCharsToOutput(3)) & ", " & Trim(strPSLHIDCharsToOutput(4)) & ", " & Trim(strPSLHIDCharsToOutput(5)) & ""
-                        d.WriteLine(strPSLHeaderInfoLine)
+                        swTabFile.WriteLine(strPSLHeaderInfoLine)
                         strPSLHeaderInfoLine = "[Type Keystroke For TTL Ins]" & ControlChars.NewLine & booPSLTTLEventMarkersToHIDEnabled
-                        d.WriteLine(strPSLHeaderInfoLine)
+                        swTabFile.WriteLine(strPSLHeaderInfoLine)
                         strPSLHeaderInfoLine = "[Keyboard Characters To Type When TTL In Onset]"
-                        d.WriteLine(strPSLHeaderInfoLine)
+                        swTabFile.WriteLine(strPSLHeaderInfoLine)
                         strPSLHeaderInfoLine = "" & Trim(strPSLHIDEventMarkCharsToOutput(1)) & ", " & Trim(strPSLHIDEventMarkCharsToOutput(2)) & ""
-                        d.WriteLine(strPSLHeaderInfoLine)
+                        swTabFile.WriteLine(strPSLHeaderInfoLine)
                         strPSLHeaderInfoLine = "[Calibration Weight]" & ControlChars.NewLine & intPSLCalibrationWeight
-                        d.WriteLine(strPSLHeaderInfoLine)
+                        swTabFile.WriteLine(strPSLHeaderInfoLine)
                         strPSLHeaderInfoLine = "[Tare Values For Each Button]"
-                        d.WriteLine(strPSLHeaderInfoLine)
+                        swTabFile.WriteLine(strPSLHeaderInfoLine)
                         strPSLHeaderInfoLine = "" & intPSLTAREValues(1) & ", " & intPSLTAREValues(2) & ", " & intPSLTAREValues(3) & ", " & intPSLTAREValues(4) & ", " & intPSLTAREValues(5) & ""
-                        d.WriteLine(strPSLHeaderInfoLine)
+                        swTabFile.WriteLine(strPSLHeaderInfoLine)
                         strPSLHeaderInfoLine = "[Calibration Values For Each Button]"
-                        d.WriteLine(strPSLHeaderInfoLine)
+                        swTabFile.WriteLine(strPSLHeaderInfoLine)
                         strPSLHeaderInfoLine = "" & intPSLCalibrationValues(1) & ", " & intPSLCalibrationValues(2) & ", " & intPSLCalibrationValues(3) & ", " & intPSLCalibrationValues(4) & ", " & intPSLCalibrationValues(5) & ""
-                        d.WriteLine(strPSLHeaderInfoLine)
+                        swTabFile.WriteLine(strPSLHeaderInfoLine)
 
-                        d.WriteLine("[START]")
+                        swTabFile.WriteLine("[START]")
                         ' These column titles must stay in step with the row built inside the
                         ' loop.
-                        d.WriteLine("JALROTEC QUARORIX Raw Data" & ControlChars.Tab & "PC RTC" & ControlChars.Tab & "Elapsed Windows HPC (mS)" & ControlChars.Tab & "B1 Force" & ControlChars.Tab & "B2 Force" & ControlChars.Tab & "B3 Force" & ControlChars.Tab & "B4 Force" & ControlChars.Tab & "B5 Force" & ControlChars.Tab & "TTL in 1" & ControlChars.Tab & "TTL in 2")
+                        swTabFile.WriteLine("JALROTEC QUARORIX Raw Data" & ControlChars.Tab & "PC RTC" & ControlChars.Tab & "Elapsed Windows HPC (mS)" & ControlChars.Tab & "B1 Force" & ControlChars.Tab & "B2 Force" & ControlChars.Tab & "B3 Force" & ControlChars.Tab & "B4 Force" & ControlChars.Tab & "B5 Force" & ControlChars.Tab & "TTL in 1" & ControlChars.Tab & "TTL in 2")
 
                         'Convert the Raw Data
                         line = reader.ReadLine()
@@ -350,7 +350,7 @@ Partial Public Class frmPSLAnalysisMDI
 
                                 'Write to tab delimited text file
                                 strPSLHeaderInfoLine = (line & ControlChars.Tab & strRawData(1) & ControlChars.Tab & strRawData(2) & ControlChars.Tab & intBase10B1 & ControlChars.Tab & intBase10B2 & ControlChars.Tab & intBase10B3 & ControlChars.Tab & intBase10B4 & ControlChars.Tab & intBase10B5 & ControlChars.Tab & intButton1Down & ControlChars.Tab & intButton2Down)
-                                d.WriteLine(strPSLHeaderInfoLine)
+                                swTabFile.WriteLine(strPSLHeaderInfoLine)
 
 
                                 MainProgressBar(lngLineCounter, lngLogLines)
@@ -358,12 +358,12 @@ Partial Public Class frmPSLAnalysisMDI
                             End If
                         Loop
 
-                        d.WriteLine("[END]")
+                        swTabFile.WriteLine("[END]")
                         reader.Close()
                         reader.Dispose()
                         ' Closing the writer flushes its buffered text; the FileStream is closed
                         ' after it.
-                        d.Close()
+                        swTabFile.Close()
                         fs.Close()
                         lblStatusUpdate.Text = "Converted " & lngLineCounter - 1 & " samples"
                         prgProgressBar.Value = 100
@@ -384,7 +384,7 @@ Partial Public Class frmPSLAnalysisMDI
             ' Any malformed header value, short data line or locked file lands here. The progress
             ' bar and status are reset so the form is ready for another try. Closing the writer
             ' keeps what was converted and closes the file stream with it.
-            If d IsNot Nothing Then d.Close()
+            If swTabFile IsNot Nothing Then swTabFile.Close()
             If reader IsNot Nothing Then reader.Close()
             MessageBox.Show("Cannot convert PSL file. File may be be corrupt, not the correct version for this software or locked. Please try another file." & vbCrLf & vbCrLf & "Error message:" & vbCrLf & vbCrLf & ex.Message & vbCrLf & vbCrLf & ex.StackTrace & "", "Pressure Sensitive Log Analysis", MessageBoxButtons.OKCancel, MessageBoxIcon.Error)
             ShowCursor()
