@@ -16,7 +16,7 @@ Partial Public Class frmPSLAnalysisMDI
             Dim intCharLoc As Integer
             Dim fl As String
             Dim line As String
-            Dim strModelLine() As String
+            Dim strButtonsInstalledLine() As String
             Dim strKeyboardCharsLine() As String
             Dim strTTLEventMarkersCharsLine() As String
             Dim strTAREValueLine() As String
@@ -120,15 +120,15 @@ Partial Public Class frmPSLAnalysisMDI
                         'Read button press combination
                         line = reader.ReadLine()
                         fl = reader.ReadLine()
-                        strModelLine = Split(fl, ",")
+                        strButtonsInstalledLine = Split(fl, ",")
                         ' The line must hold at least five comma-separated values or an
                         ' IndexOutOfRangeException goes to the Catch handler. Slot 0 of these
                         ' arrays is unused, so values go into indices 1 to 5.
-                        strPSLHeaderButtonsInstalled(1) = Trim(strModelLine(0))
-                        strPSLHeaderButtonsInstalled(2) = Trim(strModelLine(1))
-                        strPSLHeaderButtonsInstalled(3) = Trim(strModelLine(2))
-                        strPSLHeaderButtonsInstalled(4) = Trim(strModelLine(3))
-                        strPSLHeaderButtonsInstalled(5) = Trim(strModelLine(4))
+                        strPSLHeaderButtonsInstalled(1) = Trim(strButtonsInstalledLine(0))
+                        strPSLHeaderButtonsInstalled(2) = Trim(strButtonsInstalledLine(1))
+                        strPSLHeaderButtonsInstalled(3) = Trim(strButtonsInstalledLine(2))
+                        strPSLHeaderButtonsInstalled(4) = Trim(strButtonsInstalledLine(3))
+                        strPSLHeaderButtonsInstalled(5) = Trim(strButtonsInstalledLine(4))
                         'Read firmware version
                         line = reader.ReadLine()
                         strPSLFirmwareVersion = reader.ReadLine()
