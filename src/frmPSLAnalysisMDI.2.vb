@@ -287,11 +287,11 @@ Partial Public Class frmPSLAnalysisMDI
         Dim strB3ExportDataToFile As String
         Dim strB4ExportDataToFile As String
         Dim strB5ExportDataToFile As String
-        Dim strRowB1ElapsedValuePointer As String
-        Dim strRowB2ElapsedValuePointer As String
-        Dim strRowB3ElapsedValuePointer As String
-        Dim strRowB4ElapsedValuePointer As String
-        Dim strRowB5ElapsedValuePointer As String
+        Dim strRowB1ExportForceValue As String
+        Dim strRowB2ExportForceValue As String
+        Dim strRowB3ExportForceValue As String
+        Dim strRowB4ExportForceValue As String
+        Dim strRowB5ExportForceValue As String
 
 
 
@@ -350,50 +350,50 @@ Partial Public Class frmPSLAnalysisMDI
                     dblB1ElapsedExportTime = frmButton1MDI.fpTimingDataB1.Sheets(0).Cells(i, 2).Value
                     intRowB1ExportForceValue = frmButton1MDI.fpTimingDataB1.Sheets(0).Cells(i, 0).Value
                     strB1ExportDataToFile = dblB1ElapsedExportTime
-                    strRowB1ElapsedValuePointer = intRowB1ExportForceValue
+                    strRowB1ExportForceValue = intRowB1ExportForceValue
                 Else
                     strB1ExportDataToFile = ""
-                    strRowB1ElapsedValuePointer = ""
+                    strRowB1ExportForceValue = ""
                 End If
                 If i < intB2ExportRowStatusValue Then
                     dblB2ElapsedExportTime = frmButton2MDI.fpTimingDataB2.Sheets(0).Cells(i, 2).Value
                     intRowB2ExportForceValue = frmButton2MDI.fpTimingDataB2.Sheets(0).Cells(i, 0).Value
                     strB2ExportDataToFile = dblB2ElapsedExportTime
-                    strRowB2ElapsedValuePointer = intRowB2ExportForceValue
+                    strRowB2ExportForceValue = intRowB2ExportForceValue
                 Else
                     strB2ExportDataToFile = ""
-                    strRowB2ElapsedValuePointer = ""
+                    strRowB2ExportForceValue = ""
                 End If
                 If i < intB3ExportRowStatusValue Then
                     dblB3ElapsedExportTime = frmButton3MDI.fpTimingDataB3.Sheets(0).Cells(i, 2).Value
                     intRowB3ExportForceValue = frmButton3MDI.fpTimingDataB3.Sheets(0).Cells(i, 0).Value
                     strB3ExportDataToFile = dblB3ElapsedExportTime
-                    strRowB3ElapsedValuePointer = intRowB3ExportForceValue
+                    strRowB3ExportForceValue = intRowB3ExportForceValue
                 Else
                     strB3ExportDataToFile = ""
-                    strRowB3ElapsedValuePointer = ""
+                    strRowB3ExportForceValue = ""
                 End If
                 If i < intB4ExportRowStatusValue Then
                     dblB4ElapsedExportTime = frmButton4MDI.fpTimingDataB4.Sheets(0).Cells(i, 2).Value
                     intRowB4ExportForceValue = frmButton4MDI.fpTimingDataB4.Sheets(0).Cells(i, 0).Value
                     strB4ExportDataToFile = dblB4ElapsedExportTime
-                    strRowB4ElapsedValuePointer = intRowB4ExportForceValue
+                    strRowB4ExportForceValue = intRowB4ExportForceValue
                 Else
                     strB4ExportDataToFile = ""
-                    strRowB4ElapsedValuePointer = ""
+                    strRowB4ExportForceValue = ""
                 End If
                 If i < intB5ExportRowStatusValue Then
                     dblB5ElapsedExportTime = frmButton5MDI.fpTimingDataB5.Sheets(0).Cells(i, 2).Value
                     intRowB5ExportForceValue = frmButton5MDI.fpTimingDataB5.Sheets(0).Cells(i, 0).Value
                     strB5ExportDataToFile = dblB5ElapsedExportTime
-                    strRowB5ElapsedValuePointer = intRowB5ExportForceValue
+                    strRowB5ExportForceValue = intRowB5ExportForceValue
                 Else
                     strB5ExportDataToFile = ""
-                    strRowB5ElapsedValuePointer = ""
+                    strRowB5ExportForceValue = ""
                 End If
 
                 ' Sample numbers in the file start at 1, not 0.
-                file.WriteLine("" & i + 1 & ", " & strB1ExportDataToFile & ", " & strRowB1ElapsedValuePointer & ", " & strB2ExportDataToFile & ", " & strRowB2ElapsedValuePointer & ", " & strB3ExportDataToFile & ", " & strRowB3ElapsedValuePointer & ", " & strB4ExportDataToFile & ", " & strRowB4ElapsedValuePointer & ", " & strB5ExportDataToFile & ", " & strRowB5ElapsedValuePointer)
+                file.WriteLine("" & i + 1 & ", " & strB1ExportDataToFile & ", " & strRowB1ExportForceValue & ", " & strB2ExportDataToFile & ", " & strRowB2ExportForceValue & ", " & strB3ExportDataToFile & ", " & strRowB3ExportForceValue & ", " & strB4ExportDataToFile & ", " & strRowB4ExportForceValue & ", " & strB5ExportDataToFile & ", " & strRowB5ExportForceValue)
                 file.Flush()
 
             Next
