@@ -197,33 +197,33 @@ Partial Class frmButton2MDI
         Me.curButton2.Color = System.Drawing.Color.Red
         Me.curButton2.LabelVisible = True
         Me.curButton2.Plot = Me.ScatterPlot2
-        Me.curButton2.SnapMode = CType(1, NationalInstruments.UI.CursorSnapMode)
+        Me.curButton2.SnapMode = NationalInstruments.UI.CursorSnapMode.NearestPoint
         Me.curButton2.Visible = False
         '
         'ScatterPlot2
         '
         Me.ScatterPlot2.LineColor = System.Drawing.Color.Red
-        Me.ScatterPlot2.LineColorPrecedence = CType(1, NationalInstruments.UI.ColorPrecedence)
+        Me.ScatterPlot2.LineColorPrecedence = NationalInstruments.UI.ColorPrecedence.UserDefinedColor
         Me.ScatterPlot2.XAxis = Me.XAxis2
         Me.ScatterPlot2.YAxis = Me.YAxis2
         '
         'XAxis2
         '
         Me.XAxis2.Caption = "QUARORIX Log Sample Number"
-        Me.XAxis2.InteractionMode = CType(0, NationalInstruments.UI.ScaleInteractionMode)
-        Me.XAxis2.MajorDivisions.LabelFormat = New NationalInstruments.UI.FormatString(CType(0, NationalInstruments.UI.FormatStringMode), "########")
-        Me.XAxis2.Mode = CType(6, NationalInstruments.UI.AxisMode)
+        Me.XAxis2.InteractionMode = NationalInstruments.UI.ScaleInteractionMode.None
+        Me.XAxis2.MajorDivisions.LabelFormat = New NationalInstruments.UI.FormatString(NationalInstruments.UI.FormatStringMode.Numeric, "########")
+        Me.XAxis2.Mode = NationalInstruments.UI.AxisMode.AutoScaleVisibleExact
         '
         'YAxis2
         '
         Me.YAxis2.Caption = "Button Force in Grams"
-        Me.YAxis2.MajorDivisions.LabelFormat = New NationalInstruments.UI.FormatString(CType(0, NationalInstruments.UI.FormatStringMode), "########")
+        Me.YAxis2.MajorDivisions.LabelFormat = New NationalInstruments.UI.FormatString(NationalInstruments.UI.FormatStringMode.Numeric, "########")
         '
         'fpTimingDataB2
         '
         Me.fpTimingDataB2.AccessibleDescription = "fpTimingDataB1, Sheet1, Row 0, Column 0, "
         Me.fpTimingDataB2.ContextMenuStrip = Me.ctnFlyOutMenuFPB2
-        Me.fpTimingDataB2.HorizontalScrollBarPolicy = CType(0, FarPoint.Win.Spread.ScrollBarPolicy)
+        Me.fpTimingDataB2.HorizontalScrollBarPolicy = FarPoint.Win.Spread.ScrollBarPolicy.AsNeeded
         Me.fpTimingDataB2.Location = New System.Drawing.Point(0, 228)
         Me.fpTimingDataB2.Name = "fpTimingDataB2"
         Me.fpTimingDataB2.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.fpTimingDataB2_Sheet1})

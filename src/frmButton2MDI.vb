@@ -56,7 +56,7 @@ Public Class frmButton2MDI
         ' Selects every column across all rows, so the copy takes the whole sheet and not just the
         ' current selection.
         fpTimingDataB2.Sheets(0).AddSelection(-1, 0, fpTimingDataB2.Sheets(0).RowCount, fpTimingDataB2.Sheets(0).ColumnCount)
-        fpTimingDataB2.Sheets(0).ClipboardCopy(CType(0, FarPoint.Win.Spread.ClipboardCopyOptions))
+        fpTimingDataB2.Sheets(0).ClipboardCopy(FarPoint.Win.Spread.ClipboardCopyOptions.None)
         fpTimingDataB2.Sheets(0).ClipboardCopy()
         ' Drops the temporary full-sheet selection so the table shows no selection after the copy.
         fpTimingDataB2.Sheets(0).ClearSelection()
@@ -68,15 +68,15 @@ Public Class frmButton2MDI
 
     Private Sub ExportLogicAnalyserPlotToImageToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportLogicAnalyserPlotToImageToolStripMenuItem.Click
         fpTimingDataB2.Sheets(0).AddSelection(-1, 0, fpTimingDataB2.Sheets(0).RowCount, fpTimingDataB2.Sheets(0).ColumnCount)
-        fpTimingDataB2.Sheets(0).ClipboardCopy(CType(0, FarPoint.Win.Spread.ClipboardCopyOptions))
+        fpTimingDataB2.Sheets(0).ClipboardCopy(FarPoint.Win.Spread.ClipboardCopyOptions.None)
         fpTimingDataB2.Sheets(0).ClipboardCopy()
         fpTimingDataB2.Sheets(0).ClearSelection()
     End Sub
 
     Private Sub ZoomIn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ZoomIn.Click
-        ' Mode 3 is the one the Zoom In item and the "=" key set. The MouseUp handler puts mode 0
-        ' back, so this applies to one drag only.
-        nicButton2.InteractionModeDefault = CType(3, NationalInstruments.UI.GraphDefaultInteractionMode)
+        ' ZoomAroundPoint is the mode the Zoom In item and the "=" key set. The MouseUp handler puts
+        ' ZoomX back, so this applies to one drag only.
+        nicButton2.InteractionModeDefault = NationalInstruments.UI.GraphDefaultInteractionMode.ZoomAroundPoint
     End Sub
 
     Private Sub ZoomOutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ZoomOutToolStripMenuItem.Click
@@ -85,7 +85,7 @@ Public Class frmButton2MDI
     End Sub
 
     Private Sub PanToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PanToolStripMenuItem.Click
-        nicButton2.InteractionModeDefault = CType(6, NationalInstruments.UI.GraphDefaultInteractionMode)
+        nicButton2.InteractionModeDefault = NationalInstruments.UI.GraphDefaultInteractionMode.PanXY
     End Sub
 
     Private Sub UnPanToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UnPanToolStripMenuItem.Click
@@ -110,15 +110,15 @@ Public Class frmButton2MDI
         key = e.KeyChar
         Select Case key
             Case "="c
-                nicButton2.InteractionModeDefault = CType(3, NationalInstruments.UI.GraphDefaultInteractionMode)
+                nicButton2.InteractionModeDefault = NationalInstruments.UI.GraphDefaultInteractionMode.ZoomAroundPoint
             Case "-"c
                 nicButton2.UndoZoomPan()
             Case "p"c
-                nicButton2.InteractionModeDefault = CType(6, NationalInstruments.UI.GraphDefaultInteractionMode)
+                nicButton2.InteractionModeDefault = NationalInstruments.UI.GraphDefaultInteractionMode.PanXY
             Case "0"c
                 nicButton2.ResetZoomPan()
             Case "d"c
-                nicButton2.InteractionModeDefault = CType(0, NationalInstruments.UI.GraphDefaultInteractionMode)
+                nicButton2.InteractionModeDefault = NationalInstruments.UI.GraphDefaultInteractionMode.ZoomX
             Case "c"c
                 If ShowCursorToolStripMenuItem.Checked = True Then
                     curButton2.Visible = False
@@ -209,11 +209,11 @@ Public Class frmButton2MDI
     End Sub
 
     ''' <summary>
-    ''' Every mouse release returns the graph to mode 0, so a chosen zoom or pan mode covers a
+    ''' Every mouse release returns the graph to ZoomX, so a chosen zoom or pan mode covers a
     ''' single gesture.
     ''' </summary>
     Private Sub nicButton2_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles nicButton2.MouseUp
-        nicButton2.InteractionModeDefault = CType(0, NationalInstruments.UI.GraphDefaultInteractionMode)
+        nicButton2.InteractionModeDefault = NationalInstruments.UI.GraphDefaultInteractionMode.ZoomX
     End Sub
 
     Private Sub nicButton2_PlotDataChanged(ByVal sender As Object, ByVal e As NationalInstruments.UI.XYPlotDataChangedEventArgs) Handles nicButton2.PlotDataChanged

@@ -53,7 +53,7 @@ Public Class frmButton3MDI
         ' Select the whole sheet so the copy takes every row and column, then drop the selection
         ' again afterwards.
         Me.fpTimingDataB3.Sheets.Item(0).AddSelection(-1, 0, fpTimingDataB3.Sheets.Item(0).RowCount, fpTimingDataB3.Sheets.Item(0).ColumnCount)
-        Me.fpTimingDataB3.Sheets.Item(0).ClipboardCopy(0)
+        Me.fpTimingDataB3.Sheets.Item(0).ClipboardCopy(Spread.ClipboardCopyOptions.None)
         Me.fpTimingDataB3.Sheets.Item(0).ClipboardCopy()
         Me.fpTimingDataB3.Sheets.Item(0).ClearSelection()
     End Sub
@@ -64,7 +64,7 @@ Public Class frmButton3MDI
 
     Private Sub ToolStripMenuItem10_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripMenuItem10.Click
         Me.fpTimingDataB3.Sheets.Item(0).AddSelection(-1, 0, fpTimingDataB3.Sheets.Item(0).RowCount, fpTimingDataB3.Sheets.Item(0).ColumnCount)
-        Me.fpTimingDataB3.Sheets.Item(0).ClipboardCopy(0)
+        Me.fpTimingDataB3.Sheets.Item(0).ClipboardCopy(Spread.ClipboardCopyOptions.None)
         Me.fpTimingDataB3.Sheets.Item(0).ClipboardCopy()
         Me.fpTimingDataB3.Sheets.Item(0).ClearSelection()
     End Sub

@@ -206,7 +206,7 @@ Partial Class frmButton5MDI
         Me.XAxis5.Caption = "QUARORIX Log Sample Number"
         Me.XAxis5.InteractionMode = NationalInstruments.UI.ScaleInteractionMode.None
         Me.XAxis5.MajorDivisions.LabelFormat = New NationalInstruments.UI.FormatString(NationalInstruments.UI.FormatStringMode.Numeric, "########")
-        Me.XAxis5.Mode = CType(6, NationalInstruments.UI.AxisMode)
+        Me.XAxis5.Mode = NationalInstruments.UI.AxisMode.AutoScaleVisibleExact
         '
         'YAxis5
         '
