@@ -145,7 +145,7 @@ Public Class frmButton4MDI
                 colHighlightedLineColor = Me.ScatterPlot4.LineColor
                 ' The cell's back color is the only record of a highlight. The double-click toggle
                 ' compares against it and the clear routine overwrites it.
-                Me.fpTimingDataB4.Sheets(0).Cells(lngHighlightDataSample, 0).BackColor = CType(colHighlightedLineColor, System.Drawing.Color)
+                Me.fpTimingDataB4.Sheets(0).Cells(lngHighlightDataSample, 0).BackColor = colHighlightedLineColor
                 ' Select row in spreadsheet and show it
                 Me.fpTimingDataB4.Sheets(0).SetActiveCell(CInt(lngHighlightDataSample), 0)
                 Me.fpTimingDataB4.ShowActiveCell(FarPoint.Win.Spread.VerticalPosition.Center, FarPoint.Win.Spread.HorizontalPosition.Left)
@@ -215,7 +215,7 @@ Public Class frmButton4MDI
         ' Highlight data sample on spreadsheet
         lngHighlightDataSample = Me.curButton4.XPosition
         colHighlightedLineColor = Me.ScatterPlot4.LineColor
-        Me.fpTimingDataB4.Sheets(0).Cells(lngHighlightDataSample, 0).BackColor = CType(colHighlightedLineColor, System.Drawing.Color)
+        Me.fpTimingDataB4.Sheets(0).Cells(lngHighlightDataSample, 0).BackColor = colHighlightedLineColor
         ' Select row in spreadsheet and show it
         Me.fpTimingDataB4.Sheets(0).SetActiveCell(CInt(lngHighlightDataSample), 0)
         Me.fpTimingDataB4.ShowActiveCell(FarPoint.Win.Spread.VerticalPosition.Center, FarPoint.Win.Spread.HorizontalPosition.Left)

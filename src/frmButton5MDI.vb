@@ -140,7 +140,7 @@ Public Class frmButton5MDI
                 ' snaps to the nearest plotted point, so it normally lands on a whole sample.
                 lngHighlightDataSample = curButton5.XPosition
                 colHighlightedLineColor = ScatterPlot5.LineColor
-                fpTimingDataB5.Sheets(0).Cells(lngHighlightDataSample, 0).BackColor = CType(colHighlightedLineColor, System.Drawing.Color)
+                fpTimingDataB5.Sheets(0).Cells(lngHighlightDataSample, 0).BackColor = colHighlightedLineColor
 
                 fpTimingDataB5.Sheets(0).SetActiveCell(lngHighlightDataSample, 0)
                 fpTimingDataB5.ShowActiveCell(lngHighlightDataSample, 0)
