@@ -229,7 +229,6 @@ Public Class frmButton1MDI
 
         Dim lngTimingRowPointer As Long
         Dim lngNumberOfTimingRows As Long
-        Dim colNewColor As System.Drawing.Color
 
         frmPSLAnalysisMDI.ShowWaitCursor()
         frmPSLAnalysisMDI.lblStatusUpdate.Text = "Clearing highlights..."
@@ -248,9 +247,8 @@ Public Class frmButton1MDI
             frmPSLAnalysisMDI.MainProgressBar(lngTimingRowPointer, lngNumberOfTimingRows)
 
             'Clear background colour to white.
-            colNewColor = System.Drawing.Color.White
             ' Only column 0 carries highlights, so only that column is reset.
-            fpTimingDataB1.Sheets.Item(0).Cells(lngTimingRowPointer, 0).BackColor = colNewColor
+            fpTimingDataB1.Sheets.Item(0).Cells(lngTimingRowPointer, 0).BackColor = System.Drawing.Color.White
 
         Next
 
