@@ -187,34 +187,34 @@ Public Class frmButton5MDI
 
     Private Sub fpTimingDataB5_CellDoubleClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles fpTimingDataB5.CellDoubleClick
 
-        Dim lngYr As Long
-        Dim lngYrCorrectionEnteredValue As Integer
-        Dim lngYr_CorrectionEnteredValue As Integer
+        Dim lngRowNumber As Long
+        Dim intCursorYPosition As Integer
+        Dim intColumnNumber As Integer
 
-        lngYr = fpTimingDataB5.Sheets(0).ActiveRowIndex
-        lngYr_CorrectionEnteredValue = fpTimingDataB5.Sheets(0).ActiveColumnIndex
+        lngRowNumber = fpTimingDataB5.Sheets(0).ActiveRowIndex
+        intColumnNumber = fpTimingDataB5.Sheets(0).ActiveColumnIndex
 
         ' Only the force column reacts to a double-click.
-        If lngYr_CorrectionEnteredValue = 0 Then
+        If intColumnNumber = 0 Then
 
             ' A highlight is recognised only by the cell's colour matching the plot line colour.
             ' If the line colour changes, old highlights no longer match, and double-clicking them
             ' highlights them again instead of clearing.
-            If (fpTimingDataB5.Sheets(0).Cells(lngYr, lngYr_CorrectionEnteredValue).BackColor = ScatterPlot5.LineColor) Then
-                fpTimingDataB5.Sheets(0).Cells(lngYr, lngYr_CorrectionEnteredValue).BackColor = System.Drawing.Color.White
+            If (fpTimingDataB5.Sheets(0).Cells(lngRowNumber, intColumnNumber).BackColor = ScatterPlot5.LineColor) Then
+                fpTimingDataB5.Sheets(0).Cells(lngRowNumber, intColumnNumber).BackColor = System.Drawing.Color.White
                 curButton5.Visible = False
                 ShowCursorToolStripMenuItem.Checked = False
             Else
                 ' An empty cell converts to 0, which puts the cursor at zero force.
-                lngYrCorrectionEnteredValue = fpTimingDataB5.Sheets(0).Cells(lngYr, lngYr_CorrectionEnteredValue).Value
-                curButton5.YPosition = lngYrCorrectionEnteredValue
+                intCursorYPosition = fpTimingDataB5.Sheets(0).Cells(lngRowNumber, intColumnNumber).Value
+                curButton5.YPosition = intCursorYPosition
                 ' The row index becomes the cursor X, and the highlight handlers read X back as a
                 ' row index. A change to how rows map to samples has to be made in both
                 ' directions.
-                curButton5.XPosition = lngYr
+                curButton5.XPosition = lngRowNumber
                 curButton5.Visible = True
                 ShowCursorToolStripMenuItem.Checked = True
-                fpTimingDataB5.Sheets(0).Cells(lngYr, lngYr_CorrectionEnteredValue).BackColor = ScatterPlot5.LineColor
+                fpTimingDataB5.Sheets(0).Cells(lngRowNumber, intColumnNumber).BackColor = ScatterPlot5.LineColor
 
             End If
 
