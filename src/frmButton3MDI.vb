@@ -258,14 +258,14 @@ Public Class frmButton3MDI
     ''' separated by tabs.
     ''' </summary>
     Public Sub ExportSpreadsheetToTabFile()
-        Dim P As Integer
-        Dim Q As Integer
+        Dim intDataColumnCounter As Integer
+        Dim intMaximumDataColumn As Integer
         Dim lngDataRowCounter As Integer
 
-        Dim lngExportFileHeaderString As String
-        Dim lngExportFileDataString As String
+        Dim strExportFileHeaderString As String
+        Dim strExportFileDataString As String
         Dim lngMaximumDataRow As Long
-        Dim lngTempValue As String
+        Dim strTempValue As String
 
         Dim objSaveFileDialog As SaveFileDialog
         Dim strFilename As String
@@ -292,33 +292,33 @@ Public Class frmButton3MDI
                     'now step through each data row and write a line into the export file
                     'first work out the highest data row to process. The data grid is zero based, therefore must subtract 1 to get correct highest data row
                     lngMaximumDataRow = Me.fpTimingDataB3.Sheets(0).RowCount - 1
-                    Q = Me.fpTimingDataB3.Sheets(0).ColumnCount - 1
+                    intMaximumDataColumn = Me.fpTimingDataB3.Sheets(0).ColumnCount - 1
 
                     'first load up the header values from the column header rows
-                    lngExportFileHeaderString = ""
-                    For P = 0 To Q
-                        lngTempValue = Me.fpTimingDataB3.Sheets(0).ColumnHeader.Cells(0, P).Text
-                        lngExportFileHeaderString = lngExportFileHeaderString & lngTempValue
+                    strExportFileHeaderString = ""
+                    For intDataColumnCounter = 0 To intMaximumDataColumn
+                        strTempValue = Me.fpTimingDataB3.Sheets(0).ColumnHeader.Cells(0, intDataColumnCounter).Text
+                        strExportFileHeaderString = strExportFileHeaderString & strTempValue
                         ' The tab goes only between columns, so no line ends with a trailing tab.
-                        If P < Q Then lngExportFileHeaderString = lngExportFileHeaderString & Chr(9)
-                    Next P
+                        If intDataColumnCounter < intMaximumDataColumn Then strExportFileHeaderString = strExportFileHeaderString & Chr(9)
+                    Next intDataColumnCounter
                     ' Line breaks in a header would split the header row, so they become spaces.
-                    lngExportFileHeaderString = Replace(lngExportFileHeaderString, vbNewLine, " ")
-                    Transcript.WriteLine(lngExportFileHeaderString)
+                    strExportFileHeaderString = Replace(strExportFileHeaderString, vbNewLine, " ")
+                    Transcript.WriteLine(strExportFileHeaderString)
 
                     For lngDataRowCounter = 0 To lngMaximumDataRow
                         'show progress bar
                         frmPSLAnalysisMDI.MainProgressBar(lngDataRowCounter, lngMaximumDataRow)
                         'get the complete line up front
-                        lngExportFileDataString = ""
-                        For P = 0 To Q
+                        strExportFileDataString = ""
+                        For intDataColumnCounter = 0 To intMaximumDataColumn
                             ' Each cell value is converted to text. An empty cell becomes an empty
                             ' field, so every line keeps the same column count.
-                            lngTempValue = Me.fpTimingDataB3.Sheets(0).Cells(lngDataRowCounter, P).Value
-                            lngExportFileDataString = lngExportFileDataString & Trim(lngTempValue)
-                            If P < Q Then lngExportFileDataString = lngExportFileDataString & Chr(9)
-                        Next P
-                        Transcript.WriteLine(lngExportFileDataString)
+                            strTempValue = Me.fpTimingDataB3.Sheets(0).Cells(lngDataRowCounter, intDataColumnCounter).Value
+                            strExportFileDataString = strExportFileDataString & Trim(strTempValue)
+                            If intDataColumnCounter < intMaximumDataColumn Then strExportFileDataString = strExportFileDataString & Chr(9)
+                        Next intDataColumnCounter
+                        Transcript.WriteLine(strExportFileDataString)
                     Next lngDataRowCounter
                     ' The writer is closed before the stream so its buffered text is flushed to
                     ' the file first.
