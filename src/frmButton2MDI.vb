@@ -278,7 +278,7 @@ Public Class frmButton2MDI
         Dim lngRowTotal As Long
         Dim lngColumnTotal As Integer
         Dim fdgSaveFileDialog As SaveFileDialog
-        Dim strFolderName As String
+        Dim strFileName As String
         Dim strOutputLine As String
         Dim strCellContents As String
         Dim txtTextFileStream As System.IO.StreamWriter
@@ -294,15 +294,15 @@ Public Class frmButton2MDI
             ' Assign a filter so that only text files are shown
             fdgSaveFileDialog.Filter = "Tab Delimited Files (*.txt)|*.txt|All Files (*.*)|*.*"
             If fdgSaveFileDialog.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then
-                strFolderName = fdgSaveFileDialog.FileName
+                strFileName = fdgSaveFileDialog.FileName
                 ' Skips the export when no file name was given.
-                If Len(strFolderName) > 0 Then
+                If Len(strFileName) > 0 Then
                     frmPSLAnalysisMDI.ShowWaitCursor()
                     frmPSLAnalysisMDI.lblStatusUpdate.Text = "Exporting..."
                     frmPSLAnalysisMDI.lblStatusUpdate.Invalidate()
                     Application.DoEvents()
                     ' create the file stream
-                    fleFileToExport = New IO.FileStream(strFolderName, IO.FileMode.Create, IO.FileAccess.Write)
+                    fleFileToExport = New IO.FileStream(strFileName, IO.FileMode.Create, IO.FileAccess.Write)
                     ' create the file stream writer
                     txtTextFileStream = New System.IO.StreamWriter(fleFileToExport)
                     lngRowTotal = fpTimingDataB2.Sheets.Item(0).RowCount - 1
