@@ -284,7 +284,7 @@ Public Class frmButton4MDI
     ''' file is created or overwritten.
     ''' </summary>
     Public Sub ExportSpreadsheetToTabFile()
-        Dim intRowCount As Integer
+        Dim intRowCounter As Integer
         Dim intColumnCounter As Integer
         Dim intTotalRows As Long
         Dim intTotalColumns As Integer
@@ -337,16 +337,16 @@ Public Class frmButton4MDI
                     srtFile.WriteLine(strRowContents)
 
                     ' Export each row
-                    For intRowCount = 0 To intTotalRows
+                    For intRowCounter = 0 To intTotalRows
                         ' Update progressbar control
-                        frmPSLAnalysisMDI.MainProgressBar(intRowCount, intTotalRows)
+                        frmPSLAnalysisMDI.MainProgressBar(intRowCounter, intTotalRows)
 
                         ' Get row contents
                         strRowContents = ""
                         For intColumnCounter = 0 To intTotalColumns
                             ' Values go through string conversion, and Trim turns an empty cell
                             ' into an empty field.
-                            strCellContents = Me.fpTimingDataB4.Sheets(0).Cells(intRowCount, intColumnCounter).Value
+                            strCellContents = Me.fpTimingDataB4.Sheets(0).Cells(intRowCounter, intColumnCounter).Value
                             ' Add trim column contents to row contents
                             strRowContents &= Trim(strCellContents)
                             ' Add delimiter to row
