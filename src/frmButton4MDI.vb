@@ -145,7 +145,7 @@ Public Class frmButton4MDI
                 colHighlightedLineColor = Me.ScatterPlot4.LineColor
                 ' The cell's back color is the only record of a highlight. The double-click toggle
                 ' compares against it and the clear routine overwrites it.
-                Me.fpTimingDataB4.Sheets(0).Cells(lngHighlightDataSample, 0).BackColor = CType(colHighlightedLineColor, System.Drawing.Color)
+                Me.fpTimingDataB4.Sheets(0).Cells(lngHighlightDataSample, 0).BackColor = colHighlightedLineColor
                 ' Select row in spreadsheet and show it
                 Me.fpTimingDataB4.Sheets(0).SetActiveCell(CInt(lngHighlightDataSample), 0)
                 Me.fpTimingDataB4.ShowActiveCell(FarPoint.Win.Spread.VerticalPosition.Center, FarPoint.Win.Spread.HorizontalPosition.Left)
@@ -215,7 +215,7 @@ Public Class frmButton4MDI
         ' Highlight data sample on spreadsheet
         lngHighlightDataSample = Me.curButton4.XPosition
         colHighlightedLineColor = Me.ScatterPlot4.LineColor
-        Me.fpTimingDataB4.Sheets(0).Cells(lngHighlightDataSample, 0).BackColor = CType(colHighlightedLineColor, System.Drawing.Color)
+        Me.fpTimingDataB4.Sheets(0).Cells(lngHighlightDataSample, 0).BackColor = colHighlightedLineColor
         ' Select row in spreadsheet and show it
         Me.fpTimingDataB4.Sheets(0).SetActiveCell(CInt(lngHighlightDataSample), 0)
         Me.fpTimingDataB4.ShowActiveCell(FarPoint.Win.Spread.VerticalPosition.Center, FarPoint.Win.Spread.HorizontalPosition.Left)
@@ -284,7 +284,7 @@ Public Class frmButton4MDI
     ''' file is created or overwritten.
     ''' </summary>
     Public Sub ExportSpreadsheetToTabFile()
-        Dim intRowCount As Integer
+        Dim intRowCounter As Integer
         Dim intColumnCounter As Integer
         Dim intTotalRows As Long
         Dim intTotalColumns As Integer
@@ -337,16 +337,16 @@ Public Class frmButton4MDI
                     srtFile.WriteLine(strRowContents)
 
                     ' Export each row
-                    For intRowCount = 0 To intTotalRows
+                    For intRowCounter = 0 To intTotalRows
                         ' Update progressbar control
-                        frmPSLAnalysisMDI.MainProgressBar(intRowCount, intTotalRows)
+                        frmPSLAnalysisMDI.MainProgressBar(intRowCounter, intTotalRows)
 
                         ' Get row contents
                         strRowContents = ""
                         For intColumnCounter = 0 To intTotalColumns
                             ' Values go through string conversion, and Trim turns an empty cell
                             ' into an empty field.
-                            strCellContents = Me.fpTimingDataB4.Sheets(0).Cells(intRowCount, intColumnCounter).Value
+                            strCellContents = Me.fpTimingDataB4.Sheets(0).Cells(intRowCounter, intColumnCounter).Value
                             ' Add trim column contents to row contents
                             strRowContents &= Trim(strCellContents)
                             ' Add delimiter to row
