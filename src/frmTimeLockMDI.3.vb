@@ -12,7 +12,7 @@ Partial Public Class frmTimeLockMDI
         Dim border2 As New FarPoint.Win.BevelBorder(FarPoint.Win.BevelBorderType.Raised, Color.FromArgb(230, 230, 230), _
         Color.FromArgb(230, 230, 230), 1, 0, 0, 1, 1)
         ' One instance of this cell type serves the header cells of columns 3 to 9.
-        Cell11Type2.TextOrientation = CType(3, FarPoint.Win.TextOrientation)
+        Cell11Type2.TextOrientation = FarPoint.Win.TextOrientation.RotatedUp
         frmTimeLockQUARORIXDataMDI.fpRawData.Sheets(0).ColumnHeader.Cells(0, 3).CellType = Cell11Type2
         frmTimeLockQUARORIXDataMDI.fpRawData.Sheets(0).ColumnHeader.Cells(0, 4).CellType = Cell11Type2
         frmTimeLockQUARORIXDataMDI.fpRawData.Sheets(0).ColumnHeader.Cells(0, 5).CellType = Cell11Type2
