@@ -104,7 +104,7 @@ Partial Public Class frmTimeLockMDI
         strPSLData(1) = frmTimeLockQUARORIXDataMDI.fpRawData.Sheets(0).Cells(1, 0).Value
 
         longColumns = 2
-        Dim intRowCounter As Integer = CInt(0)
+        Dim intRowCounter As Integer = 0
         ' Reading starts at event sheet row intExpGenRowCounter - 1 = 0. The number written to
         ' column 10 is that row index plus one.
         Dim intExpGenRowCounter As Integer = 1
@@ -281,7 +281,7 @@ Partial Public Class frmTimeLockMDI
         strPSLData(1) = frmTimeLockQUARORIXDataMDI.fpRawData.Sheets(0).Cells(1, 0).Value
 
         longColumns = 2
-        Dim intRowCounter As Integer = CInt(0)
+        Dim intRowCounter As Integer = 0
         Dim intExpGenRowCounter As Integer = 1
 
         Dim strRawData As String
