@@ -53,8 +53,7 @@ Partial Public Class frmTimeLockMDI
                 ' No "\" was found in the name
             End If
             Me.Text = "Timelock Experiment Data to QUARORIX Log File - " & strShortPSLFilename
-            Dim b = My.Computer.FileSystem.GetFileInfo(strRecordPSLFilename)
-            lngFileSizeOfPSLFile = b.Length
+            lngFileSizeOfPSLFile = My.Computer.FileSystem.GetFileInfo(strRecordPSLFilename).Length
 
             ' This sample estimate is used only as the progress bar total. The Double result is
             ' rounded when stored in a Long, so a 5,114-byte file gives (5114 - 814) / 53 = 81.13,

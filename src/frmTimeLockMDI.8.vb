@@ -58,9 +58,8 @@ Partial Public Class frmTimeLockMDI
             filPSLFile2 = My.Computer.FileSystem.OpenTextFileReader(Mid$(strTABFilename, 1, (Len(strTABFilename) - 4)) & ".tmp")
 
             'Initialize fstream for writing to text file
-            Dim strFilename2 As String = strFilename
             ' FileMode.Create empties any existing TAB file before the header is copied.
-            Dim fstream As New FileStream(strFilename2, FileMode.Create, FileAccess.Write)
+            Dim fstream As New FileStream(strFilename, FileMode.Create, FileAccess.Write)
             ' This local shadows the field of the same name, so the field is never written here.
             file = New StreamWriter(fstream)
 
