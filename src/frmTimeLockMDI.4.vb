@@ -84,8 +84,8 @@ Partial Public Class frmTimeLockMDI
         Dim bInPSLNTP As Boolean = False
         Dim bPSLNTP As Boolean = False
         Dim dblAvg As Double
-        Dim intKeyDownSEC, intKeyDownMIN As Integer
-        Dim intKeyDownHS, intKeyDownMS As Long
+        Dim intSeconds, intMilliseconds As Integer
+        Dim lngHours, lngMinutes As Long
         Dim longKeyDownTotalTime As Long
         Dim longPSLData() As Long
         Dim longColumns As Long
@@ -115,11 +115,11 @@ Partial Public Class frmTimeLockMDI
         ' "01", "02", "03", "456" at characters 12, 15, 18 and 21 give 3600000 + 120000 + 3000 +
         ' 456 = 3723456. A text too short makes Mid$ return an empty string, CDbl then throws, and
         ' TimelockData reports the error.
-        intKeyDownHS = CDbl(Mid$(strRawData, 12, 2)) * 3600000
-        intKeyDownMS = CDbl(Mid$(strRawData, 15, 2)) * 60000
-        intKeyDownSEC = CDbl(Mid$(strRawData, 18, 2)) * 1000
-        intKeyDownMIN = CInt(Mid$(strRawData, 21, 3))
-        longKeyDownTotalTime = intKeyDownHS + intKeyDownMS + intKeyDownSEC + intKeyDownMIN
+        lngHours = CDbl(Mid$(strRawData, 12, 2)) * 3600000
+        lngMinutes = CDbl(Mid$(strRawData, 15, 2)) * 60000
+        intSeconds = CDbl(Mid$(strRawData, 18, 2)) * 1000
+        intMilliseconds = CInt(Mid$(strRawData, 21, 3))
+        longKeyDownTotalTime = lngHours + lngMinutes + intSeconds + intMilliseconds
 
         MainProgressBar(intExpGenRowCounter, intCSVFileLineCounter)
 
@@ -139,19 +139,19 @@ Partial Public Class frmTimeLockMDI
                 ' The log cell must contain a comma, and the time is the second field. Otherwise
                 ' the index throws.
                 strTempraw = Trim(vntArray(1))
-                intKeyDownHS = CDbl(Mid$(strTempraw, 12, 2)) * 3600000
-                intKeyDownMS = CDbl(Mid$(strTempraw, 15, 2)) * 60000
-                intKeyDownSEC = CDbl(Mid$(strTempraw, 18, 2)) * 1000
-                intKeyDownMIN = CInt(Mid$(strTempraw, 21, 3))
-                longPSLData(2) = intKeyDownHS + intKeyDownMS + intKeyDownSEC + intKeyDownMIN
+                lngHours = CDbl(Mid$(strTempraw, 12, 2)) * 3600000
+                lngMinutes = CDbl(Mid$(strTempraw, 15, 2)) * 60000
+                intSeconds = CDbl(Mid$(strTempraw, 18, 2)) * 1000
+                intMilliseconds = CInt(Mid$(strTempraw, 21, 3))
+                longPSLData(2) = lngHours + lngMinutes + intSeconds + intMilliseconds
 
                 vntArray = Split(strPSLData(1), ",")
                 strTempraw = Trim(vntArray(1))
-                intKeyDownHS = CDbl(Mid$(strTempraw, 12, 2)) * 3600000
-                intKeyDownMS = CDbl(Mid$(strTempraw, 15, 2)) * 60000
-                intKeyDownSEC = CDbl(Mid$(strTempraw, 18, 2)) * 1000
-                intKeyDownMIN = CInt(Mid$(strTempraw, 21, 3))
-                longPSLData(1) = intKeyDownHS + intKeyDownMS + intKeyDownSEC + intKeyDownMIN
+                lngHours = CDbl(Mid$(strTempraw, 12, 2)) * 3600000
+                lngMinutes = CDbl(Mid$(strTempraw, 15, 2)) * 60000
+                intSeconds = CDbl(Mid$(strTempraw, 18, 2)) * 1000
+                intMilliseconds = CInt(Mid$(strTempraw, 21, 3))
+                longPSLData(1) = lngHours + lngMinutes + intSeconds + intMilliseconds
 
                 ' An exact match is written to the earlier row, longCounter - 2.
                 If longKeyDownTotalTime = longPSLData(2) Then
@@ -192,11 +192,11 @@ Partial Public Class frmTimeLockMDI
                     If intExpGenRowCounter < intCSVFileLineCounter Then
                         intExpGenRowCounter = intExpGenRowCounter + 1
                         strRawData = frmTimeLockExpGenMDI.fpExpGen.Sheets(0).Cells(intExpGenRowCounter - 1, intFirstKeyDownExpGenCol).Value
-                        intKeyDownHS = CDbl(Mid$(strRawData, 12, 2)) * 3600000
-                        intKeyDownMS = CDbl(Mid$(strRawData, 15, 2)) * 60000
-                        intKeyDownSEC = CDbl(Mid$(strRawData, 18, 2)) * 1000
-                        intKeyDownMIN = CInt(Mid$(strRawData, 21, 3))
-                        longKeyDownTotalTime = intKeyDownHS + intKeyDownMS + intKeyDownSEC + intKeyDownMIN
+                        lngHours = CDbl(Mid$(strRawData, 12, 2)) * 3600000
+                        lngMinutes = CDbl(Mid$(strRawData, 15, 2)) * 60000
+                        intSeconds = CDbl(Mid$(strRawData, 18, 2)) * 1000
+                        intMilliseconds = CInt(Mid$(strRawData, 21, 3))
+                        longKeyDownTotalTime = lngHours + lngMinutes + intSeconds + intMilliseconds
                     End If
                 End If
                 If bInPSL1Before = True Then
@@ -207,11 +207,11 @@ Partial Public Class frmTimeLockMDI
                     If intExpGenRowCounter < intCSVFileLineCounter Then
                         intExpGenRowCounter = intExpGenRowCounter + 1
                         strRawData = frmTimeLockExpGenMDI.fpExpGen.Sheets(0).Cells(intExpGenRowCounter - 1, intFirstKeyDownExpGenCol).Value
-                        intKeyDownHS = CDbl(Mid$(strRawData, 12, 2)) * 3600000
-                        intKeyDownMS = CDbl(Mid$(strRawData, 15, 2)) * 60000
-                        intKeyDownSEC = CDbl(Mid$(strRawData, 18, 2)) * 1000
-                        intKeyDownMIN = CInt(Mid$(strRawData, 21, 3))
-                        longKeyDownTotalTime = intKeyDownHS + intKeyDownMS + intKeyDownSEC + intKeyDownMIN
+                        lngHours = CDbl(Mid$(strRawData, 12, 2)) * 3600000
+                        lngMinutes = CDbl(Mid$(strRawData, 15, 2)) * 60000
+                        intSeconds = CDbl(Mid$(strRawData, 18, 2)) * 1000
+                        intMilliseconds = CInt(Mid$(strRawData, 21, 3))
+                        longKeyDownTotalTime = lngHours + lngMinutes + intSeconds + intMilliseconds
                     End If
                 End If
                 If bInPSL1After = True Then
@@ -224,11 +224,11 @@ Partial Public Class frmTimeLockMDI
                     If intExpGenRowCounter < intCSVFileLineCounter Then
                         intExpGenRowCounter = intExpGenRowCounter + 1
                         strRawData = frmTimeLockExpGenMDI.fpExpGen.Sheets(0).Cells(intExpGenRowCounter - 1, intFirstKeyDownExpGenCol).Value
-                        intKeyDownHS = CDbl(Mid$(strRawData, 12, 2)) * 3600000
-                        intKeyDownMS = CDbl(Mid$(strRawData, 15, 2)) * 60000
-                        intKeyDownSEC = CDbl(Mid$(strRawData, 18, 2)) * 1000
-                        intKeyDownMIN = CInt(Mid$(strRawData, 21, 3))
-                        longKeyDownTotalTime = intKeyDownHS + intKeyDownMS + intKeyDownSEC + intKeyDownMIN
+                        lngHours = CDbl(Mid$(strRawData, 12, 2)) * 3600000
+                        lngMinutes = CDbl(Mid$(strRawData, 15, 2)) * 60000
+                        intSeconds = CDbl(Mid$(strRawData, 18, 2)) * 1000
+                        intMilliseconds = CInt(Mid$(strRawData, 21, 3))
+                        longKeyDownTotalTime = lngHours + lngMinutes + intSeconds + intMilliseconds
                     End If
                 End If
             End If
@@ -263,8 +263,8 @@ Partial Public Class frmTimeLockMDI
         Dim bInPSLNTP As Boolean = False
         Dim bPSLNTP As Boolean = False
         Dim dblAvg As Double
-        Dim intKeyDownSEC, intKeyDownMIN As Integer
-        Dim intKeyDownHS, intKeyDownMS As Long
+        Dim intSeconds, intMilliseconds As Integer
+        Dim lngHours, lngMinutes As Long
         Dim longKeyDownTotalTime As Long
         Dim longPSLData() As Long
         Dim longColumns As Long
@@ -288,11 +288,11 @@ Partial Public Class frmTimeLockMDI
         ' The event row is read from the same starting index as pass 1, so both passes pair log
         ' rows with the same event rows.
         strRawData = frmTimeLockExpGenMDI.fpExpGen.Sheets(0).Cells(intExpGenRowCounter - 1, intAllKeysUpExpGenCol).Value
-        intKeyDownHS = CDbl(Mid$(strRawData, 12, 2)) * 3600000
-        intKeyDownMS = CDbl(Mid$(strRawData, 15, 2)) * 60000
-        intKeyDownSEC = CDbl(Mid$(strRawData, 18, 2)) * 1000
-        intKeyDownMIN = CInt(Mid$(strRawData, 21, 3))
-        longKeyDownTotalTime = intKeyDownHS + intKeyDownMS + intKeyDownSEC + intKeyDownMIN
+        lngHours = CDbl(Mid$(strRawData, 12, 2)) * 3600000
+        lngMinutes = CDbl(Mid$(strRawData, 15, 2)) * 60000
+        intSeconds = CDbl(Mid$(strRawData, 18, 2)) * 1000
+        intMilliseconds = CInt(Mid$(strRawData, 21, 3))
+        longKeyDownTotalTime = lngHours + lngMinutes + intSeconds + intMilliseconds
 
         MainProgressBar(intExpGenRowCounter, intCSVFileLineCounter)
 
@@ -308,19 +308,19 @@ Partial Public Class frmTimeLockMDI
                 Dim strTempraw As String
                 vntArray = Split(strPSLData(2), ",")
                 strTempraw = Trim(vntArray(1))
-                intKeyDownHS = CDbl(Mid$(strTempraw, 12, 2)) * 3600000
-                intKeyDownMS = CDbl(Mid$(strTempraw, 15, 2)) * 60000
-                intKeyDownSEC = CDbl(Mid$(strTempraw, 18, 2)) * 1000
-                intKeyDownMIN = CInt(Mid$(strTempraw, 21, 3))
-                longPSLData(2) = intKeyDownHS + intKeyDownMS + intKeyDownSEC + intKeyDownMIN
+                lngHours = CDbl(Mid$(strTempraw, 12, 2)) * 3600000
+                lngMinutes = CDbl(Mid$(strTempraw, 15, 2)) * 60000
+                intSeconds = CDbl(Mid$(strTempraw, 18, 2)) * 1000
+                intMilliseconds = CInt(Mid$(strTempraw, 21, 3))
+                longPSLData(2) = lngHours + lngMinutes + intSeconds + intMilliseconds
 
                 vntArray = Split(strPSLData(1), ",")
                 strTempraw = Trim(vntArray(1))
-                intKeyDownHS = CDbl(Mid$(strTempraw, 12, 2)) * 3600000
-                intKeyDownMS = CDbl(Mid$(strTempraw, 15, 2)) * 60000
-                intKeyDownSEC = CDbl(Mid$(strTempraw, 18, 2)) * 1000
-                intKeyDownMIN = CInt(Mid$(strTempraw, 21, 3))
-                longPSLData(1) = intKeyDownHS + intKeyDownMS + intKeyDownSEC + intKeyDownMIN
+                lngHours = CDbl(Mid$(strTempraw, 12, 2)) * 3600000
+                lngMinutes = CDbl(Mid$(strTempraw, 15, 2)) * 60000
+                intSeconds = CDbl(Mid$(strTempraw, 18, 2)) * 1000
+                intMilliseconds = CInt(Mid$(strTempraw, 21, 3))
+                longPSLData(1) = lngHours + lngMinutes + intSeconds + intMilliseconds
 
                 If longKeyDownTotalTime = longPSLData(2) Then
                     bInPSLLive = True
@@ -352,11 +352,11 @@ Partial Public Class frmTimeLockMDI
                     If intExpGenRowCounter < intCSVFileLineCounter Then
                         intExpGenRowCounter = intExpGenRowCounter + 1
                         strRawData = frmTimeLockExpGenMDI.fpExpGen.Sheets(0).Cells(intExpGenRowCounter - 1, intAllKeysUpExpGenCol).Value
-                        intKeyDownHS = CDbl(Mid$(strRawData, 12, 2)) * 3600000
-                        intKeyDownMS = CDbl(Mid$(strRawData, 15, 2)) * 60000
-                        intKeyDownSEC = CDbl(Mid$(strRawData, 18, 2)) * 1000
-                        intKeyDownMIN = CInt(Mid$(strRawData, 21, 3))
-                        longKeyDownTotalTime = intKeyDownHS + intKeyDownMS + intKeyDownSEC + intKeyDownMIN
+                        lngHours = CDbl(Mid$(strRawData, 12, 2)) * 3600000
+                        lngMinutes = CDbl(Mid$(strRawData, 15, 2)) * 60000
+                        intSeconds = CDbl(Mid$(strRawData, 18, 2)) * 1000
+                        intMilliseconds = CInt(Mid$(strRawData, 21, 3))
+                        longKeyDownTotalTime = lngHours + lngMinutes + intSeconds + intMilliseconds
                     End If
                 End If
                 If bInPSLAllKeysUpBefore = True Then
@@ -367,11 +367,11 @@ Partial Public Class frmTimeLockMDI
                     If intExpGenRowCounter < intCSVFileLineCounter Then
                         intExpGenRowCounter = intExpGenRowCounter + 1
                         strRawData = frmTimeLockExpGenMDI.fpExpGen.Sheets(0).Cells(intExpGenRowCounter - 1, intAllKeysUpExpGenCol).Value
-                        intKeyDownHS = CDbl(Mid$(strRawData, 12, 2)) * 3600000
-                        intKeyDownMS = CDbl(Mid$(strRawData, 15, 2)) * 60000
-                        intKeyDownSEC = CDbl(Mid$(strRawData, 18, 2)) * 1000
-                        intKeyDownMIN = CInt(Mid$(strRawData, 21, 3))
-                        longKeyDownTotalTime = intKeyDownHS + intKeyDownMS + intKeyDownSEC + intKeyDownMIN
+                        lngHours = CDbl(Mid$(strRawData, 12, 2)) * 3600000
+                        lngMinutes = CDbl(Mid$(strRawData, 15, 2)) * 60000
+                        intSeconds = CDbl(Mid$(strRawData, 18, 2)) * 1000
+                        intMilliseconds = CInt(Mid$(strRawData, 21, 3))
+                        longKeyDownTotalTime = lngHours + lngMinutes + intSeconds + intMilliseconds
                     End If
                 End If
                 If bInPSLAllKeysUpAfter = True Then
@@ -384,11 +384,11 @@ Partial Public Class frmTimeLockMDI
                     If intExpGenRowCounter < intCSVFileLineCounter Then
                         intExpGenRowCounter = intExpGenRowCounter + 1
                         strRawData = frmTimeLockExpGenMDI.fpExpGen.Sheets(0).Cells(intExpGenRowCounter - 1, intAllKeysUpExpGenCol).Value
-                        intKeyDownHS = CDbl(Mid$(strRawData, 12, 2)) * 3600000
-                        intKeyDownMS = CDbl(Mid$(strRawData, 15, 2)) * 60000
-                        intKeyDownSEC = CDbl(Mid$(strRawData, 18, 2)) * 1000
-                        intKeyDownMIN = CInt(Mid$(strRawData, 21, 3))
-                        longKeyDownTotalTime = intKeyDownHS + intKeyDownMS + intKeyDownSEC + intKeyDownMIN
+                        lngHours = CDbl(Mid$(strRawData, 12, 2)) * 3600000
+                        lngMinutes = CDbl(Mid$(strRawData, 15, 2)) * 60000
+                        intSeconds = CDbl(Mid$(strRawData, 18, 2)) * 1000
+                        intMilliseconds = CInt(Mid$(strRawData, 21, 3))
+                        longKeyDownTotalTime = lngHours + lngMinutes + intSeconds + intMilliseconds
                     End If
                 End If
             End If
