@@ -9,7 +9,7 @@ Partial Public Class frmTimeLockMDI
         Dim strPSLConfig() As String
         Dim strPSLConfigTemp As String
         Dim strPSLConfigTemp2() As String
-        Dim boostream As Boolean
+        Dim booKeyboardEnabled As Boolean
         Dim lngNumberOfSamplesInPSLFile As Long
         Dim lngFileSizeOfPSLFile As Long
         Dim dlgSaveTABFileDialog As New SaveFileDialog
@@ -19,7 +19,7 @@ Partial Public Class frmTimeLockMDI
         Dim intTTLInput1 As Integer
         Dim intTTLInput2 As Integer
         Dim strPSLLine2 As String
-        Dim strLocalCommand As String
+        Dim strTTLInputs As String
 
         strPSLConfigTemp = ""
         ReDim strPSLConfig(5)
@@ -83,8 +83,8 @@ Partial Public Class frmTimeLockMDI
                 lblStatusUpdate.Invalidate()
                 Application.DoEvents()
                 ' Open the .txt file 
-                Dim fsPSLFiles As New System.IO.FileStream(strTABFilename, System.IO.FileMode.Create, System.IO.FileAccess.Write)
-                Dim fileOutput As New System.IO.StreamWriter(fsPSLFiles)
+                Dim fsTABFile As New System.IO.FileStream(strTABFilename, System.IO.FileMode.Create, System.IO.FileAccess.Write)
+                Dim fileOutput As New System.IO.StreamWriter(fsTABFile)
                 ' Open the .psl file 
                 Dim fileContents As System.IO.StreamReader
                 ' The header is read strictly by position. Each ReadLine consumes one line, mostly
@@ -147,7 +147,7 @@ Partial Public Class frmTimeLockMDI
                 strPSLLine = fileContents.ReadLine  ' Should begin with "Turn Individual LEDs On When Threshold Reached (True=1; False=0)"
                 booPSLLEDOuputsEnabled = fileContents.ReadLine
                 strPSLLine = fileContents.ReadLine  ' Should begin with "Type Keystroke(s) When Button Threshold is Reached (True=1; False=0)"
-                boostream = fileContents.ReadLine
+                booKeyboardEnabled = fileContents.ReadLine
                 strPSLLine = fileContents.ReadLine  ' Should begin with "Keyboard Debouncing Window (ms)"
                 intHIDDebounceWindow = fileContents.ReadLine
 
@@ -236,7 +236,7 @@ Partial Public Class frmTimeLockMDI
                 strPSLLine = "[Individual LEDS On When Threshold Reached]" & vbCrLf & booPSLLEDOuputsEnabled
                 fileOutput.WriteLine(strPSLLine)
 
-                strPSLLine = "[Type Keystroke When Button Threshold Reached]" & vbCrLf & boostream
+                strPSLLine = "[Type Keystroke When Button Threshold Reached]" & vbCrLf & booKeyboardEnabled
                 fileOutput.WriteLine(strPSLLine)
 
                 strPSLLine = "[Keyboard Characters Debouncing Window]" & vbCrLf & intHIDDebounceWindow
@@ -307,23 +307,23 @@ Partial Public Class frmTimeLockMDI
                         intBase10B5 = ToWeight(strBase71B5)
 
                         ' Convert data from the TTL input(s)
-                        strLocalCommand = Mid(aryPSLFileLine(3), 11, 1)
+                        strTTLInputs = Mid(aryPSLFileLine(3), 11, 1)
                         ' Any character other than 0 to 3 leaves both TTL values as they were on
                         ' the previous sample, because they are not reset for each row. Character
                         ' 1 sets input 1 only, 2 sets input 2 only, and 3 sets both.
-                        If strLocalCommand = "0" Then
+                        If strTTLInputs = "0" Then
                             intTTLInput1 = 0
                             intTTLInput2 = 0
                         End If
-                        If strLocalCommand = "1" Then
+                        If strTTLInputs = "1" Then
                             intTTLInput1 = 1
                             intTTLInput2 = 0
                         End If
-                        If strLocalCommand = "2" Then
+                        If strTTLInputs = "2" Then
                             intTTLInput1 = 0
                             intTTLInput2 = 1
                         End If
-                        If strLocalCommand = "3" Then
+                        If strTTLInputs = "3" Then
                             intTTLInput1 = 1
                             intTTLInput2 = 1
                         End If
@@ -359,7 +359,7 @@ Partial Public Class frmTimeLockMDI
 
                 ' Closing the writer flushes the buffered rows to the .txt file.
                 fileOutput.Close()
-                fsPSLFiles.Close()
+                fsTABFile.Close()
 
                 ' The count shown is the line counter minus 2.
                 lblStatusUpdate.Text = "Converted " & lngPSLFileLineCounter - 2 & " samples"
