@@ -14,11 +14,11 @@ Partial Public Class frmTimeLockMDI
     ''' </summary>
     Private Sub NEW_ExpGen_Timelockfile()
         Dim strLogLineSplit() As String
-        Dim strLogLine As String
+        Dim strExpGenDateTimeStamp As String
         Dim strTimeStamp As String
         Dim strSplitM() As String
         Dim strSplit() As String
-        Dim MicsecLog As Long
+        Dim lngExpGenTime As Long
         Dim lngHour As Long
         Dim lngMinute As Long
         Dim intSecond As Integer
@@ -30,12 +30,12 @@ Partial Public Class frmTimeLockMDI
         Dim UpDate1Line As Boolean
         Dim SkipSearch As Boolean
         Dim MatchFound As Boolean
-        Dim intLocalCounter3 As Integer
-        Dim intLocalCounter4 As Integer
+        Dim intExpGenRecordCounter As Integer
+        Dim intExpGenRowCount As Integer
         ''''''''''''''''''''''''''''''''''''''''''''''''''''
-        Dim localcounter4 As Long
+        Dim lngLineCounter As Long
 
-        Dim MicsecCSV() As Long
+        Dim lngLogLineTimes() As Long
 
         'write info to temp file
         Dim file As System.IO.StreamWriter
@@ -54,7 +54,7 @@ Partial Public Class frmTimeLockMDI
             MatchFound = False
 
             ReDim strLogLineSplit(2)
-            ReDim MicsecCSV(2)
+            ReDim lngLogLineTimes(2)
 
             SkipSearch = False
 
@@ -160,38 +160,38 @@ Partial Public Class frmTimeLockMDI
             strLogLineSplit(2) = filPSLFile.ReadLine
             strLogLineSplit(1) = filPSLFile.ReadLine
 
-            localcounter4 = 2
+            lngLineCounter = 2
 
-            intLocalCounter3 = 0
+            intExpGenRecordCounter = 0
 
-            intLocalCounter4 = 1
+            intExpGenRowCount = 1
 
-            ' Sheet rows are zero-based, so tag number intLocalCounter4 reads sheet row
-            ' intLocalCounter4 - 1 in the key-down column. The first event is tag 1, sheet row 0.
-            strLogLine = frmTimeLockExpGenMDI.fpExpGen.Sheets(0).Cells(intLocalCounter4 - 1, intFirstKeyDownExpGenCol).Value
+            ' Sheet rows are zero-based, so tag number intExpGenRowCount reads sheet row
+            ' intExpGenRowCount - 1 in the key-down column. The first event is tag 1, sheet row 0.
+            strExpGenDateTimeStamp = frmTimeLockExpGenMDI.fpExpGen.Sheets(0).Cells(intExpGenRowCount - 1, intFirstKeyDownExpGenCol).Value
 
             ' Only fixed character positions are read: hours at 12-13, minutes at 15-16, seconds
             ' at 18-19 and milliseconds at 21-23. The result is milliseconds of the day, and the
             ' date part is not used. Example: 13:45:07.250 gives 46800000 + 2700000 + 7000 + 250 =
             ' 49507250.
-            lngHour = Mid$(strLogLine, 12, 2) * 60 * 60 * 1000
-            lngMinute = Mid$(strLogLine, 15, 2) * 60 * 1000
-            intSecond = Mid$(strLogLine, 18, 2) * 1000
-            intMillisecond = Mid$(strLogLine, 21, 3)
-            MicsecLog = lngHour + lngMinute + intSecond + intMillisecond
+            lngHour = Mid$(strExpGenDateTimeStamp, 12, 2) * 60 * 60 * 1000
+            lngMinute = Mid$(strExpGenDateTimeStamp, 15, 2) * 60 * 1000
+            intSecond = Mid$(strExpGenDateTimeStamp, 18, 2) * 1000
+            intMillisecond = Mid$(strExpGenDateTimeStamp, 21, 3)
+            lngExpGenTime = lngHour + lngMinute + intSecond + intMillisecond
 
 
-            MainProgressBar(intLocalCounter4, intCSVFileLineCounter)
+            MainProgressBar(intExpGenRowCount, intCSVFileLineCounter)
 
-            MicsecCSV(1) = 0
-            MicsecCSV(2) = 0
+            lngLogLineTimes(1) = 0
+            lngLogLineTimes(2) = 0
             Do While strLogLineSplit(1) <> "[END]" And strLogLineSplit(2) <> "[END]"
 
                 If strLogLineSplit(1) <> "[END]" And strLogLineSplit(2) <> "[END]" Then
 
-                    ' intLocalCounter3 counts events from 0, so intCSVFileLineCounter events
+                    ' intExpGenRecordCounter counts events from 0, so intCSVFileLineCounter events
                     ' are placed. After that, the remaining lines are copied with empty columns.
-                    If intLocalCounter3 < intCSVFileLineCounter And Not SkipSearch Then
+                    If intExpGenRecordCounter < intCSVFileLineCounter And Not SkipSearch Then
 
 
                         'Avoid Compass timing lapses
@@ -204,7 +204,7 @@ Partial Public Class frmTimeLockMDI
                         lngMinute = Mid$(strTimeStamp, 15, 2) * 60 * 1000
                         intSecond = Mid$(strTimeStamp, 18, 2) * 1000
                         intMillisecond = Mid$(strTimeStamp, 21, 3)
-                        MicsecCSV(2) = lngHour + lngMinute + intSecond + intMillisecond
+                        lngLogLineTimes(2) = lngHour + lngMinute + intSecond + intMillisecond
 
                         'Extract 1
                         strSplitM = Split(strLogLineSplit(1), ",", , CompareMethod.Binary)
@@ -214,11 +214,11 @@ Partial Public Class frmTimeLockMDI
                         lngMinute = Mid$(strTimeStamp, 15, 2) * 60 * 1000
                         intSecond = Mid$(strTimeStamp, 18, 2) * 1000
                         intMillisecond = Mid$(strTimeStamp, 21, 3)
-                        MicsecCSV(1) = lngHour + lngMinute + intSecond + intMillisecond
+                        lngLogLineTimes(1) = lngHour + lngMinute + intSecond + intMillisecond
 
                         ' An exact match tags the current line and is checked first, so the
                         ' midpoint test is skipped for it.
-                        If MicsecLog = MicsecCSV(2) Then
+                        If lngExpGenTime = lngLogLineTimes(2) Then
                             UpDate1Line = True
                         End If
 
@@ -228,12 +228,12 @@ Partial Public Class frmTimeLockMDI
                         ' midpoint of 1050. An event at 1040 tags the current line, while one at
                         ' 1050 or later tags the next line. An event earlier than the current line
                         ' also tags the current line, since the midpoint is then above it.
-                        If MicsecCSV(1) > MicsecLog And Not UpDate1Line Then
-                            TimeCalc = (MicsecCSV(1) - MicsecCSV(2)) / 2
-                            TimeCalc = MicsecCSV(2) + TimeCalc
+                        If lngLogLineTimes(1) > lngExpGenTime And Not UpDate1Line Then
+                            TimeCalc = (lngLogLineTimes(1) - lngLogLineTimes(2)) / 2
+                            TimeCalc = lngLogLineTimes(2) + TimeCalc
 
                             ' A tie at the midpoint goes to the next line.
-                            If TimeCalc <= MicsecLog Then
+                            If TimeCalc <= lngExpGenTime Then
                                 minus3 = True
                             Else
                                 minus2 = True
@@ -256,45 +256,45 @@ Partial Public Class frmTimeLockMDI
                     End If
 
 
-                    If intLocalCounter3 < intCSVFileLineCounter Then
+                    If intExpGenRecordCounter < intCSVFileLineCounter Then
 
                         If UpDate1Line Then
 
-                            file.WriteLine(strLogLineSplit(2) & Chr(9) & intLocalCounter4 & Chr(9) & strLogLine)
+                            file.WriteLine(strLogLineSplit(2) & Chr(9) & intExpGenRowCount & Chr(9) & strExpGenDateTimeStamp)
 
                             UpDate1Line = False
-                            intLocalCounter3 = intLocalCounter3 + 1
-                            ' At the last row no further event is loaded, and intLocalCounter3 has
+                            intExpGenRecordCounter = intExpGenRecordCounter + 1
+                            ' At the last row no further event is loaded, and intExpGenRecordCounter has
                             ' then reached its limit, so no more matching runs.
-                            If intLocalCounter4 < intCSVFileLineCounter Then
-                                intLocalCounter4 = intLocalCounter4 + 1
+                            If intExpGenRowCount < intCSVFileLineCounter Then
+                                intExpGenRowCount = intExpGenRowCount + 1
 
-                                strLogLine = frmTimeLockExpGenMDI.fpExpGen.Sheets(0).Cells(intLocalCounter4 - 1, intFirstKeyDownExpGenCol).Value
+                                strExpGenDateTimeStamp = frmTimeLockExpGenMDI.fpExpGen.Sheets(0).Cells(intExpGenRowCount - 1, intFirstKeyDownExpGenCol).Value
 
-                                lngHour = Mid$(strLogLine, 12, 2) * 60 * 60 * 1000
-                                lngMinute = Mid$(strLogLine, 15, 2) * 60 * 1000
-                                intSecond = Mid$(strLogLine, 18, 2) * 1000
-                                intMillisecond = Mid$(strLogLine, 21, 3)
-                                MicsecLog = lngHour + lngMinute + intSecond + intMillisecond
+                                lngHour = Mid$(strExpGenDateTimeStamp, 12, 2) * 60 * 60 * 1000
+                                lngMinute = Mid$(strExpGenDateTimeStamp, 15, 2) * 60 * 1000
+                                intSecond = Mid$(strExpGenDateTimeStamp, 18, 2) * 1000
+                                intMillisecond = Mid$(strExpGenDateTimeStamp, 21, 3)
+                                lngExpGenTime = lngHour + lngMinute + intSecond + intMillisecond
 
                             End If
                         End If
                         If minus2 Then
 
-                            file.WriteLine(strLogLineSplit(2) & Chr(9) & intLocalCounter4 & Chr(9) & strLogLine)
+                            file.WriteLine(strLogLineSplit(2) & Chr(9) & intExpGenRowCount & Chr(9) & strExpGenDateTimeStamp)
 
                             minus2 = False
-                            intLocalCounter3 = intLocalCounter3 + 1
-                            If intLocalCounter4 < intCSVFileLineCounter Then
-                                intLocalCounter4 = intLocalCounter4 + 1
+                            intExpGenRecordCounter = intExpGenRecordCounter + 1
+                            If intExpGenRowCount < intCSVFileLineCounter Then
+                                intExpGenRowCount = intExpGenRowCount + 1
 
-                                strLogLine = frmTimeLockExpGenMDI.fpExpGen.Sheets(0).Cells(intLocalCounter4 - 1, intFirstKeyDownExpGenCol).Value
+                                strExpGenDateTimeStamp = frmTimeLockExpGenMDI.fpExpGen.Sheets(0).Cells(intExpGenRowCount - 1, intFirstKeyDownExpGenCol).Value
 
-                                lngHour = Mid$(strLogLine, 12, 2) * 60 * 60 * 1000
-                                lngMinute = Mid$(strLogLine, 15, 2) * 60 * 1000
-                                intSecond = Mid$(strLogLine, 18, 2) * 1000
-                                intMillisecond = Mid$(strLogLine, 21, 3)
-                                MicsecLog = lngHour + lngMinute + intSecond + intMillisecond
+                                lngHour = Mid$(strExpGenDateTimeStamp, 12, 2) * 60 * 60 * 1000
+                                lngMinute = Mid$(strExpGenDateTimeStamp, 15, 2) * 60 * 1000
+                                intSecond = Mid$(strExpGenDateTimeStamp, 18, 2) * 1000
+                                intMillisecond = Mid$(strExpGenDateTimeStamp, 21, 3)
+                                lngExpGenTime = lngHour + lngMinute + intSecond + intMillisecond
                             End If
                         End If
                         If minus3 Then
@@ -304,21 +304,21 @@ Partial Public Class frmTimeLockMDI
                             ' The next line is written tagged now and becomes the current line
                             ' after the window shifts, so SkipSearch stops it from also being
                             ' written untagged.
-                            file.WriteLine(strLogLineSplit(1) & Chr(9) & intLocalCounter4 & Chr(9) & strLogLine)
+                            file.WriteLine(strLogLineSplit(1) & Chr(9) & intExpGenRowCount & Chr(9) & strExpGenDateTimeStamp)
 
                             minus3 = False
                             SkipSearch = True
-                            intLocalCounter3 = intLocalCounter3 + 1
-                            If intLocalCounter4 < intCSVFileLineCounter Then
-                                intLocalCounter4 = intLocalCounter4 + 1
+                            intExpGenRecordCounter = intExpGenRecordCounter + 1
+                            If intExpGenRowCount < intCSVFileLineCounter Then
+                                intExpGenRowCount = intExpGenRowCount + 1
 
-                                strLogLine = frmTimeLockExpGenMDI.fpExpGen.Sheets(0).Cells(intLocalCounter4 - 1, intFirstKeyDownExpGenCol).Value
+                                strExpGenDateTimeStamp = frmTimeLockExpGenMDI.fpExpGen.Sheets(0).Cells(intExpGenRowCount - 1, intFirstKeyDownExpGenCol).Value
 
-                                lngHour = Mid$(strLogLine, 12, 2) * 60 * 60 * 1000
-                                lngMinute = Mid$(strLogLine, 15, 2) * 60 * 1000
-                                intSecond = Mid$(strLogLine, 18, 2) * 1000
-                                intMillisecond = Mid$(strLogLine, 21, 3)
-                                MicsecLog = lngHour + lngMinute + intSecond + intMillisecond
+                                lngHour = Mid$(strExpGenDateTimeStamp, 12, 2) * 60 * 60 * 1000
+                                lngMinute = Mid$(strExpGenDateTimeStamp, 15, 2) * 60 * 1000
+                                intSecond = Mid$(strExpGenDateTimeStamp, 18, 2) * 1000
+                                intMillisecond = Mid$(strExpGenDateTimeStamp, 21, 3)
+                                lngExpGenTime = lngHour + lngMinute + intSecond + intMillisecond
                             End If
                         End If
                     End If
@@ -327,7 +327,7 @@ Partial Public Class frmTimeLockMDI
                     ' so a later event is matched against later lines.
                     strLogLineSplit(2) = strLogLineSplit(1)
                     If filPSLFile.EndOfStream Then strLogLineSplit(1) = "[END]" Else strLogLineSplit(1) = filPSLFile.ReadLine
-                    localcounter4 = localcounter4 + 1
+                    lngLineCounter = lngLineCounter + 1
                 End If
             Loop
 
