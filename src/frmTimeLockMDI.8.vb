@@ -29,7 +29,7 @@ Partial Public Class frmTimeLockMDI
 
             Dim strPSLLineTemp(2) As String
 
-            Dim strExpRow2 As String
+            Dim strPSLDateTimeStamp As String
 
             Dim strExpGenDateTimeStamp As String
             Dim lngExpDateTimeStampInTicks As Long
@@ -197,27 +197,27 @@ Partial Public Class frmTimeLockMDI
                         Dim arrPSLTimestamp2() As String
 
                         arrPSLTimestamp2 = Split(strPSLLineTemp(2), ",")
-                        strExpRow2 = Trim(arrPSLTimestamp2(1))
+                        strPSLDateTimeStamp = Trim(arrPSLTimestamp2(1))
 
                         ' A log record's timestamp is its second comma-separated field, in the
                         ' same layout as the spreadsheet timestamp. A record with no comma throws
                         ' here.
-                        lngHours1 = Mid(strExpRow2, 12, 2) * 3600000
-                        lngMinutes1 = Mid(strExpRow2, 15, 2) * 60000
-                        lngSeconds1 = Mid(strExpRow2, 18, 2) * 1000
-                        lngMilliseconds1 = CInt(Mid(strExpRow2, 21, 3))
+                        lngHours1 = Mid(strPSLDateTimeStamp, 12, 2) * 3600000
+                        lngMinutes1 = Mid(strPSLDateTimeStamp, 15, 2) * 60000
+                        lngSeconds1 = Mid(strPSLDateTimeStamp, 18, 2) * 1000
+                        lngMilliseconds1 = CInt(Mid(strPSLDateTimeStamp, 21, 3))
 
                         'PSL date time stamp in ticks
                         lngPSLDateTimeStampInTicksArr(2) = lngHours1 + lngMinutes1 + lngSeconds1 + lngMilliseconds1
 
                         Dim arrPSLTimestamp1() As String
                         arrPSLTimestamp1 = Split(strPSLLineTemp(1), ",")
-                        strExpRow2 = Trim(arrPSLTimestamp1(1))
+                        strPSLDateTimeStamp = Trim(arrPSLTimestamp1(1))
 
-                        lngHours1 = Mid(strExpRow2, 12, 2) * 3600000
-                        lngMinutes1 = Mid(strExpRow2, 15, 2) * 60000
-                        lngSeconds1 = Mid(strExpRow2, 18, 2) * 1000
-                        lngMilliseconds1 = CInt(Mid(strExpRow2, 21, 3))
+                        lngHours1 = Mid(strPSLDateTimeStamp, 12, 2) * 3600000
+                        lngMinutes1 = Mid(strPSLDateTimeStamp, 15, 2) * 60000
+                        lngSeconds1 = Mid(strPSLDateTimeStamp, 18, 2) * 1000
+                        lngMilliseconds1 = CInt(Mid(strPSLDateTimeStamp, 21, 3))
 
                         'PSL date time stamp in ticks
                         'File to weigh into PSL log from UV spectrophotometer
