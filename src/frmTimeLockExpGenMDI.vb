@@ -78,7 +78,7 @@ Public Class frmTimeLockExpGenMDI
         Dim iRow As Integer
         Dim iCol_Count As Integer
         Dim lRow_Count As Long
-        Dim dlgOpen As System.Windows.Forms.SaveFileDialog
+        Dim dlgSave As System.Windows.Forms.SaveFileDialog
         Dim strLine As String
         Dim strCell As String
         Dim strFilename As String
@@ -87,11 +87,11 @@ Public Class frmTimeLockExpGenMDI
         Dim fsOutput As FileStream
 
         Try
-            dlgOpen = New SaveFileDialog
-            dlgOpen.InitialDirectory = My.Computer.FileSystem.SpecialDirectories.MyDocuments
-            dlgOpen.Filter = "Tab Delimited Files (*.txt)|*.txt|All Files (*.*)|*.*"
-            If (dlgOpen.ShowDialog(Me) = Windows.Forms.DialogResult.OK) Then
-                strFilename = dlgOpen.FileName()
+            dlgSave = New SaveFileDialog
+            dlgSave.InitialDirectory = My.Computer.FileSystem.SpecialDirectories.MyDocuments
+            dlgSave.Filter = "Tab Delimited Files (*.txt)|*.txt|All Files (*.*)|*.*"
+            If (dlgSave.ShowDialog(Me) = Windows.Forms.DialogResult.OK) Then
+                strFilename = dlgSave.FileName()
                 If Len(strFilename) > 0 Then
                     frmTimeLockMDI.ShowWaitCursor()
                     frmTimeLockMDI.lblStatusUpdate.Text = "Exporting..."
