@@ -94,11 +94,11 @@ Public Class frmTimeLockQUARORIXDataMDI
     Public Sub ExportQUARORIXSpreadsheetToTabFile()
         Dim swStreamWriter As System.IO.StreamWriter = Nothing
         Try
-            Dim strText1 As String
-            Dim strText2 As String
-            Dim strStatus As String
+            Dim strHeaderLine As String
+            Dim strRowLine As String
+            Dim strCell As String
             Dim strFilePath As String
-            Dim hugTotalRows As Long
+            Dim lngTotalRows As Long
             Dim objSaveFileDialog1 As New Windows.Forms.SaveFileDialog()
             objSaveFileDialog1.InitialDirectory = My.Computer.FileSystem.SpecialDirectories.MyDocuments
             objSaveFileDialog1.Filter = "Tab Delimited Files (*.txt)|*.txt|All Files (*.*)|*.*"
@@ -117,33 +117,33 @@ Public Class frmTimeLockQUARORIXDataMDI
                     Dim intRows As Integer
                     Dim intCol As Integer
                     ' With zero rows this is -1, so only the header line is written.
-                    hugTotalRows = fpRawData.Sheets(0).RowCount - 1
+                    lngTotalRows = fpRawData.Sheets(0).RowCount - 1
                     Dim intTotalCols As Integer = fpRawData.Sheets(0).ColumnCount - 1
-                    strText1 = ""
+                    strHeaderLine = ""
 
                     For intCol = 0 To intTotalCols
-                        strStatus = fpRawData.Sheets(0).ColumnHeader.Cells(0, intCol).Text
-                        strText1 = strText1 & strStatus
-                        If intCol < intTotalCols Then strText1 = strText1 & vbTab
+                        strCell = fpRawData.Sheets(0).ColumnHeader.Cells(0, intCol).Text
+                        strHeaderLine = strHeaderLine & strCell
+                        If intCol < intTotalCols Then strHeaderLine = strHeaderLine & vbTab
                     Next intCol
                     ' A line break inside a header text would otherwise split the header record
                     ' across lines of the file.
-                    strText1 = Replace(strText1, vbCrLf, " ")
-                    swStreamWriter.WriteLine(strText1)
+                    strHeaderLine = Replace(strHeaderLine, vbCrLf, " ")
+                    swStreamWriter.WriteLine(strHeaderLine)
 
-                    For intRows = 0 To hugTotalRows
-                        Call frmTimeLockMDI.MainProgressBar(intRows, hugTotalRows)
-                        strText2 = ""
+                    For intRows = 0 To lngTotalRows
+                        Call frmTimeLockMDI.MainProgressBar(intRows, lngTotalRows)
+                        strRowLine = ""
                         For intCol = 0 To intTotalCols
                             ' Rows write the cell Value, not the formatted Text used for the
                             ' headers, so column 2 is not cut to its four display decimals. An
                             ' empty cell becomes an empty field because Trim of Nothing returns
                             ' "".
-                            strStatus = fpRawData.Sheets(0).Cells(intRows, intCol).Value
-                            strText2 = strText2 & Trim(strStatus)
-                            If intCol < intTotalCols Then strText2 = strText2 & vbTab
+                            strCell = fpRawData.Sheets(0).Cells(intRows, intCol).Value
+                            strRowLine = strRowLine & Trim(strCell)
+                            If intCol < intTotalCols Then strRowLine = strRowLine & vbTab
                         Next intCol
-                        swStreamWriter.WriteLine(strText2)
+                        swStreamWriter.WriteLine(strRowLine)
                     Next intRows
 
                     swStreamWriter.Close()
@@ -244,20 +244,20 @@ Public Class frmTimeLockQUARORIXDataMDI
 
     Private Sub JumpToNextFirstKeyDown()
         Dim intPointer As Integer
-        Dim hugTotalRows As Integer
+        Dim intTotalRows As Integer
         Dim strText As String
         Call frmTimeLockMDI.ShowWaitCursor()
         frmTimeLockMDI.lblStatusUpdate.Text = "Searching..."
         frmTimeLockMDI.lblStatusUpdate.Invalidate()
         Application.DoEvents()
-        hugTotalRows = fpRawData.Sheets(0).RowCount - 1
+        intTotalRows = fpRawData.Sheets(0).RowCount - 1
         If lngActiveRow < 0 Then lngActiveRow = 0
         ' This pointer only feeds the progress bar and the backward bound. The scan itself starts
         ' at lngActiveRow.
         Dim intLastMatch As Integer = intFirstKeyDownSearchPointer
-        If intFirstKeyDownSearchPointer > 0 And intFirstKeyDownSearchPointer < hugTotalRows Then intFirstKeyDownSearchPointer = intFirstKeyDownSearchPointer + 1
-        For intPointer = lngActiveRow To hugTotalRows
-            Call frmTimeLockMDI.MainProgressBar(intFirstKeyDownSearchPointer, hugTotalRows)
+        If intFirstKeyDownSearchPointer > 0 And intFirstKeyDownSearchPointer < intTotalRows Then intFirstKeyDownSearchPointer = intFirstKeyDownSearchPointer + 1
+        For intPointer = lngActiveRow To intTotalRows
+            Call frmTimeLockMDI.MainProgressBar(intFirstKeyDownSearchPointer, intTotalRows)
             ' A row matches when column 11 holds any non-empty value. An empty cell reads as ""
             ' and is skipped.
             strText = fpRawData.Sheets(0).Cells(intPointer, 11).Value
@@ -269,7 +269,7 @@ Public Class frmTimeLockQUARORIXDataMDI
             End If
         Next intPointer
         ' With no match the pointer goes back to the last match, the backward search's bound.
-        If intPointer > hugTotalRows Then intFirstKeyDownSearchPointer = intLastMatch
+        If intPointer > intTotalRows Then intFirstKeyDownSearchPointer = intLastMatch
 
         ' After a match the next forward search starts one row below it; a hit at row 40 leaves
         ' 41. With no match the loop ends at RowCount, so this becomes RowCount + 1. Further
@@ -288,7 +288,7 @@ Public Class frmTimeLockQUARORIXDataMDI
 
     Private Sub JumpToPreviousFirstKeyDown()
         Dim intPointer As Integer
-        Dim hugTotalRows As Integer
+        Dim intTotalRows As Integer
         Dim strText As String
         Call frmTimeLockMDI.ShowWaitCursor()
         frmTimeLockMDI.lblStatusUpdate.Text = "Searching..."
@@ -296,12 +296,12 @@ Public Class frmTimeLockQUARORIXDataMDI
         Application.DoEvents()
         ' The backward bound is the row above the last match, so this search never returns the
         ' match it started from. While the pointer is 0 the bound is -1 and the loop does not run.
-        hugTotalRows = intFirstKeyDownSearchPointer - 1
+        intTotalRows = intFirstKeyDownSearchPointer - 1
         If lngActiveRow < 0 Then lngActiveRow = 0
         If lngActiveRow > intFirstKeyDownSearchPointer Then lngActiveRow = intFirstKeyDownSearchPointer
         lngActiveRow = lngActiveRow - 1
         For intPointer = lngActiveRow To 0 Step -1
-            Call frmTimeLockMDI.MainProgressBar(intFirstKeyDownSearchPointer, hugTotalRows)
+            Call frmTimeLockMDI.MainProgressBar(intFirstKeyDownSearchPointer, intTotalRows)
             strText = fpRawData.Sheets(0).Cells(intPointer, 11).Value
             If strText <> "" Then
                 intFirstKeyDownSearchPointer = intPointer
@@ -346,7 +346,7 @@ Public Class frmTimeLockQUARORIXDataMDI
     End Sub
     Private Sub JumpToPreviousAllKeysUp()
         Dim intPointer As Integer
-        Dim hugTotalRows As Integer
+        Dim intTotalRows As Integer
         Dim strText As String
         Call frmTimeLockMDI.ShowWaitCursor()
         frmTimeLockMDI.lblStatusUpdate.Text = "Searching..."
@@ -354,12 +354,12 @@ Public Class frmTimeLockQUARORIXDataMDI
         Application.DoEvents()
         ' This uses the same bound rule as the first-key-down backward search, with the
         ' all-keys-up pointer.
-        hugTotalRows = intAllKeysUpSearchPointer - 1
+        intTotalRows = intAllKeysUpSearchPointer - 1
         If lngActiveRow < 0 Then lngActiveRow = 0
         If lngActiveRow > intAllKeysUpSearchPointer Then lngActiveRow = intAllKeysUpSearchPointer
         lngActiveRow = lngActiveRow - 1
         For intPointer = lngActiveRow To 0 Step -1
-            Call frmTimeLockMDI.MainProgressBar(intAllKeysUpSearchPointer, hugTotalRows)
+            Call frmTimeLockMDI.MainProgressBar(intAllKeysUpSearchPointer, intTotalRows)
             ' As in the other searches, a row matches on any non-empty value, here in column 13.
             strText = fpRawData.Sheets(0).Cells(intPointer, 13).Value
             If strText <> "" Then
@@ -383,21 +383,21 @@ Public Class frmTimeLockQUARORIXDataMDI
     End Sub
     Private Sub GoToNextAllKeysUp()
         Dim intPointer As Integer
-        Dim hugTotalRows As Integer
+        Dim intTotalRows As Integer
         Dim strText As String
         Call frmTimeLockMDI.ShowWaitCursor()
         frmTimeLockMDI.lblStatusUpdate.Text = "Searching..."
         frmTimeLockMDI.lblStatusUpdate.Invalidate()
         Application.DoEvents()
-        hugTotalRows = fpRawData.Sheets(0).RowCount - 1
+        intTotalRows = fpRawData.Sheets(0).RowCount - 1
         If lngActiveRow < 0 Then lngActiveRow = 0
         ' As in the first-key-down search, the pointer feeds only the progress bar and the
         ' backward bound. The scan starts at lngActiveRow.
         Dim intLastMatch As Integer = intAllKeysUpSearchPointer
-        If intAllKeysUpSearchPointer > 0 And intAllKeysUpSearchPointer < hugTotalRows Then intAllKeysUpSearchPointer = intAllKeysUpSearchPointer + 1
+        If intAllKeysUpSearchPointer > 0 And intAllKeysUpSearchPointer < intTotalRows Then intAllKeysUpSearchPointer = intAllKeysUpSearchPointer + 1
 
-        For intPointer = lngActiveRow To hugTotalRows
-            Call frmTimeLockMDI.MainProgressBar(intAllKeysUpSearchPointer, hugTotalRows)
+        For intPointer = lngActiveRow To intTotalRows
+            Call frmTimeLockMDI.MainProgressBar(intAllKeysUpSearchPointer, intTotalRows)
             strText = fpRawData.Sheets(0).Cells(intPointer, 13).Value
             If strText <> "" Then
                 intAllKeysUpSearchPointer = intPointer
@@ -406,7 +406,7 @@ Public Class frmTimeLockQUARORIXDataMDI
                 Exit For
             End If
         Next intPointer
-        If intPointer > hugTotalRows Then intAllKeysUpSearchPointer = intLastMatch
+        If intPointer > intTotalRows Then intAllKeysUpSearchPointer = intLastMatch
 
         lngActiveRow = intPointer + 1
 
@@ -430,15 +430,15 @@ Public Class frmTimeLockQUARORIXDataMDI
     Private Sub ClearAllHighLights()
         Dim lngRowPointer As Long
         Dim lngStartPosition As Long
-        Dim hugTotalRows As Long
+        Dim lngTotalRows As Long
         Call frmTimeLockMDI.ShowWaitCursor()
         frmTimeLockMDI.lblStatusUpdate.Text = "Clearing highlights..."
         frmTimeLockMDI.lblStatusUpdate.Invalidate()
         Application.DoEvents()
-        hugTotalRows = fpRawData.Sheets(0).RowCount - 1
+        lngTotalRows = fpRawData.Sheets(0).RowCount - 1
         lngStartPosition = 0
-        For lngRowPointer = lngStartPosition To hugTotalRows
-            Call frmTimeLockMDI.MainProgressBar(lngRowPointer, hugTotalRows)
+        For lngRowPointer = lngStartPosition To lngTotalRows
+            Call frmTimeLockMDI.MainProgressBar(lngRowPointer, lngTotalRows)
             fpRawData.Sheets(0).Cells(lngRowPointer, 3).BackColor = Color.White
             fpRawData.Sheets(0).Cells(lngRowPointer, 4).BackColor = Color.White
             fpRawData.Sheets(0).Cells(lngRowPointer, 5).BackColor = Color.White
