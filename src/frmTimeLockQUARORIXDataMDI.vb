@@ -429,15 +429,13 @@ Public Class frmTimeLockQUARORIXDataMDI
     ''' </summary>
     Private Sub ClearAllHighLights()
         Dim lngRowPointer As Long
-        Dim lngStartPosition As Long
         Dim lngTotalRows As Long
         Call frmTimeLockMDI.ShowWaitCursor()
         frmTimeLockMDI.lblStatusUpdate.Text = "Clearing highlights..."
         frmTimeLockMDI.lblStatusUpdate.Invalidate()
         Application.DoEvents()
         lngTotalRows = fpRawData.Sheets(0).RowCount - 1
-        lngStartPosition = 0
-        For lngRowPointer = lngStartPosition To lngTotalRows
+        For lngRowPointer = 0 To lngTotalRows
             Call frmTimeLockMDI.MainProgressBar(lngRowPointer, lngTotalRows)
             fpRawData.Sheets(0).Cells(lngRowPointer, 3).BackColor = Color.White
             fpRawData.Sheets(0).Cells(lngRowPointer, 4).BackColor = Color.White
