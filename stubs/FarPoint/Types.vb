@@ -15,8 +15,8 @@ Namespace FarPoint.Win
     End Enum
 
     ''' <summary>
-    ''' The direction of the text in a cell. The time-lock grid gives its narrow force and TTL header
-    ''' cells the number 3, which turns the label to read upwards.
+    ''' The direction of the text in a cell. The time-lock grid turns the labels of its narrow force
+    ''' and TTL header cells to read upwards.
     ''' </summary>
     Public Enum TextOrientation
         Horizontal = 0
@@ -107,8 +107,8 @@ Namespace FarPoint.Win.Spread
     End Enum
 
     ''' <summary>
-    ''' What a clipboard copy takes besides the selected cells. The forms pass None as the number 0.
-    ''' All puts the column header labels on a first line.
+    ''' What a clipboard copy takes besides the selected cells. All puts the column header labels on
+    ''' a first line.
     ''' </summary>
     Public Enum ClipboardCopyOptions
         None = 0

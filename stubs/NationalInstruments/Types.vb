@@ -1,8 +1,7 @@
 ' Stands in for National Instruments Measurement Studio's Windows Forms controls, which no package
 ' registry serves. This file holds the small types the graphs, cursors and switches share: their
 ' enumerations, their event arguments, a range of values and a number format. Only the members the
-' program's forms use are here. Where a form gives an enumeration value by its number, the member
-' has that number.
+' program's forms use are here.
 
 Namespace NationalInstruments.UI
 
