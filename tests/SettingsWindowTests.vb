@@ -242,7 +242,7 @@ Public Class SettingsWindowTests
     End Sub
 
     ''' <summary>
-    ''' The GSET reply's parse (frmSettings.3.vb) in a window of its own, not shown.
+    ''' The GSET reply's parse (frmSettings.GetSettings.vb) in a window of its own, not shown.
     ''' </summary>
     <Fact>
     Public Sub SettingsParse_FillsEachControlAndGlobalFromItsLine()
