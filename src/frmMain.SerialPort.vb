@@ -232,7 +232,7 @@ Partial Public Class frmMain
                 Case Keys.OemQuestion
                     Button58.BackColor = Color.Yellow
                 ' KeyCode reports ShiftKey for both left and right Shift, so both on-screen Shift
-                ' buttons are reset together; Menu (Alt) and ControlKey below do the same for
+                ' buttons are lit together; Menu (Alt) and ControlKey below do the same for
                 ' their pairs.
                 Case Keys.ShiftKey
                     Button59.BackColor = Color.Yellow
